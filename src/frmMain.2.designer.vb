@@ -1,0 +1,66 @@
+Partial Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+    Friend WithEvents ToolStripContainer1 As System.Windows.Forms.ToolStripContainer
+    Friend WithEvents frmMainMenu As System.Windows.Forms.MenuStrip
+    Friend WithEvents FileToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EditToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ExportDisplayToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CustomizeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents HelpToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents iconTabControl As System.Windows.Forms.TabControl
+    Friend WithEvents animalTabPage As System.Windows.Forms.TabPage
+    Friend WithEvents plantTabPage As System.Windows.Forms.TabPage
+    Friend WithEvents ecosystemTabPage As System.Windows.Forms.TabPage
+    Friend WithEvents anthropogenicTabPage As System.Windows.Forms.TabPage
+    Friend WithEvents processTab As System.Windows.Forms.TabPage
+    Friend WithEvents otherTabPage As System.Windows.Forms.TabPage
+    Friend WithEvents visualWindow As System.Windows.Forms.TabControl
+    Friend WithEvents tabPage As System.Windows.Forms.TabPage
+    Friend WithEvents searchIconLabel As System.Windows.Forms.Label
+    Friend WithEvents iconInsertLabel As System.Windows.Forms.Label
+    Friend WithEvents searchTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents NewToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OpenToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SaveToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SaveAsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ExitToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents CutToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CopyToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PasteToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DeleteToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents openBackDialog As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents DragSource1 As CYTANOR.ChildDragSource
+    Friend WithEvents openModelDialog As System.Windows.Forms.OpenFileDialog
+	Friend WithEvents saveModelDialog As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents AnimalFlowLayout As System.Windows.Forms.FlowLayoutPanel
+    Friend WithEvents PlantFlowLayout As System.Windows.Forms.FlowLayoutPanel
+    Friend WithEvents AnthropogenicFlowLayout As System.Windows.Forms.FlowLayoutPanel
+    Friend WithEvents ProcessFlowLayout As System.Windows.Forms.FlowLayoutPanel
+    Friend WithEvents OtherFlowLayout As System.Windows.Forms.FlowLayoutPanel
+    Friend WithEvents EcosystemFlowLayout As System.Windows.Forms.FlowLayoutPanel
+    Friend WithEvents ShowHintsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents helpToolTip As System.Windows.Forms.ToolTip
+    Friend WithEvents backgroundMenuStrip As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents backgroundImageMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents backgroundColorMenu As System.Windows.Forms.ToolStripMenuItem
+	Friend WithEvents SetBgroundImage As System.Windows.Forms.ToolStripMenuItem
+	Friend WithEvents ClearBackgroundImage As System.Windows.Forms.ToolStripMenuItem
+	Friend WithEvents SetBackgroundColor As System.Windows.Forms.ToolStripMenuItem
+	Friend WithEvents ClearBackgroundColor As System.Windows.Forms.ToolStripMenuItem
+	Friend WithEvents saveImageDialog As System.Windows.Forms.SaveFileDialog
+	Friend WithEvents Panel2 As System.Windows.Forms.Panel
+	Friend WithEvents boxArrowMenuStrip As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents boxArrowCut As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents changeFontDialog As System.Windows.Forms.FontDialog
+    Friend WithEvents BoxArrowCopy As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BoxArrowDelete As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents EditTextToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Panel4 As System.Windows.Forms.Panel
+    Friend WithEvents BoxArrowToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ColorToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+
+End Class
