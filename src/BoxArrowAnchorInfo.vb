@@ -41,7 +41,7 @@ Imports System.Drawing
     End Property
 
     ''' <summary>
-    ''' There is no setter, and nothing in this class assigns mIsHub or mAnchorID.
+    ''' There is no setter: New assigns mIsHub and mAnchorID.
     ''' </summary>
     Public ReadOnly Property isHub() As Boolean
         Get
@@ -54,6 +54,15 @@ Imports System.Drawing
             Return mAnchorID
         End Get
     End Property
+
+    ''' <summary>
+    ''' isHub True marks an anchor that ends a connection at a hub; False an elbow point along it.
+    ''' Each anchor takes a fresh ID from frmMain.PullNewID.
+    ''' </summary>
+    Public Sub New(ByVal isHub As Boolean)
+        mIsHub = isHub
+        mAnchorID = frmMain.PullNewID
+    End Sub
 
     Private disposedValue As Boolean = False        ' To detect redundant calls
 

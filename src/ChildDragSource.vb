@@ -31,7 +31,7 @@ Public Class ChildDragSource
                     New Point(bgImage.Width, bgImage.Height)}
 
             ' A clone is passed so the dragged copy does not share the tile's BackgroundImage.
-            Dim d As New DragObject(CType(bgImage.Clone, Bitmap), points, 1.0, 0, "ECOSYSTEM", frmMain.PullNewID)
+            Dim d As New DragObject(CType(bgImage.Clone, Bitmap), points, 1.0, 0, Me.isEcosystem, frmMain.PullNewID)
             d.Text = Me.Text
             AddHandler Me.GiveFeedback, AddressOf d.RaiseGiveFeedback
             ' DoDragDrop blocks until the drop completes or is cancelled, so d is disposed only

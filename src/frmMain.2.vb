@@ -5,4 +5,175 @@ Imports System.Security.Cryptography
 Partial Public Class frmMain
   Inherits System.Windows.Forms.Form
 
+    Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        'The lists and tool windows the rest of the program uses
+        recentIcons = New List(Of ChildDragSource)
+        recentNames = New List(Of String)
+        HubTypes = New SortedList(Of String, BoxArrowHubType)
+        activeIDList = New List(Of Integer)
+        graphicsForm = New frmGraphicsProperties
+        recentForm = New frmRecentIcons
+        searchForm = New frmSearchResults
+        projectForm = New frmProjectInfo
+        documentWindow = New frmMaindoc
+        wizardChecklist = New frmWizardChecklist
+        'The generic box-arrow model type, after pictogram (0), driver/stressor (1) and state transition (2)
+        custBoxArrowIndex = 3
+
+        'Drawing defaults that new shapes, lines and connections copy: black 1-pixel solid lines
+        shapeBorderColor = Color.Black
+        shapeBorderWidth = 1
+        shapeFillColor = Color.Transparent
+        shapeFillStyle = FillType.NONE
+        lineColor = Color.Black
+        lineWidth = 1
+        bacDefColor = Color.Black
+        bacDefWidth = 1
+        m_SelectionPen = New Pen(Color.Black)
+        m_SelectionPen.DashStyle = Drawing2D.DashStyle.Dot
+        graphMinSize = 5
+
+        ClearMe(True)
+
+        'One palette tile per category icon, on the tab of its TabID
+        Dim palettes() As FlowLayoutPanel = {EcosystemFlowLayout, AnimalFlowLayout, PlantFlowLayout, AnthropogenicFlowLayout, ProcessFlowLayout, OtherFlowLayout}
+        Me.ParentIconsTableAdapter.Fill(Me.NewIconDatabaseDataSet.ParentIcons)
+        For Each dr As DataRow In Me.NewIconDatabaseDataSet.ParentIcons.Rows
+            Dim tileImage As Image = Nothing
+            Byte2Image(tileImage, TryCast(dr("ParentImage"), Byte()))
+            Dim tile As New ParentDragSource
+            tile.BackgroundImage = tileImage
+            tile.parentID = CInt(dr("ParentIconID"))
+            tile.isEcosystem = (CInt(dr("TabID")) = 1)
+            ' ParentDragSource cuts the last six characters off for the dropped icon's name.
+            tile.Text = CStr(dr("ParentName")) & "_icons"
+            iconToolTip.SetToolTip(tile, CStr(dr("ParentName")))
+            palettes(CInt(dr("TabID")) - 1).Controls.Add(tile)
+        Next
+
+        startFromWizard()
+        Model2Class()
+    End Sub
+
+    Private Sub frmMain_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        If SaveCancelled() Then
+            e.Cancel = True
+            Exit Sub
+        End If
+        ' The tool windows only hide while the main window is visible, so they close after it.
+        Me.Hide()
+        For Each OFrm As Form In New List(Of Form)(My.Application.OpenForms.Cast(Of Form)())
+            If OFrm IsNot Me Then OFrm.Close()
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Asks to save changes first (KeepChangedData). True when the user cancelled, there or in the
+    ''' save dialog.
+    ''' </summary>
+    Private Function SaveCancelled() As Boolean
+        Select Case FileManagement.KeepChangedData(Me, dataChanged)
+            Case 0
+                SaveToolStripMenuItem.PerformClick()
+                Return dataChanged
+            Case 2
+                Return True
+        End Select
+        Return False
+    End Function
+
+    Private Sub NewToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewToolStripMenuItem.Click
+        If SaveCancelled() Then Exit Sub
+        ClearMe(True)
+        startFromWizard()
+        Model2Class()
+    End Sub
+
+    Private Sub OpenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenToolStripMenuItem.Click
+        If SaveCancelled() Then Exit Sub
+        openModelDialog.Title = "Open CYTANOR Model Document"
+        openModelDialog.Filter = "CTM Documents (*.ctm)|*.ctm"
+        openModelDialog.FileName = ""
+        If openModelDialog.ShowDialog() = Windows.Forms.DialogResult.Cancel Then
+            ' Opening was the start-up wizard's choice: back to the wizard.
+            If isOpening Then startFromWizard()
+            Exit Sub
+        End If
+        ClearMe(True)
+        OpenFromPath(openModelDialog.FileName)
+    End Sub
+
+    Private Sub SaveToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveToolStripMenuItem.Click
+        If fullFileName Is Nothing Then
+            SaveAsToolStripMenuItem.PerformClick()
+            Exit Sub
+        End If
+        Model2Class()
+        If FileManagement.Serialize(fullFileName, md) Then
+            dataChanged = False
+            Me.Text = fileName
+        End If
+    End Sub
+
+    Private Sub SaveAsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveAsToolStripMenuItem.Click
+        saveModelDialog.Title = "Save CYTANOR Model Document"
+        saveModelDialog.Filter = "CTM Documents (*.ctm)|*.ctm"
+        saveModelDialog.FileName = fileName
+        If saveModelDialog.ShowDialog() = Windows.Forms.DialogResult.Cancel Then Exit Sub
+        fullFileName = saveModelDialog.FileName
+        fileName = IO.Path.GetFileNameWithoutExtension(fullFileName)
+        SaveToolStripMenuItem.PerformClick()
+    End Sub
+
+    Private Sub ExitToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem.Click
+        Me.Close()
+    End Sub
+
+    Private Sub UndoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UndoToolStripMenuItem.Click
+        If undoStates.Count = 0 Then Exit Sub
+        Dim last As Integer = undoStates.Count - 1
+        redoStates.Add(md)
+        redoModifiedForms.Add(undoModifiedForms(last))
+        redoModifiedTabs.Add(undoModifiedTabs(last))
+        md = undoStates(last)
+        undoStates.RemoveAt(last)
+        undoModifiedForms.RemoveAt(last)
+        undoModifiedTabs.RemoveAt(last)
+        class2Model()
+        signalUnsaved(False, Me, 0)
+        UndoToolStripMenuItem.Enabled = undoStates.Count > 0
+        RedoToolStripMenuItem.Enabled = True
+    End Sub
+
+    Private Sub RedoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RedoToolStripMenuItem.Click
+        If redoStates.Count = 0 Then Exit Sub
+        Dim last As Integer = redoStates.Count - 1
+        undoStates.Add(md)
+        undoModifiedForms.Add(redoModifiedForms(last))
+        undoModifiedTabs.Add(redoModifiedTabs(last))
+        md = redoStates(last)
+        redoStates.RemoveAt(last)
+        redoModifiedForms.RemoveAt(last)
+        redoModifiedTabs.RemoveAt(last)
+        class2Model()
+        signalUnsaved(False, Me, 0)
+        UndoToolStripMenuItem.Enabled = True
+        RedoToolStripMenuItem.Enabled = redoStates.Count > 0
+    End Sub
+
+    Private Sub ProjectInformationToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ProjectInformationToolStripMenuItem.Click
+        If ProjectInformationToolStripMenuItem.Checked = True Then
+            projectForm.Show()
+        Else
+            projectForm.Hide()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Pressing a palette tile's panel, a tab or anywhere outside the display drops the active tool.
+    ''' </summary>
+    Private Sub outsideDisplay_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles AnimalFlowLayout.MouseDown, AnthropogenicFlowLayout.MouseDown, EcosystemFlowLayout.MouseDown, OtherFlowLayout.MouseDown, PlantFlowLayout.MouseDown, ProcessFlowLayout.MouseDown, Panel2.MouseDown, frmMainMenu.MouseDown, iconInsertLabel.MouseDown, iconTabControl.MouseDown, searchIconLabel.MouseDown, searchTextBox.MouseDown, visualWindow.MouseDown
+        ClearToolBar()
+    End Sub
+
 End Class

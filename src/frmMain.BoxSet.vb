@@ -17,6 +17,28 @@ Public Class BoxArrowHubType
     Private mBorderStyle As Integer
     Private mShape As Integer
 
+    ' Shape codes, in the order of frmHubProperties' boxShape list.
+    Public Enum HubShape
+        Rectangle = 0
+        RoundedRect = 1
+        Circle = 2
+        Trapezoid = 3
+        Parallelogram = 4
+        Diamond = 5
+        Pentagon = 6
+        Hexagon = 7
+    End Enum
+
+    ' Names of the built-in types' shapes, each the HubShape it is drawn as.
+    Public Enum Reptype
+        Rectangle = HubShape.Rectangle
+        Oval = HubShape.Circle
+        Quadrilateral = HubShape.Trapezoid
+        Hexagon = HubShape.Hexagon
+        Parallelogram = HubShape.Parallelogram
+        Ellipse = HubShape.Circle
+    End Enum
+
     Property MyType() As String
         Get
             Return mTypeName

@@ -19,5 +19,10 @@ Namespace My
         Protected Overrides Sub OnCreateMainForm()
             Me.MainForm = Global.CYTANOR.frmMain
         End Sub
+
+        <Global.System.Diagnostics.DebuggerStepThroughAttribute()> _
+        Protected Overrides Sub OnCreateSplashScreen()
+            Me.SplashScreen = Global.CYTANOR.productSplash
+        End Sub
     End Class
 End Namespace

@@ -1,0 +1,17 @@
+''' <summary>
+''' Asks for a name: of a new box (hub), or, with the caller's title, of a new box type. The
+''' caller reads TextBox1 after ShowDialog returns OK.
+''' </summary>
+Public Class dialogText
+
+    Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
+        Me.DialogResult = Windows.Forms.DialogResult.OK
+        Me.Close()
+    End Sub
+
+    Private Sub Cancel_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cancel_Button.Click
+        Me.DialogResult = Windows.Forms.DialogResult.Cancel
+        Me.Close()
+    End Sub
+
+End Class
