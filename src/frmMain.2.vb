@@ -51,8 +51,20 @@ Partial Public Class frmMain
             palettes(CInt(dr("TabID")) - 1).Controls.Add(tile)
         Next
 
+        StartWizardOrShutDown()
+    End Sub
+
+    ''' <summary>
+    ''' The start-up wizard, then the new model's first state; closing the wizard without a
+    ''' choice (shutMeDown) closes the program.
+    ''' </summary>
+    Private Sub StartWizardOrShutDown()
         startFromWizard()
-        Model2Class()
+        If shutMeDown Then
+            Me.Close()
+        Else
+            Model2Class()
+        End If
     End Sub
 
     Private Sub frmMain_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
@@ -85,8 +97,7 @@ Partial Public Class frmMain
     Private Sub NewToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewToolStripMenuItem.Click
         If SaveCancelled() Then Exit Sub
         ClearMe(True)
-        startFromWizard()
-        Model2Class()
+        StartWizardOrShutDown()
     End Sub
 
     Private Sub OpenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenToolStripMenuItem.Click

@@ -236,6 +236,9 @@ Partial Public Class frmMain
 
         ' The radio buttons are all read before this point. The wizard is disposed on every path.
         wizardMain.Dispose()
+        ' projectForm ends its ShowDialog by hiding, and Mono gives the main window back only
+        ' when a modal dialog closes.
+        Me.Enabled = True
         isCopied = False
     End Sub
 
