@@ -76,6 +76,14 @@ Public Module Ui
         End Get
     End Property
 
+    ''' <summary>
+    ''' Calls a control's own protected handler, such as OnMouseDown or OnDragDrop, with the event
+    ''' a user's gesture raises.
+    ''' </summary>
+    Public Sub Raise(ByVal target As Control, ByVal handler As String, ByVal args As EventArgs)
+        target.GetType().GetMethod(handler, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).Invoke(target, New Object() {args})
+    End Sub
+
     Public Function FindAll(Of T As Control)(ByVal parent As Control) As List(Of T)
         Dim found As New List(Of T)
         For Each child As Control In parent.Controls
