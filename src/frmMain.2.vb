@@ -56,9 +56,11 @@ Partial Public Class frmMain
 
     ''' <summary>
     ''' The start-up wizard, then the new model's first state; closing the wizard without a
-    ''' choice (shutMeDown) closes the program.
+    ''' choice (shutMeDown) closes the program. md holds the cleared model first, since the
+    ''' wizard's project information may already mark a change.
     ''' </summary>
     Private Sub StartWizardOrShutDown()
+        Model2Class()
         startFromWizard()
         If shutMeDown Then
             Me.Close()
