@@ -126,6 +126,9 @@ Partial Public Class frmMain
             End If
 
             Dim myHub As BoxArrowHubData = CType(currData.GetData("Hub"), BoxArrowHubData)
+            ' The connections stay with the hub they were drawn to; the pasted hub has none.
+            myHub.Connections.Clear()
+            myHub.ConnectedHubs.Clear()
 
             ' Pasting into the view it came from would reuse a taken key and make Add throw, so a
             ' fresh ID is pulled; in another view the original ID is kept while it is free.
