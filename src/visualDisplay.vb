@@ -3090,16 +3090,16 @@ Public Class visualDisplay
     End Sub
 
     ''' <summary>
-    ''' Pushes the data of every stored graphic back into its path through
-    ''' frmMain.UpdateGraphicsPathData. Every key in DrawnGraphicsInfo must also be a key of
-    ''' DrawnGraphics.
+    ''' Copies the points of every built path back into its graphicsData through
+    ''' frmMain.UpdateGraphicsPathData. A graphic whose path OnPaint has not rebuilt yet (on a
+    ''' display not shown since a load or an undo) still holds its points and is left as it is.
     ''' </summary>
     Public Sub UpdateAllGraphics()
         ' The loop runs over a copy of the keys, so it stays valid if the call changes
         ' DrawnGraphicsInfo. Changing a SortedList while enumerating its Keys throws
         ' InvalidOperationException.
         Dim DrawnGraphicsKeys As New List(Of Integer)
-        For Each key As Integer In DrawnGraphicsInfo.Keys
+        For Each key As Integer In DrawnGraphics.Keys
             DrawnGraphicsKeys.Add(key)
         Next
         For Each key As Integer In DrawnGraphicsKeys
