@@ -73,7 +73,7 @@ Friend Module FileManagement
             Return myModelData
         Catch ex As Runtime.Serialization.SerializationException
             MessageBox.Show(ex.StackTrace, ex.Message, MessageBoxButtons.OK, MessageBoxIcon.Error)
-            Return myModelData
+            Return Nothing
         End Try
     End Function
 

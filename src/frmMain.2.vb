@@ -112,6 +112,8 @@ Partial Public Class frmMain
         End If
         ClearMe(True)
         OpenFromPath(openModelDialog.FileName)
+        ' As after the start-up wizard: a file that could not be read leaves the cleared model.
+        Model2Class()
     End Sub
 
     Private Sub SaveToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveToolStripMenuItem.Click
