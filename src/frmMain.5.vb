@@ -424,28 +424,28 @@ Partial Public Class frmMain
                 End If
             Next
             Dim k As Integer
-            For Each k In activeDisplay.myConnections.Keys
+            For Each k In pd.myConnectionInfo.Keys
                 If activeIDList.Contains(k) Then
                 Else
                     activeIDList.Add(k)
                 End If
             Next
             Dim m As Integer
-            For Each m In activeDisplay.myAnchorPoints.Keys
+            For Each m In pd.myAnchorPoints.Keys
                 If activeIDList.Contains(m) Then
                 Else
                     activeIDList.Add(m)
                 End If
             Next
             Dim n As Integer
-            For Each n In pd.DrawnGraphics.Keys
+            For Each n In pd.DrawnGraphicsInfo.Keys
                 If activeIDList.Contains(n) Then
                 Else
                     activeIDList.Add(n)
                 End If
             Next
             Dim p As Integer
-            For Each p In activeDisplay.UserText.Keys
+            For Each p In pd.UserText.Keys
                 If activeIDList.Contains(p) Then
                 Else
                     activeIDList.Add(p)
