@@ -1049,7 +1049,7 @@ Public Class visualDisplay
             ElseIf frmMain.mNERect.Contains(e.Location) Then
                 ' NE selected
                 frmMain.mNESelected = True
-                offsetX = selectBox.Left - gp.GetBounds.Left
+                offsetX = selectBox.Right - gp.GetBounds.Right
                 offsetY = gp.GetBounds.Y - selectBox.Location.Y
             ElseIf frmMain.mSWRect.Contains(e.Location) Then
                 ' SW selected
@@ -1059,7 +1059,7 @@ Public Class visualDisplay
             ElseIf frmMain.mSERect.Contains(e.Location) Then
                 ' SE selected
                 frmMain.mSESelected = True
-                offsetX = selectBox.Left - gp.GetBounds.Left
+                offsetX = selectBox.Right - gp.GetBounds.Right
                 offsetY = selectBox.Bottom - gp.GetBounds.Bottom
             End If
             isResizing = True
