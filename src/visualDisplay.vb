@@ -813,6 +813,8 @@ Public Class visualDisplay
                             Dim pointSet() As Point = CType(newCustomShape.ToArray(newCustomShape.Item(0).GetType()), Point())
                             pathToAdd.AddPolygon(pointSet)
                             dataToAdd.FillColor = frmMain.shapeFillColor
+                            dataToAdd.FillStyle = frmMain.shapeFillStyle
+                            If frmMain.shapeFillTexture IsNot Nothing Then dataToAdd.FillImage = CType(frmMain.shapeFillTexture.Clone(), Image)
                             dataToAdd.EdgeColor = frmMain.shapeBorderColor
                             dataToAdd.EdgeStyle = frmMain.shapeBorderStyle
                             dataToAdd.EdgeWidth = frmMain.shapeBorderWidth
@@ -1975,6 +1977,8 @@ Public Class visualDisplay
             h = Math.Abs(sStartY - sEndY)
             pathToAdd.AddRectangle(New System.Drawing.Rectangle(x, y, w, h))
             dataToAdd.FillColor = frmMain.shapeFillColor
+            dataToAdd.FillStyle = frmMain.shapeFillStyle
+            If frmMain.shapeFillTexture IsNot Nothing Then dataToAdd.FillImage = CType(frmMain.shapeFillTexture.Clone(), Image)
             dataToAdd.EdgeColor = frmMain.shapeBorderColor
             dataToAdd.EdgeStyle = frmMain.shapeBorderStyle
             dataToAdd.EdgeWidth = frmMain.shapeBorderWidth
@@ -2002,6 +2006,8 @@ Public Class visualDisplay
             h = Math.Abs(sStartY - sEndY)
             pathToAdd.AddEllipse(New System.Drawing.Rectangle(x, y, w, h))
             dataToAdd.FillColor = frmMain.shapeFillColor
+            dataToAdd.FillStyle = frmMain.shapeFillStyle
+            If frmMain.shapeFillTexture IsNot Nothing Then dataToAdd.FillImage = CType(frmMain.shapeFillTexture.Clone(), Image)
             dataToAdd.EdgeColor = frmMain.shapeBorderColor
             dataToAdd.EdgeStyle = frmMain.shapeBorderStyle
             dataToAdd.EdgeWidth = frmMain.shapeBorderWidth
