@@ -320,10 +320,10 @@ Public Class frmGraphicsProperties
                 shapeTextureC.BackgroundImage = Nothing
                 frmMain.shapeFillTexture = Nothing
             Else
-                ' The item's own Image instance is assigned here, not a copy. The swatch, the
-                ' default and the item all hold the same object.
-                shapeTextureC.BackgroundImage = graphicsInfo.FillImage
-                frmMain.shapeFillTexture = graphicsInfo.FillImage
+                ' Copies, so disposing the item (clear, undo, open) leaves the swatch and the
+                ' default usable.
+                shapeTextureC.BackgroundImage = CType(graphicsInfo.FillImage.Clone(), Image)
+                frmMain.shapeFillTexture = CType(graphicsInfo.FillImage.Clone(), Image)
             End If
 
         Else
