@@ -488,7 +488,7 @@ Partial Public Class frmMain
 
         Dim byBox, byType As String
         Using newHubList As New dialogHubType
-            With dialogHubType
+            With newHubList
                 .Text = "Delete hub type"
                 .Label1.Text = "Remove:"
                 ' The "<New Type>" entry is taken out so it cannot be chosen for removal.
