@@ -824,7 +824,7 @@ Partial Public Class frmMain
                 visualWindow.SelectedIndex = 0
                 Using newModel As New dialogModelType
                     ' The new view needs a model type, so the user picks one straight away.
-                    dialogModelType.ShowDialog()
+                    newModel.ShowDialog()
                 End Using
             End If
 
