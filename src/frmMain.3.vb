@@ -491,7 +491,7 @@ Partial Public Class frmMain
 
         Dim byBox, byType As String
         Using newHubList As New dialogHubType
-            With dialogHubType
+            With newHubList
                 .Text = "Delete hub type"
                 .Label1.Text = "Remove:"
                 ' The "<New Type>" entry is taken out so it cannot be chosen for removal.
@@ -827,7 +827,7 @@ Partial Public Class frmMain
                 visualWindow.SelectedIndex = 0
                 Using newModel As New dialogModelType
                     ' The new view needs a model type, so the user picks one straight away.
-                    dialogModelType.ShowDialog()
+                    newModel.ShowDialog()
                 End Using
             End If
 
