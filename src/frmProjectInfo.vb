@@ -21,6 +21,8 @@ Public Class frmProjectInfo
     Private Sub frmProjectInfo_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
 
         If Visible = True Then
+            ' Mono's ShowDialog disables every open form, this one too when it was shown before.
+            Me.Enabled = True
             projectNameText.Text = projectName
             locationText.Text = projectLocation
             stakeholdersText.Text = projectStakeholders

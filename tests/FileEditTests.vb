@@ -62,16 +62,13 @@ Public Class FileEditTests
     Public Sub ProjectInformationShowsAndHides()
         Ui.Run(Sub()
                    NewModel("pictogram")
-                   Try
-                       Main.ProjectInformationToolStripMenuItem.PerformClick()
-                       Assert.True(Main.projectForm.Visible)
-                       Main.ProjectInformationToolStripMenuItem.PerformClick()
-                       Assert.False(Main.projectForm.Visible)
-                   Finally
-                       ' Once shown modeless, Mono's ShowDialog would disable it in the next New.
-                       Main.projectForm.Dispose()
-                       Main.projectForm = New frmProjectInfo
-                   End Try
+                   Main.ProjectInformationToolStripMenuItem.PerformClick()
+                   Assert.True(Main.projectForm.Visible)
+                   Main.ProjectInformationToolStripMenuItem.PerformClick()
+                   Assert.False(Main.projectForm.Visible)
+                   ' Shown modeless before, the project information still answers in the next New.
+                   NewModel("pictogram")
+                   Assert.Equal(0, Ui.Unanswered)
                End Sub)
     End Sub
 

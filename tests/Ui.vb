@@ -7,14 +7,19 @@ Imports System.Threading
 ''' </summary>
 Public Module Ui
     Private host As Control
-    Private ReadOnly answers As New List(Of Func(Of Form, Boolean))
+    Private ReadOnly answers As New List(Of KeyValuePair(Of Func(Of Form, Boolean), Action(Of Form)))
+    Private ReadOnly answering As New List(Of Form)
+    Private ReadOnly openDialogs As New List(Of String)
+    Private threadFailure As Exception
 
     ''' <summary>
-    ''' Runs work on the forms' thread and waits for it; a failure in it fails the test.
+    ''' Runs work on the forms' thread and waits for it; a failure in it, or in a handler of the
+    ''' forms' thread meanwhile (a paint, say), fails the test.
     ''' </summary>
     Public Sub Run(ByVal work As Action)
         StartThread()
         Dim failure As Exception = Nothing
+        threadFailure = Nothing
         Dim done As IAsyncResult = host.BeginInvoke(New MethodInvoker(Sub()
                                                                           Try
                                                                               work()
@@ -30,10 +35,9 @@ Public Module Ui
             done.AsyncWaitHandle.WaitOne(20000)
             Throw New TimeoutException("A dialog was left open: " & String.Join(", ", openDialogs))
         End If
+        If failure Is Nothing Then failure = threadFailure
         If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
     End Sub
-
-    Private openDialogs As New List(Of String)
 
     Private Sub CancelDialogs()
         For Each f As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
@@ -46,11 +50,7 @@ Public Module Ui
     ''' Queues the answer to the next dialog of type T that opens.
     ''' </summary>
     Public Sub Answer(Of T As Form)(ByVal act As Action(Of T))
-        answers.Add(Function(f As Form)
-                        If Not TypeOf f Is T Then Return False
-                        act(DirectCast(f, T))
-                        Return True
-                    End Function)
+        answers.Add(New KeyValuePair(Of Func(Of Form, Boolean), Action(Of Form))(Function(f) TypeOf f Is T, Sub(f) act(DirectCast(f, T))))
     End Sub
 
     ''' <summary>
@@ -58,13 +58,13 @@ Public Module Ui
     ''' typing fileName into a file dialog's name box.
     ''' </summary>
     Public Sub Click(ByVal buttonText As String, Optional ByVal fileName As String = Nothing)
-        answers.Add(Function(f As Form)
-                        Dim button As Button = FindAll(Of Button)(f).FirstOrDefault(Function(b) b.Text.Replace("&", "") = buttonText AndAlso b.Visible)
-                        If button Is Nothing OrElse f.Modal = False Then Return False
+        Dim buttonOf As Func(Of Form, Button) = Function(f) FindAll(Of Button)(f).FirstOrDefault(Function(b) b.Text.Replace("&", "") = buttonText AndAlso b.Visible)
+        answers.Add(New KeyValuePair(Of Func(Of Form, Boolean), Action(Of Form))(
+                    Function(f) f.Modal AndAlso buttonOf(f) IsNot Nothing,
+                    Sub(f)
                         If fileName IsNot Nothing Then FindAll(Of ComboBox)(f).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = fileName
-                        button.PerformClick()
-                        Return True
-                    End Function)
+                        buttonOf(f).PerformClick()
+                    End Sub))
     End Sub
 
     ''' <summary>
@@ -97,6 +97,7 @@ Public Module Ui
         If host IsNot Nothing Then Exit Sub
         Dim ready As New ManualResetEvent(False)
         Dim uiThread As New Thread(Sub()
+                                       AddHandler Application.ThreadException, Sub(sender, e) threadFailure = e.Exception
                                        Dim made As New Control
                                        made.CreateControl()
                                        Dim ticker As New Windows.Forms.Timer
@@ -113,14 +114,22 @@ Public Module Ui
         ready.WaitOne()
     End Sub
 
+    ''' <summary>
+    ''' Gives the first queued answer to the open dialog it fits. The answer runs after the timer's
+    ''' tick returns, so the dialogs it opens in turn can be answered too.
+    ''' </summary>
     Private Sub TakeAnswer(ByVal sender As Object, ByVal e As EventArgs)
         If answers.Count = 0 Then Exit Sub
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-            If f.Visible Then
-                Dim answer As Func(Of Form, Boolean) = answers(0)
+            If f.Visible AndAlso Not answering.Contains(f) AndAlso answers(0).Key(f) Then
+                Dim act As Action(Of Form) = answers(0).Value
                 answers.RemoveAt(0)
-                If answer(f) Then Exit Sub
-                answers.Insert(0, answer)
+                answering.Add(f)
+                f.BeginInvoke(New MethodInvoker(Sub()
+                                                    answering.Remove(f)
+                                                    act(f)
+                                                End Sub))
+                Exit Sub
             End If
         Next
     End Sub
