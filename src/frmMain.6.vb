@@ -325,6 +325,10 @@ Partial Public Class frmMain
             If activeDisplay.myHubs IsNot Nothing Then
                 For Each l In activeDisplay.myHubs.Keys
                     activeDisplay.myHubs(l).Dispose()
+                Next
+                ' A hub gets its path when it is first drawn (OnPaint), so a hub on a display not
+                ' drawn since it was added or opened has none.
+                For Each l In activeDisplay.myHubsGraphics.Keys
                     activeDisplay.myHubsGraphics(l).Dispose()
                 Next
             End If
