@@ -1,13 +1,5 @@
 Public Class BoxArrowTests
 
-    ' Answers the next dialogText, a hub's or a hub type's name.
-    Private Shared Sub Named(ByVal name As String)
-        Ui.Answer(Of dialogText)(Sub(d)
-                                     d.TextBox1.Text = name
-                                     d.OK_Button.PerformClick()
-                                 End Sub)
-    End Sub
-
     ' The add-hub tool, a click on the display, the hub's name and type.
     Private Shared Function AddHub(ByVal x As Integer, ByVal y As Integer, ByVal name As String, ByVal typeIndex As Integer) As BoxArrowHubData
         Main.addHubTool.PerformClick()
@@ -18,20 +10,6 @@ Public Class BoxArrowTests
                                     End Sub)
         Press(MouseButtons.Left, x, y)
         Return Main.activeDisplay.myHubs.Values.Last()
-    End Function
-
-    Private Shared Sub Press(ByVal button As MouseButtons, ByVal x As Integer, ByVal y As Integer)
-        Ui.Raise(Main.activeDisplay, "OnMouseDown", New MouseEventArgs(button, 1, x, y, 0))
-        Ui.Raise(Main.activeDisplay, "OnMouseUp", New MouseEventArgs(button, 1, x, y, 0))
-    End Sub
-
-    ' A PNG file to open as a hub's image.
-    Private Shared Function ImageFile() As String
-        Dim path As String = IO.Path.Combine(IO.Path.GetTempPath(), "cytanor-hub.png")
-        Using b As New Bitmap(30, 20)
-            b.Save(path, Imaging.ImageFormat.Png)
-        End Using
-        Return path
     End Function
 
     ' Answers a new custom hub type's name and properties (an ellipse).
@@ -67,7 +45,7 @@ Public Class BoxArrowTests
     End Function
 
     Private Shared Sub PasteOn(ByVal display As Integer)
-        DisplayTests.SelectDisplay(display)
+        SelectDisplay(display)
         Main.PasteToolStripMenuItem.PerformClick()
     End Sub
 
@@ -153,7 +131,7 @@ Public Class BoxArrowTests
                    NewModel("genericBoxArrow")
                    AddHubTypes("Pond", "Lake", "River")
                    Dim first As BoxArrowHubData = AddHub(40, 40, "Marsh", 0)
-                   DisplayTests.AddDisplay("genericBoxArrow")
+                   AddDisplay("genericBoxArrow")
                    Dim second As BoxArrowHubData = AddHub(40, 40, "Fen", 0)
 
                    Assert.Equal({"Pond", "Lake", "River"}, RemoveHubType("Pond", "Lake"))
@@ -200,7 +178,7 @@ Public Class BoxArrowTests
                    Ui.Click("Open", png)
                    Named("Heron")
                    Press(MouseButtons.Left, 40, 40)
-                   DisplayTests.AddDisplay("driverStressor")
+                   AddDisplay("driverStressor")
                    Dim boxArrow As visualDisplay = Main.activeDisplay
                    AddHub(40, 40, "Rain", 0)
 
@@ -210,7 +188,7 @@ Public Class BoxArrowTests
                    PasteOn(1)
                    Assert.Equal("Rain", boxArrow.myHubs.Values.Single().Text)
 
-                   DisplayTests.SelectDisplay(0)
+                   SelectDisplay(0)
                    Press(MouseButtons.Left, 45, 45)
                    Main.CutToolStripMenuItem.PerformClick()
                    PasteOn(1)
@@ -223,17 +201,6 @@ Public Class BoxArrowTests
 End Class
 
 Public Class DisplayTests
-
-    ' Chooses a display's tab and clicks it, as a user does.
-    Friend Shared Sub SelectDisplay(ByVal index As Integer)
-        Main.visualWindow.SelectedIndex = index
-        Ui.Raise(Main.visualWindow, "OnClick", EventArgs.Empty)
-    End Sub
-
-    Friend Shared Sub AddDisplay(ByVal modelType As String)
-        AnswerModelType(modelType)
-        SelectDisplay(Main.visualWindow.TabCount - 1)
-    End Sub
 
     Private Shared Function TabNames() As String()
         Return Main.visualWindow.TabPages.Cast(Of TabPage)().Select(Function(t) t.Text).ToArray()

@@ -10,9 +10,9 @@ Public Class DrawingTests
     Private Sub Drag(ByVal ParamArray xy() As Integer)
         Dim n As Integer = xy.Length - 2
         For i As Integer = 0 To n Step 2
-            Ui.Raise(Main.activeDisplay, If(i = 0, "OnMouseDown", "OnMouseMove"), New MouseEventArgs(MouseButtons.Left, 1, xy(i), xy(i + 1), 0))
+            Mouse(If(i = 0, "OnMouseDown", "OnMouseMove"), xy(i), xy(i + 1))
         Next
-        Ui.Raise(Main.activeDisplay, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, xy(n), xy(n + 1), 0))
+        Mouse("OnMouseUp", xy(n), xy(n + 1))
     End Sub
 
     ' Draws with a tool and returns the new item's ID.
@@ -23,7 +23,7 @@ Public Class DrawingTests
     End Function
 
     Private Sub RightClick(ByVal x As Integer, ByVal y As Integer)
-        Ui.Raise(Main.activeDisplay, "OnMouseDown", New MouseEventArgs(MouseButtons.Right, 1, x, y, 0))
+        Mouse("OnMouseDown", x, y, MouseButtons.Right)
     End Sub
 
     Private Sub Key(ByVal keyData As Keys)
@@ -33,13 +33,6 @@ Public Class DrawingTests
     Private Function Bounds(ByVal id As Integer) As Rectangle
         Return Rectangle.Round(Main.activeDisplay.DrawnGraphics(id).GetBounds())
     End Function
-
-    Private Sub AnswerText(ByVal text As String)
-        Ui.Answer(Of dialogChangeText)(Sub(t)
-                                           t.inputTextBox.Text = text
-                                           t.OK_Button.PerformClick()
-                                       End Sub)
-    End Sub
 
     <Fact>
     Public Sub ToolsDrawLinesShapesAndText()

@@ -3,10 +3,6 @@
 ''' </summary>
 Public Class FileEditTests
 
-    Private Shared Sub Mouse(ByVal handler As String, ByVal x As Integer, ByVal y As Integer)
-        Ui.Raise(Main.activeDisplay, handler, New MouseEventArgs(MouseButtons.Left, 1, x, y, 0))
-    End Sub
-
     Private Shared Sub Tool(ByVal tool As ToolStripButton, ByVal x As Integer, ByVal y As Integer)
         If Not tool.Checked Then tool.PerformClick()
         Mouse("OnMouseDown", x, y)
@@ -19,10 +15,7 @@ Public Class FileEditTests
     End Sub
 
     Private Shared Sub AddText()
-        Ui.Answer(Of dialogChangeText)(Sub(d)
-                                           d.inputTextBox.Text = "Reef"
-                                           d.OK_Button.PerformClick()
-                                       End Sub)
+        AnswerText("Reef")
         Tool(Main.addTextTool, 200, 200)
     End Sub
 
@@ -30,22 +23,13 @@ Public Class FileEditTests
     Private Shared Sub AddConnectedHubs()
         For Each x As Integer In {50, 300}
             Dim text As String = If(x = 50, "Fish", "Water")
-            Ui.Answer(Of dialogText)(Sub(d)
-                                         d.TextBox1.Text = text
-                                         d.OK_Button.PerformClick()
-                                     End Sub)
+            Named(text)
             Ui.Answer(Of dialogHubType)(Sub(d) d.OK_Button.PerformClick())
             Tool(Main.addHubTool, x, 50)
         Next
         Main.addConnectTool.PerformClick()
         Mouse("OnMouseDown", 55, 55)
         Mouse("OnMouseDown", 305, 55)
-    End Sub
-
-    Private Shared Sub AddDisplay()
-        AnswerModelType("pictogram")
-        Main.visualWindow.SelectedIndex = Main.visualWindow.TabCount - 1
-        Ui.Raise(Main.visualWindow, "OnClick", EventArgs.Empty)
     End Sub
 
     Private Shared Function TempFile(ByVal name As String) As String
@@ -137,7 +121,7 @@ Public Class FileEditTests
         IO.File.WriteAllText(notModel, "not a model")
         Ui.Run(Sub()
                    NewModel("pictogram")
-                   AddDisplay()
+                   AddDisplay("pictogram")
                    DrawRectangle(20, 20)
                    DrawRectangle(120, 20)
                    ' Save with no file yet goes to Save As.
@@ -277,7 +261,7 @@ Public Class FileEditTests
                    AddConnectedHubs()
                    AddText()
                    DrawRectangle(20, 250)
-                   AddDisplay()
+                   AddDisplay("pictogram")
                    FileManagement.Serialize(path, Main.md)
                    Dim back As ModelData = FileManagement.Deserialize(path)
                    Assert.Equal({1, 0}, back.DisplayData.Select(Function(v) v.mType))

@@ -18,17 +18,6 @@ Public Class PictogramTests
         Ui.Raise(Main.activeDisplay, "OnDragDrop", e)
     End Sub
 
-    ' A 40x20 image file, red in its top-left 10x10 corner, blue elsewhere.
-    Private Shared Function ImageFile() As String
-        Dim path As String = IO.Path.Combine(IO.Path.GetTempPath(), "cytanor-icon.png")
-        Using b As New Bitmap(40, 20), g As Graphics = Graphics.FromImage(b)
-            g.Clear(Color.Blue)
-            g.FillRectangle(Brushes.Red, 0, 0, 10, 10)
-            b.Save(path, Imaging.ImageFormat.Png)
-        End Using
-        Return path
-    End Function
-
     ' Which corner is red: "TL", "TR", "BL" or "BR".
     Private Shared Function RedCorner(ByVal b As Bitmap) As String
         Dim x As Integer = b.Width - 3
@@ -58,7 +47,7 @@ Public Class PictogramTests
 
                    ' An icon gets its path when first drawn: one on a display not drawn since
                    ' Open still clears with New.
-                   DisplayTests.AddDisplay("pictogram")
+                   AddDisplay("pictogram")
                    Drop(Dragged(tile, "Forest"), New Point(200, 150))
                    Ui.Click("Save", path)
                    Main.SaveAsToolStripMenuItem.PerformClick()

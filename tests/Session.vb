@@ -44,4 +44,68 @@ Public Module Session
         Main.NewToolStripMenuItem.PerformClick()
     End Sub
 
+    ''' <summary>
+    ''' A mouse event on the active display, as a user's press, move or release raises it.
+    ''' </summary>
+    Public Sub Mouse(ByVal handler As String, ByVal x As Integer, ByVal y As Integer, Optional ByVal button As MouseButtons = MouseButtons.Left)
+        Ui.Raise(Main.activeDisplay, handler, New MouseEventArgs(button, 1, x, y, 0))
+    End Sub
+
+    ''' <summary>
+    ''' A press and release at one point of the active display.
+    ''' </summary>
+    Public Sub Press(ByVal button As MouseButtons, ByVal x As Integer, ByVal y As Integer)
+        Mouse("OnMouseDown", x, y, button)
+        Mouse("OnMouseUp", x, y, button)
+    End Sub
+
+    ''' <summary>
+    ''' Answers the next dialogText (a hub's or a hub type's name).
+    ''' </summary>
+    Public Sub Named(ByVal name As String)
+        Ui.Answer(Of dialogText)(Sub(d)
+                                     d.TextBox1.Text = name
+                                     d.OK_Button.PerformClick()
+                                 End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' Answers the next dialogChangeText (a label's or a hub's text).
+    ''' </summary>
+    Public Sub AnswerText(ByVal text As String)
+        Ui.Answer(Of dialogChangeText)(Sub(t)
+                                           t.inputTextBox.Text = text
+                                           t.OK_Button.PerformClick()
+                                       End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' Chooses a display's tab and clicks it, as a user does.
+    ''' </summary>
+    Public Sub SelectDisplay(ByVal index As Integer)
+        Main.visualWindow.SelectedIndex = index
+        Ui.Raise(Main.visualWindow, "OnClick", EventArgs.Empty)
+    End Sub
+
+    ''' <summary>
+    ''' Clicks "&lt;Add New Display&gt;" and chooses the new display's model type.
+    ''' </summary>
+    Public Sub AddDisplay(ByVal modelType As String)
+        AnswerModelType(modelType)
+        SelectDisplay(Main.visualWindow.TabCount - 1)
+    End Sub
+
+    ''' <summary>
+    ''' A 40x20 image file, red in its top-left 10x10 corner, blue elsewhere.
+    ''' </summary>
+    Public Function ImageFile() As String
+        Dim path As String = IO.Path.Combine(IO.Path.GetTempPath(), "cytanor-icon.png")
+        Using b As New Bitmap(40, 20), g As Graphics = Graphics.FromImage(b)
+            g.Clear(Color.Blue)
+            g.FillRectangle(Brushes.Red, 0, 0, 10, 10)
+            b.Save(path, Imaging.ImageFormat.Png)
+        End Using
+        Return path
+    End Function
+
 End Module
