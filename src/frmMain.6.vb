@@ -236,9 +236,11 @@ Partial Public Class frmMain
 
         ' The radio buttons are all read before this point. The wizard is disposed on every path.
         wizardMain.Dispose()
-        ' projectForm ends its ShowDialog by hiding, and Mono gives the main window back only
-        ' when a modal dialog closes.
-        Me.Enabled = True
+        ' projectForm ends its ShowDialog by hiding, and Mono gives back the windows a modal
+        ' dialog disabled (the main window and any tool window opened before) only when it closes.
+        For Each f As Form In My.Application.OpenForms
+            f.Enabled = True
+        Next
         isCopied = False
     End Sub
 
