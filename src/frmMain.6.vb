@@ -260,7 +260,7 @@ Partial Public Class frmMain
         Dim OFrm As Form
         For Each OFrm In My.Application.OpenForms
             'If that OFrm variable is not me, and that OFrm variable is not the splash screen.
-            If OFrm IsNot Me And Not StrComp(OFrm.GetType.ToString, "Conceptual_Model_Builder.productSplash") Then
+            If OFrm IsNot Me And StrComp(OFrm.GetType.ToString, "CYTANOR.productSplash") <> 0 Then
                 OFrm.Hide()
             End If
         Next
