@@ -26,13 +26,11 @@ Public Class ExportTests
     ' images in the folder it shows, and a click on Save meanwhile hangs it.
     Private ReadOnly folder As String = IO.Path.Combine(IO.Path.GetTempPath(), "cytanor-exports")
 
-    ' A new pictogram model with a rectangle of this fill drawn from (40,40) to (120,100), and no
-    ' other window over the display: the export copies the display's pixels from the screen.
+    ' A new pictogram model (New hides the other windows, which the export, copying the
+    ' display's pixels from the screen, would take in) with a rectangle of this fill drawn from
+    ' (40,40) to (120,100).
     Private Sub DrawRectangle(ByVal fill As Color)
         NewModel("pictogram")
-        For Each f As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x IsNot Main).ToList()
-            f.Hide()
-        Next
         If IO.Directory.Exists(folder) Then IO.Directory.Delete(folder, True)
         IO.Directory.CreateDirectory(folder)
         Main.saveImageDialog.InitialDirectory = folder
