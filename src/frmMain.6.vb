@@ -236,9 +236,11 @@ Partial Public Class frmMain
 
         ' The radio buttons are all read before this point. The wizard is disposed on every path.
         wizardMain.Dispose()
-        ' projectForm ends its ShowDialog by hiding, and Mono gives the main window back only
-        ' when a modal dialog closes.
-        Me.Enabled = True
+        ' projectForm ends its ShowDialog by hiding, and Mono gives back the windows a modal
+        ' dialog disabled (the main window and any tool window opened before) only when it closes.
+        For Each f As Form In My.Application.OpenForms
+            f.Enabled = True
+        Next
         isCopied = False
     End Sub
 
@@ -258,7 +260,7 @@ Partial Public Class frmMain
         Dim OFrm As Form
         For Each OFrm In My.Application.OpenForms
             'If that OFrm variable is not me, and that OFrm variable is not the splash screen.
-            If OFrm IsNot Me And Not StrComp(OFrm.GetType.ToString, "Conceptual_Model_Builder.productSplash") Then
+            If OFrm IsNot Me And StrComp(OFrm.GetType.ToString, "CYTANOR.productSplash") <> 0 Then
                 OFrm.Hide()
             End If
         Next
