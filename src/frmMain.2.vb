@@ -51,8 +51,6 @@ Partial Public Class frmMain
             palettes(CInt(dr("TabID")) - 1).Controls.Add(tile)
         Next
 
-        ' The start-up dialogs' changes (project information OK) are saved as undo states of md.
-        Model2Class()
         StartWizardOrShutDown()
     End Sub
 

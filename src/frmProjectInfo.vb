@@ -32,8 +32,6 @@ Public Class frmProjectInfo
             ' reset must come after them, or the form would open already marked as changed.
             needsUpdating = False
             okButton.Enabled = False
-            ' Once this form has been open, Mono's ShowDialog disables it too with the other forms.
-            Me.Enabled = True
 
         ElseIf Visible = False Then
             frmMain.ProjectInformationToolStripMenuItem.Checked = False
