@@ -1,27 +1,5 @@
 Public Class DrawingTests
 
-    ' Clicks a toolbar tool unless it is already down, as a user picks a tool.
-    Private Sub Pick(ByVal tool As ToolStripButton)
-        If Not tool.Checked Then tool.PerformClick()
-    End Sub
-
-    ' A left-button gesture on the active display through x, y pairs: press at the first point,
-    ' move through the rest, release at the last.
-    Private Sub Drag(ByVal ParamArray xy() As Integer)
-        Dim n As Integer = xy.Length - 2
-        For i As Integer = 0 To n Step 2
-            Mouse(If(i = 0, "OnMouseDown", "OnMouseMove"), xy(i), xy(i + 1))
-        Next
-        Mouse("OnMouseUp", xy(n), xy(n + 1))
-    End Sub
-
-    ' Draws with a tool and returns the new item's ID.
-    Private Function Draw(ByVal tool As ToolStripButton, ByVal ParamArray xy() As Integer) As Integer
-        Pick(tool)
-        Drag(xy)
-        Return Main.activeDisplay.drawingOrderItem.LastOrDefault()
-    End Function
-
     Private Sub RightClick(ByVal x As Integer, ByVal y As Integer)
         Mouse("OnMouseDown", x, y, MouseButtons.Right)
     End Sub
@@ -129,20 +107,6 @@ Public Class DrawingTests
                    Assert.Equal({line, box}, d.drawingOrderItem)
                    Assert.Equal({0, 0}, d.drawingOrderType)
                End Sub)
-    End Sub
-
-    ' Types red, green and blue into Mono's colour dialog and clicks OK. Its window is Mono's own
-    ' type, so it is found as the open modal window.
-    Private Sub AnswerColor(ByVal c As Color)
-        Ui.Answer(Of Form)(Sub(any)
-                               Dim f As Form = Application.OpenForms.Cast(Of Form)().First(Function(x) x.Modal)
-                               Dim boxes = Ui.FindAll(Of TextBox)(f).OrderBy(Function(b) b.Left * 1000 + b.Top).Skip(3).ToList()
-                               For i As Integer = 0 To 2
-                                   Ui.Raise(boxes(i), "OnKeyPress", New KeyPressEventArgs("0"c))
-                                   boxes(i).Text = {c.R, c.G, c.B}(i).ToString()
-                               Next
-                               Ui.FindAll(Of Button)(f).First(Function(b) b.Text = "OK").PerformClick()
-                           End Sub)
     End Sub
 
     ' Picks a fill style in the graphics window's list, as a user closing the drop-down.

@@ -35,10 +35,7 @@ Public Class ExportTests
         IO.Directory.CreateDirectory(folder)
         Main.saveImageDialog.InitialDirectory = folder
         Main.shapeFillColor = fill
-        Main.theRectangleTool.PerformClick()
-        Ui.Raise(Main.activeDisplay, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 40, 40, 0))
-        Ui.Raise(Main.activeDisplay, "OnMouseMove", New MouseEventArgs(MouseButtons.Left, 0, 120, 100, 0))
-        Ui.Raise(Main.activeDisplay, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 120, 100, 0))
+        Draw(Main.theRectangleTool, 40, 40, 120, 100)
     End Sub
 
     ' Exports through the menu item as the named file; gives back the image written (Nothing if

@@ -4,14 +4,13 @@
 Public Class FileEditTests
 
     Private Shared Sub Tool(ByVal tool As ToolStripButton, ByVal x As Integer, ByVal y As Integer)
-        If Not tool.Checked Then tool.PerformClick()
+        Pick(tool)
         Mouse("OnMouseDown", x, y)
-        If tool Is Main.theRectangleTool Then Mouse("OnMouseMove", x + 40, y + 30)
         Mouse("OnMouseUp", x + 40, y + 30)
     End Sub
 
     Private Shared Sub DrawRectangle(ByVal x As Integer, ByVal y As Integer)
-        Tool(Main.theRectangleTool, x, y)
+        Draw(Main.theRectangleTool, x, y, x + 40, y + 30)
     End Sub
 
     Private Shared Sub AddText()
@@ -31,12 +30,6 @@ Public Class FileEditTests
         Mouse("OnMouseDown", 55, 55)
         Mouse("OnMouseDown", 305, 55)
     End Sub
-
-    Private Shared Function TempFile(ByVal name As String) As String
-        Dim path As String = IO.Path.Combine(IO.Path.GetTempPath(), name & ".ctm")
-        IO.File.Delete(path)
-        Return path
-    End Function
 
     Private Shared Function Saved(ByVal path As String, ByVal display As Integer) As Integer
         Return FileManagement.Deserialize(path).DisplayData(display).mDrawnGraphicsInfo.Count

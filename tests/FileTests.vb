@@ -2,8 +2,7 @@ Public Class FileTests
 
     <Fact>
     Public Sub SaveThenOpenGivesBackTheModel()
-        Dim path As String = IO.Path.Combine(IO.Path.GetTempPath(), "cytanor-save-open.ctm")
-        IO.File.Delete(path)
+        Dim path As String = TempFile("cytanor-save-open")
         Ui.Run(Sub()
                    NewModel("pictogram")
                    Main.visualWindow.TabPages(0).Text = "Wetland"

@@ -27,8 +27,7 @@ Public Class PictogramTests
 
     <Fact>
     Public Sub DropTileAndCategoryIconMakesIcons()
-        Dim path As String = IO.Path.Combine(IO.Path.GetTempPath(), "cytanor-icons.ctm")
-        IO.File.Delete(path)
+        Dim path As String = TempFile("cytanor-icons")
         Ui.Run(Sub()
                    NewModel("pictogram")
                    Dim display As visualDisplay = Main.activeDisplay
@@ -129,15 +128,6 @@ Public Class PictogramTests
         Assert.True(hub.BoundingRectangle.Contains(p(0)) And hub.BoundingRectangle.Contains(p(3)))
     End Sub
 
-    ' Picks a base colour in the colour dialog (Mono's, a form of its own type) when it is open.
-    Private Shared Sub PickColour(ByVal sender As Object, ByVal e As EventArgs)
-        Dim f As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.Modal)
-        If f Is Nothing Then Exit Sub
-        DirectCast(sender, Timer).Dispose()
-        Ui.Raise(Ui.FindAll(Of Control)(f).First(Function(c) c.GetType().Name = "SmallColorControl" And c.Location = New Point(0, 61)), "OnClick", EventArgs.Empty)
-        Ui.FindAll(Of Button)(f).First(Function(b) b.Text = "OK").PerformClick()
-    End Sub
-
     <Fact>
     Public Sub BackgroundImageAndColour()
         Ui.Run(Sub()
@@ -171,9 +161,8 @@ Public Class PictogramTests
                    Assert.Empty(display.myHubs)
                    Assert.Equal(0, Ui.Unanswered)
 
-                   ' A base colour picked in the colour dialog, then cleared to white.
-                   Dim picker As New Timer With {.Interval = 50, .Enabled = True}
-                   AddHandler picker.Tick, AddressOf PickColour
+                   ' A colour chosen in the colour dialog, then cleared to white.
+                   AnswerColor(Color.FromArgb(128, 64, 64))
                    Main.SetBackgroundColor.PerformClick()
                    Assert.Equal(Color.FromArgb(128, 64, 64).ToArgb(), display.BackColor.ToArgb())
                    Main.ClearBackgroundColor.PerformClick()

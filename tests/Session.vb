@@ -108,4 +108,47 @@ Public Module Session
         Return path
     End Function
 
+    ' Clicks a toolbar tool unless it is already down, as a user picks a tool.
+    Public Sub Pick(ByVal tool As ToolStripButton)
+        If Not tool.Checked Then tool.PerformClick()
+    End Sub
+
+    ' A left-button gesture on the active display through x, y pairs: press at the first point,
+    ' move through the rest, release at the last.
+    Public Sub Drag(ByVal ParamArray xy() As Integer)
+        Dim n As Integer = xy.Length - 2
+        For i As Integer = 0 To n Step 2
+            Mouse(If(i = 0, "OnMouseDown", "OnMouseMove"), xy(i), xy(i + 1))
+        Next
+        Mouse("OnMouseUp", xy(n), xy(n + 1))
+    End Sub
+
+    ' Draws with a tool and returns the new item's ID.
+    Public Function Draw(ByVal tool As ToolStripButton, ByVal ParamArray xy() As Integer) As Integer
+        Pick(tool)
+        Drag(xy)
+        Return Main.activeDisplay.drawingOrderItem.LastOrDefault()
+    End Function
+
+    ' Types red, green and blue into Mono's colour dialog and clicks OK. Its window is Mono's own
+    ' type, so it is found as the open modal window.
+    Public Sub AnswerColor(ByVal c As Color)
+        Ui.Answer(Of Form)(Sub(any)
+                               Dim f As Form = Application.OpenForms.Cast(Of Form)().First(Function(x) x.Modal)
+                               Dim boxes = Ui.FindAll(Of TextBox)(f).OrderBy(Function(b) b.Left * 1000 + b.Top).Skip(3).ToList()
+                               For i As Integer = 0 To 2
+                                   Ui.Raise(boxes(i), "OnKeyPress", New KeyPressEventArgs("0"c))
+                                   boxes(i).Text = {c.R, c.G, c.B}(i).ToString()
+                               Next
+                               Ui.FindAll(Of Button)(f).First(Function(b) b.Text = "OK").PerformClick()
+                           End Sub)
+    End Sub
+
+    ' A path in the temporary folder for a model file, with no file there yet.
+    Public Function TempFile(ByVal name As String) As String
+        Dim path As String = IO.Path.Combine(IO.Path.GetTempPath(), name & ".ctm")
+        IO.File.Delete(path)
+        Return path
+    End Function
+
 End Module
