@@ -145,34 +145,30 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub UndoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UndoToolStripMenuItem.Click
-        If undoStates.Count = 0 Then Exit Sub
-        Dim last As Integer = undoStates.Count - 1
-        redoStates.Add(md)
-        redoModifiedForms.Add(undoModifiedForms(last))
-        redoModifiedTabs.Add(undoModifiedTabs(last))
-        md = undoStates(last)
-        undoStates.RemoveAt(last)
-        undoModifiedForms.RemoveAt(last)
-        undoModifiedTabs.RemoveAt(last)
-        class2Model()
-        signalUnsaved(False, Me, 0)
-        UndoToolStripMenuItem.Enabled = undoStates.Count > 0
-        RedoToolStripMenuItem.Enabled = True
+        RestoreState(undoStates, undoModifiedForms, undoModifiedTabs, redoStates, redoModifiedForms, redoModifiedTabs)
     End Sub
 
     Private Sub RedoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RedoToolStripMenuItem.Click
-        If redoStates.Count = 0 Then Exit Sub
-        Dim last As Integer = redoStates.Count - 1
-        undoStates.Add(md)
-        undoModifiedForms.Add(redoModifiedForms(last))
-        undoModifiedTabs.Add(redoModifiedTabs(last))
-        md = redoStates(last)
-        redoStates.RemoveAt(last)
-        redoModifiedForms.RemoveAt(last)
-        redoModifiedTabs.RemoveAt(last)
+        RestoreState(redoStates, redoModifiedForms, redoModifiedTabs, undoStates, undoModifiedForms, undoModifiedTabs)
+    End Sub
+
+    ''' <summary>
+    ''' Undo or Redo: rebuilds the model from the last state of one set of lists and keeps the
+    ''' current model on the other set.
+    ''' </summary>
+    Private Sub RestoreState(ByVal states As List(Of ModelData), ByVal forms As List(Of Form), ByVal tabs As List(Of Integer), ByVal keepStates As List(Of ModelData), ByVal keepForms As List(Of Form), ByVal keepTabs As List(Of Integer))
+        If states.Count = 0 Then Exit Sub
+        Dim last As Integer = states.Count - 1
+        keepStates.Add(md)
+        keepForms.Add(forms(last))
+        keepTabs.Add(tabs(last))
+        md = states(last)
+        states.RemoveAt(last)
+        forms.RemoveAt(last)
+        tabs.RemoveAt(last)
         class2Model()
         signalUnsaved(False, Me, 0)
-        UndoToolStripMenuItem.Enabled = True
+        UndoToolStripMenuItem.Enabled = undoStates.Count > 0
         RedoToolStripMenuItem.Enabled = redoStates.Count > 0
     End Sub
 
