@@ -34,10 +34,9 @@ Public Class ChildDragSource
             Dim d As New DragObject(CType(bgImage.Clone, Bitmap), points, 1.0, 0, Me.isEcosystem, frmMain.PullNewID)
             d.Text = Me.Text
             AddHandler Me.GiveFeedback, AddressOf d.RaiseGiveFeedback
-            ' DoDragDrop blocks until the drop completes or is cancelled, so d is disposed only
-            ' after the target has used it.
+            ' The display's OnDragDrop disposes d: under Mono DoDragDrop returns before the drop
+            ' is handled.
             Me.DoDragDrop(d, Windows.Forms.DragDropEffects.Copy)
-            d.Dispose()
 
         End If
         MyBase.OnMouseDown(e)

@@ -63,10 +63,9 @@ Public Class ParentDragSource
 
             'add the event handler and initiate dragdrop
             AddHandler Me.GiveFeedback, AddressOf newData.RaiseGiveFeedback
-            ' DoDragDrop blocks until the drop finishes, so the Dispose below runs only
-            ' afterwards.
+            ' The display's OnDragDrop disposes newData: under Mono DoDragDrop returns before the
+            ' drop is handled.
             DoDragDrop(newData, DragDropEffects.Copy)
-            newData.Dispose()
 
         Else 'the button clicked is not left
 
