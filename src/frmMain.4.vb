@@ -55,9 +55,10 @@ Partial Public Class frmMain
     Private Sub VerticallyToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles VerticallyToolStripMenuItem.Click
         ' Flip background image about horizontal (right-left) axis
         Dim flipImg As Image
+        ' libgdiplus does not flip an image it has drawn, so a copy is flipped in its place.
+        ' BackgroundImage must not be Nothing.
+        activeDisplay.BackgroundImage = CType(activeDisplay.BackgroundImage.Clone(), Image)
         flipImg = activeDisplay.BackgroundImage
-        ' RotateFlip changes the image in place, so the display's own background changes and only
-        ' needs repainting. BackgroundImage must not be Nothing.
         flipImg.RotateFlip(Drawing.RotateFlipType.RotateNoneFlipY)
         activeDisplay.Refresh()
         signalUnsaved(True, Me, visualWindow.SelectedIndex)
@@ -66,6 +67,7 @@ Partial Public Class frmMain
     Private Sub HorizontallyToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HorizontallyToolStripMenuItem.Click
         ' Flip background image about vertical (up-down) axis
         Dim flipImg As Image
+        activeDisplay.BackgroundImage = CType(activeDisplay.BackgroundImage.Clone(), Image)
         flipImg = activeDisplay.BackgroundImage
         flipImg.RotateFlip(Drawing.RotateFlipType.RotateNoneFlipX)
         activeDisplay.Refresh()
@@ -581,10 +583,13 @@ Partial Public Class frmMain
         i = activeDisplay.selectedItem
         current = activeDisplay.myHubs(i)
         'flip the current image and the saved image horizontally
+        ' libgdiplus does not flip an image it has drawn, so copies are flipped in their place.
+        current.Image = CType(current.Image.Clone(), Image)
         flipImg = current.Image
         ' Rotate180FlipY gives the same result as RotateNoneFlipX, a left-right mirror. Image and
         ' SavedImage are both flipped so the two copies keep the same orientation.
         flipImg.RotateFlip(Drawing.RotateFlipType.Rotate180FlipY)
+        current.SavedImage = CType(current.SavedImage.Clone(), Image)
         flipImg = current.SavedImage
         flipImg.RotateFlip(Drawing.RotateFlipType.Rotate180FlipY)
         ' Repaints only the rectangle at Location with the hub's Width and Height, widened by
@@ -601,10 +606,12 @@ Partial Public Class frmMain
         i = activeDisplay.selectedItem
         current = activeDisplay.myHubs(i)
         'flip the current image and the saved image vertically
+        current.Image = CType(current.Image.Clone(), Image)
         flipImg = current.Image
         ' Rotate180FlipX gives the same result as RotateNoneFlipY, a top-bottom mirror, applied to
         ' both copies.
         flipImg.RotateFlip(Drawing.RotateFlipType.Rotate180FlipX)
+        current.SavedImage = CType(current.SavedImage.Clone(), Image)
         flipImg = current.SavedImage
         flipImg.RotateFlip(Drawing.RotateFlipType.Rotate180FlipX)
         activeDisplay.Invalidate(EvenBiggerRectangle(New Rectangle(current.Location.X, current.Location.Y, current.Width, current.Height)))

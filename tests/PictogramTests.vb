@@ -100,11 +100,13 @@ Public Class PictogramTests
                    AssertCorners(hub, 0.48, 355)
                    Assert.Equal(0, Ui.Unanswered)
 
-                   ' libgdiplus flips no image once drawn (hub.Image): read SavedImage.
+                   ' Flips of the icon as drawn on the display.
+                   display.Refresh()
                    Main.FlipHorizontallyToolStripMenuItem.PerformClick()
-                   Assert.Equal("TR", RedCorner(hub.SavedImage))
+                   Assert.Equal({"TR", "TR"}, {RedCorner(hub.Image), RedCorner(hub.SavedImage)})
+                   display.Refresh()
                    Main.FlipVerticallyToolStripMenuItem.PerformClick()
-                   Assert.Equal("BR", RedCorner(hub.SavedImage))
+                   Assert.Equal({"BR", "BR"}, {RedCorner(hub.Image), RedCorner(hub.SavedImage)})
                End Sub)
     End Sub
 
@@ -137,8 +139,9 @@ Public Class PictogramTests
                                       Ui.Click("Open", ImageFile())
                                       Ui.Click("OK")
                                       Main.SetBgroundImage.PerformClick()
+                                      display.Refresh()
                                   End Sub
-                   ' libgdiplus flips no image once drawn: each flip gets a fresh one.
+                   ' Each flip of a background as drawn on the display.
                    fromFile()
                    Main.VerticallyToolStripMenuItem.PerformClick()
                    Assert.Equal("BL", RedCorner(display.BackgroundImage))
