@@ -538,6 +538,7 @@ Partial Public Class frmMain
             current.Scale = newScale
             ' RefreshImage receives the old scale, so Scale must be set before this call.
             current.RefreshImage(startScale)
+            activeDisplay.Invalidate()
             current = Nothing
         End Using
         signalUnsaved(True, Me, visualWindow.SelectedIndex)

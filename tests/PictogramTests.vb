@@ -85,8 +85,14 @@ Public Class PictogramTests
                    key(Keys.Left)
                    key(Keys.Up)
                    AssertCorners(hub, 1.04, 10)
+                   ' The new scale is painted at once.
                    AnswerScale(50)
+                   Application.DoEvents()
+                   Dim painted As Rectangle
+                   AddHandler display.Paint, Sub(s, e) painted = e.ClipRectangle
                    Main.ManuallyChangeScaleToolStripMenuItem.PerformClick()
+                   Application.DoEvents()
+                   Assert.True(painted.Contains(hub.BoundingRectangle))
                    Main.RotateClockwiseToolStripMenuItem.PerformClick()
                    key(Keys.Right)
                    key(Keys.Right)
