@@ -250,10 +250,12 @@ Public Class visualDisplay
     Protected Overrides Function IsInputKey(ByVal keyData As System.Windows.Forms.Keys) As Boolean
         ' Force some keys.
         Select Case keyData
-            ' Key values are compared whole, so a Control plus arrow combination does not match
-            ' these cases and is left to the base class. The listed keys count as input keys, so
-            ' they reach OnKeyDown instead of moving focus or pressing dialog buttons.
+            ' Key values are compared whole, so each Control plus arrow combination is listed too.
+            ' The listed keys count as input keys, so they reach OnKeyDown instead of moving focus
+            ' or pressing dialog buttons.
             Case Keys.Left, Keys.Right, Keys.Up, Keys.Down, Keys.Control, Keys.Add, Keys.Subtract, Keys.Back, Keys.Escape, Keys.Enter
+                Return True
+            Case Keys.Control Or Keys.Left, Keys.Control Or Keys.Right, Keys.Control Or Keys.Up, Keys.Control Or Keys.Down
                 Return True
         End Select
 

@@ -5,6 +5,8 @@ Public Class DrawingTests
     End Sub
 
     Private Sub Key(ByVal keyData As Keys)
+        ' Only an input key reaches OnKeyDown; the base class moves the focus with the others.
+        Assert.True(GetType(visualDisplay).GetMethod("IsInputKey", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Main.activeDisplay, {keyData}))
         Ui.Raise(Main.activeDisplay, "OnKeyDown", New KeyEventArgs(keyData))
     End Sub
 
