@@ -204,7 +204,6 @@ Public Class frmGraphicsProperties
             textureSelect.ShowDialog()
         End Using
 
-        frmMain.shapeFillTexture = shapeTextureC.BackgroundImage.Clone()
         If frmMain.activeDisplay.selectedItem > -1 And frmMain.activeDisplay.selectedType = SelectedType.SHAPE Then
             frmMain.activeDisplay.DrawnGraphicsInfo(frmMain.activeDisplay.selectedItem).FillColor = Color.Transparent
             ' If there is still no texture, the texture dialog is shown again.
@@ -216,6 +215,7 @@ Public Class frmGraphicsProperties
             frmMain.activeDisplay.Refresh()
             frmMain.signalUnsaved(True, frmMain, frmMain.visualWindow.SelectedIndex)
         End If
+        frmMain.shapeFillTexture = shapeTextureC.BackgroundImage.Clone()
 
     End Sub
 

@@ -158,6 +158,14 @@ Public Class DrawingTests
                    Main.UndoToolStripMenuItem.PerformClick()
                    box = Draw(Main.theRectangleTool, 300, 100, 400, 150)
                    Assert.NotNull(Main.activeDisplay.DrawnGraphicsInfo(box).FillImage)
+                   ' A colour-filled rectangle empties the swatch: the texture window closed
+                   ' without a pick opens again.
+                   Draw(Main.theSelectTool, 350, 125)
+                   ChooseFill(FillType.SOLIDCOLOR)
+                   Ui.Answer(Of frmGraphicsTexture)(Sub(t) t.Close())
+                   Ui.Answer(Of frmGraphicsTexture)(Sub(t) Ui.Raise(Ui.FindAll(Of textureDisplay)(t).Last(), "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)))
+                   Ui.Raise(g.shapeTextureC, "OnClick", EventArgs.Empty)
+                   Assert.Equal(tile.BackgroundImage.Size, Main.activeDisplay.DrawnGraphicsInfo(box).FillImage.Size)
                    ChooseFill(FillType.NONE)
                    g.Hide()
                End Sub)
