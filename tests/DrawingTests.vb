@@ -5,6 +5,8 @@ Public Class DrawingTests
     End Sub
 
     Private Sub Key(ByVal keyData As Keys)
+        ' Only an input key reaches OnKeyDown; the base class moves the focus with the others.
+        Assert.True(GetType(visualDisplay).GetMethod("IsInputKey", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Main.activeDisplay, {keyData}))
         Ui.Raise(Main.activeDisplay, "OnKeyDown", New KeyEventArgs(keyData))
     End Sub
 
@@ -156,6 +158,14 @@ Public Class DrawingTests
                    Main.UndoToolStripMenuItem.PerformClick()
                    box = Draw(Main.theRectangleTool, 300, 100, 400, 150)
                    Assert.NotNull(Main.activeDisplay.DrawnGraphicsInfo(box).FillImage)
+                   ' A colour-filled rectangle empties the swatch: the texture window closed
+                   ' without a pick opens again.
+                   Draw(Main.theSelectTool, 350, 125)
+                   ChooseFill(FillType.SOLIDCOLOR)
+                   Ui.Answer(Of frmGraphicsTexture)(Sub(t) t.Close())
+                   Ui.Answer(Of frmGraphicsTexture)(Sub(t) Ui.Raise(Ui.FindAll(Of textureDisplay)(t).Last(), "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)))
+                   Ui.Raise(g.shapeTextureC, "OnClick", EventArgs.Empty)
+                   Assert.Equal(tile.BackgroundImage.Size, Main.activeDisplay.DrawnGraphicsInfo(box).FillImage.Size)
                    ChooseFill(FillType.NONE)
                    g.Hide()
                End Sub)
