@@ -181,10 +181,11 @@ Partial Public Class frmMain
     End Sub
 
     ''' <summary>
-    ''' Pressing a palette tile's panel, a tab or anywhere outside the display drops the active tool.
+    ''' Pressing a palette tile's panel, a tab or anywhere outside the display drops the active tool;
+    ''' a press on the menu bar keeps the tool and the selection, which the Edit menu acts on.
     ''' </summary>
     Private Sub outsideDisplay_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles AnimalFlowLayout.MouseDown, AnthropogenicFlowLayout.MouseDown, EcosystemFlowLayout.MouseDown, OtherFlowLayout.MouseDown, PlantFlowLayout.MouseDown, ProcessFlowLayout.MouseDown, Panel2.MouseDown, frmMainMenu.MouseDown, iconInsertLabel.MouseDown, iconTabControl.MouseDown, searchIconLabel.MouseDown, searchTextBox.MouseDown, visualWindow.MouseDown
-        ClearToolBar()
+        If sender IsNot frmMainMenu Then ClearToolBar()
     End Sub
 
 End Class

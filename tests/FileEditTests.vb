@@ -184,6 +184,8 @@ Public Class FileEditTests
                        Main.CutToolStripMenuItem.PerformClick()
                        Assert.Equal(2, d.drawingOrderItem.Count)
                        Tool(Main.theSelectTool, CInt(p.X) + 2, CInt(p.Y) + 2)
+                       ' Opening the Edit menu presses the menu bar, which keeps the selection.
+                       Ui.Raise(Main.frmMainMenu, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 50, 10, 0))
                        Main.DeleteToolStripMenuItem.PerformClick()
                        Assert.Equal(1, d.drawingOrderItem.Count)
                        Main.PasteToolStripMenuItem.PerformClick()
