@@ -114,6 +114,8 @@ Partial Public Class frmMain
 
         'Copy the object selected in the clipboard to the current drawing
         Dim currData As DataObject = CType(Clipboard.GetDataObject(), DataObject)
+        ' Mono gives Nothing for an empty clipboard: there is nothing to paste.
+        If currData Is Nothing Then Exit Sub
 
         ' Formats are checked in order Hub, Graphics, UserText; cut and copy put exactly one of
         ' them on the clipboard.

@@ -172,6 +172,9 @@ Public Class FileEditTests
         Ui.Run(Sub()
                    NewModel("pictogram")
                    Dim d As visualDisplay = Main.activeDisplay
+                   ' Paste with an empty clipboard does nothing.
+                   Clipboard.Clear()
+                   Main.PasteToolStripMenuItem.PerformClick()
                    DrawRectangle(20, 20)
                    AddText()
                    Dim textAt As PointF = d.UserTextGraphics.Values(0).GetBounds.Location
