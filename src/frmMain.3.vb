@@ -826,6 +826,9 @@ Partial Public Class frmMain
                 activeDisplay = newTheDisplay 'Casts visualdisplay as main visualdisplay of this entire program
                 newTab.Text = "Display 1"
                 visualWindow.TabPages.Insert(0, newTab)
+                ' The index is already 0, and Mono shows the inserted page only when the index
+                ' changes, so the other tab is selected first.
+                visualWindow.SelectedIndex = 1
                 visualWindow.SelectedIndex = 0
                 Using newModel As New dialogModelType
                     ' The new view needs a model type, so the user picks one straight away.

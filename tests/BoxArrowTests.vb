@@ -245,6 +245,7 @@ Public Class DisplayTests
                        Assert.Equal(0, Ui.Unanswered)
                        Assert.Equal({"Display 1", "<Add New Display>"}, TabNames())
                        Assert.Equal(1, Main.activeDisplay.myModelType)
+                       Assert.True(Main.activeDisplay.Visible)
                    Next
                End Sub)
     End Sub
