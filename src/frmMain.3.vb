@@ -496,8 +496,10 @@ Partial Public Class frmMain
             With newHubList
                 .Text = "Delete hub type"
                 .Label1.Text = "Remove:"
-                ' The "<New Type>" entry is taken out so it cannot be chosen for removal.
+                ' The "<New Type>" entry is taken out so it cannot be chosen for removal, nor as the
+                ' replacement, which the dialog listed when it selected the first type.
                 .hubTypeList.Items.Remove("<New Type>")
+                .replaceWithBox.Items.Remove("<New Type>")
                 .Label2.Visible = True
                 .replaceWithBox.Visible = True
                 .ShowDialog()

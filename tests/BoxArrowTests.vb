@@ -30,12 +30,16 @@ Public Class BoxArrowTests
         Next
     End Sub
 
-    ' Customize > Manage custom hub types > Remove: gives back the types offered.
+    Private Shared replacements As String()
+
+    ' Customize > Manage custom hub types > Remove: gives back the types offered, and keeps the
+    ' replacements offered for the type removed.
     Private Shared Function RemoveHubType(ByVal name As String, ByVal replacement As String) As String()
         Dim offered As String() = Nothing
         Ui.Answer(Of dialogHubType)(Sub(d)
                                         offered = d.hubTypeList.Items.Cast(Of String)().ToArray()
                                         d.hubTypeList.SelectedItem = name
+                                        replacements = d.replaceWithBox.Items.Cast(Of String)().ToArray()
                                         d.replaceWithBox.SelectedItem = replacement
                                         d.OK_Button.PerformClick()
                                     End Sub)
@@ -135,6 +139,7 @@ Public Class BoxArrowTests
                    Dim second As BoxArrowHubData = AddHub(40, 40, "Fen", 0)
 
                    Assert.Equal({"Pond", "Lake", "River"}, RemoveHubType("Pond", "Lake"))
+                   Assert.Equal({"Lake", "River"}, replacements)
                    Assert.Equal(0, Ui.Unanswered)
                    Assert.Equal({"Lake", "Lake"}, {first.HubType, second.HubType})
                    Assert.Equal({"Lake", "River"}, Main.ModelHubs(Main.custBoxArrowIndex))
