@@ -114,6 +114,8 @@ Partial Public Class frmMain
 
         'Copy the object selected in the clipboard to the current drawing
         Dim currData As DataObject = CType(Clipboard.GetDataObject(), DataObject)
+        ' Mono gives Nothing for an empty clipboard: there is nothing to paste.
+        If currData Is Nothing Then Exit Sub
 
         ' Formats are checked in order Hub, Graphics, UserText; cut and copy put exactly one of
         ' them on the clipboard.
@@ -494,8 +496,10 @@ Partial Public Class frmMain
             With newHubList
                 .Text = "Delete hub type"
                 .Label1.Text = "Remove:"
-                ' The "<New Type>" entry is taken out so it cannot be chosen for removal.
+                ' The "<New Type>" entry is taken out so it cannot be chosen for removal, nor as the
+                ' replacement, which the dialog listed when it selected the first type.
                 .hubTypeList.Items.Remove("<New Type>")
+                .replaceWithBox.Items.Remove("<New Type>")
                 .Label2.Visible = True
                 .replaceWithBox.Visible = True
                 .ShowDialog()
@@ -824,6 +828,9 @@ Partial Public Class frmMain
                 activeDisplay = newTheDisplay 'Casts visualdisplay as main visualdisplay of this entire program
                 newTab.Text = "Display 1"
                 visualWindow.TabPages.Insert(0, newTab)
+                ' The index is already 0, and Mono shows the inserted page only when the index
+                ' changes, so the other tab is selected first.
+                visualWindow.SelectedIndex = 1
                 visualWindow.SelectedIndex = 0
                 Using newModel As New dialogModelType
                     ' The new view needs a model type, so the user picks one straight away.

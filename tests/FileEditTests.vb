@@ -172,6 +172,9 @@ Public Class FileEditTests
         Ui.Run(Sub()
                    NewModel("pictogram")
                    Dim d As visualDisplay = Main.activeDisplay
+                   ' Paste with an empty clipboard does nothing.
+                   Clipboard.Clear()
+                   Main.PasteToolStripMenuItem.PerformClick()
                    DrawRectangle(20, 20)
                    AddText()
                    Dim textAt As PointF = d.UserTextGraphics.Values(0).GetBounds.Location
@@ -184,6 +187,8 @@ Public Class FileEditTests
                        Main.CutToolStripMenuItem.PerformClick()
                        Assert.Equal(2, d.drawingOrderItem.Count)
                        Tool(Main.theSelectTool, CInt(p.X) + 2, CInt(p.Y) + 2)
+                       ' Opening the Edit menu presses the menu bar, which keeps the selection.
+                       Ui.Raise(Main.frmMainMenu, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 50, 10, 0))
                        Main.DeleteToolStripMenuItem.PerformClick()
                        Assert.Equal(1, d.drawingOrderItem.Count)
                        Main.PasteToolStripMenuItem.PerformClick()
