@@ -451,6 +451,9 @@ Partial Public Class frmMain
     Public Function CheckOffScreen()
 
         activeDisplay.Refresh()
+        ' Refresh paints nothing while the main window is not yet on screen (a model opened from
+        ' the start-up wizard); painting into a bitmap builds the paths measured below.
+        activeDisplay.DrawToBitmap(New Bitmap(1, 1), New Rectangle(0, 0, 1, 1))
         Dim clientSZ As New Size
         Dim tempX As Integer = 0
         Dim tempY As Integer = 0

@@ -37,6 +37,22 @@ Public Class StartTests
                    Assert.True(Main.addHubTool.Visible)
                    Assert.Equal("Estuary", Main.projectForm.projectName)
                    Assert.True(Main.dataChanged)
+
+                   ' Opening a saved model from the wizard, before the main window is on screen
+                   Dim path As String = TempFile("cytanor-start-open")
+                   Draw(Main.theRectangleTool, 100, 100, 200, 150)
+                   Ui.Click("Save", path)
+                   Main.SaveAsToolStripMenuItem.PerformClick()
+                   CloseProgram()
+                   Ui.Answer(Of frmWizard0)(Sub(w)
+                                                w.openRadio.Checked = True
+                                                w.OK_Button.PerformClick()
+                                            End Sub)
+                   Ui.Click("Open", path)
+                   Main.Show()
+                   Assert.Equal(0, Ui.Unanswered)
+                   Assert.Equal(1, Main.activeDisplay.DrawnGraphics.Count)
+                   Assert.Equal("cytanor-start-open", Main.Text)
                End Sub)
     End Sub
 
