@@ -543,8 +543,13 @@ Partial Public Class frmMain
         Dim strCurrentApplicationPath As String = System.IO.Path.GetDirectoryName(System.Windows.Forms.Application.ExecutablePath)
         ' The help file is expected next to the executable and is opened with the program Windows
         ' associates with .chm files.
+        ' Mono runs a document itself, so on Unix it is handed to the desktop's opener, xdg-open.
         Dim strWinHelpFile As String = System.IO.Path.Combine(strCurrentApplicationPath, "help.chm")
-        System.Diagnostics.Process.Start(strWinHelpFile)
+        If Environment.OSVersion.Platform = PlatformID.Unix Then
+            System.Diagnostics.Process.Start("xdg-open", """" & strWinHelpFile & """")
+        Else
+            System.Diagnostics.Process.Start(strWinHelpFile)
+        End If
     End Sub
 
     Private Sub ShowHintsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ShowHintsToolStripMenuItem.Click

@@ -56,7 +56,12 @@ Public Class frmWizardNovice
         ' The address opened here is also written out as LinkLabel3's text, so the two must be
         ' changed together. Process.Start hands the address to the shell, which opens the default
         ' browser.
-        Process.Start("http://research.example/program/")
+        ' Mono does not, so on Unix the address goes to the desktop's opener, xdg-open.
+        If Environment.OSVersion.Platform = PlatformID.Unix Then
+            Process.Start("xdg-open", "http://research.example/program/")
+        Else
+            Process.Start("http://research.example/program/")
+        End If
     End Sub
     ''' <summary>
     ''' This runs on every way the form closes, whether through Exit Wizard or the title bar. It

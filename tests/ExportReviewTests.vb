@@ -148,6 +148,7 @@ Public Class ReviewTests
                                           End Sub)
                    Main.ProductInformationToolStripMenuItem.PerformClick()
                    Assert.Equal("Version: 1.0.0.0", version)
+                   Main.ProductHelpToolStripMenuItem.PerformClick()
 
                    Main.ShowHintsToolStripMenuItem.PerformClick()
                    Assert.True(Main.helpToolTip.Active)
@@ -165,6 +166,7 @@ Public Class ReviewTests
                                                      w.btnNext.PerformClick()
                                                      w.btnNext.PerformClick()
                                                      pages = w.GroupBox4.Visible & " " & w.btnNext.Enabled
+                                                     Ui.Raise(w.LinkLabel3, "OnLinkClicked", New LinkLabelLinkClickedEventArgs(w.LinkLabel3.Links(0)))
                                                      w.btnBack.PerformClick()
                                                      pages &= " " & w.GroupBox3.Visible & " " & w.GroupBox4.Visible
                                                      w.btnClose.PerformClick()
