@@ -77,7 +77,9 @@ Partial Public Class frmMain
         'Copy the object selected
 
         If activeDisplay.selectedType = 2 And activeDisplay.selectedItem > -1 Then
-            Dim myHub As BoxArrowHubData = activeDisplay.myHubs.Item(activeDisplay.selectedItem)
+            ' A clone goes on the clipboard, as for graphics, so a later clear of the display
+            ' disposes no image the clipboard still holds.
+            Dim myHub As BoxArrowHubData = CType(CloneMe(activeDisplay.myHubs.Item(activeDisplay.selectedItem)), BoxArrowHubData)
             Dim myData As New DataObject
             myData.SetData("Hub", myHub)
             If activeDisplay.myModelType <> CEMTracelnk.PICTOGRAM_TYPE Then
@@ -127,7 +129,9 @@ Partial Public Class frmMain
                 Exit Sub 'Don't want to mix pictogram types and box/arrow types!
             End If
 
-            Dim myHub As BoxArrowHubData = CType(currData.GetData("Hub"), BoxArrowHubData)
+            ' Within one process the clipboard can hand back the object it was given, so each
+            ' paste takes a clone of its own, which never shares an object with the display.
+            Dim myHub As BoxArrowHubData = CType(CloneMe(currData.GetData("Hub")), BoxArrowHubData)
             ' The connections stay with the hub they were drawn to; the pasted hub has none.
             myHub.Connections.Clear()
             myHub.ConnectedHubs.Clear()
@@ -163,7 +167,7 @@ Partial Public Class frmMain
             activeDisplay.Invalidate(EvenBiggerRectangle(Rectangle.Ceiling(activeDisplay.myHubsGraphics.Item(myHub.HubID).GetBounds)))
 
         ElseIf currData.GetDataPresent("Graphics") Then
-            Dim myGraphic As graphicsData = CType(currData.GetData("Graphics"), graphicsData)
+            Dim myGraphic As graphicsData = CType(CloneMe(currData.GetData("Graphics")), graphicsData)
 
             ' The path is rebuilt from the stored points and point types; the two arrays must have
             ' the same length.
@@ -190,7 +194,7 @@ Partial Public Class frmMain
             activeDisplay.Refresh()
 
         ElseIf currData.GetDataPresent("UserText") Then
-            Dim myText As textDisplayData = CType(currData.GetData("UserText"), textDisplayData)
+            Dim myText As textDisplayData = CType(CloneMe(currData.GetData("UserText")), textDisplayData)
 
             ' Same rule as for hubs: a clashing text ID is replaced, and UserText and
             ' UserTextGraphics share the key.
@@ -293,6 +297,10 @@ Partial Public Class frmMain
                 activeDisplay.myHubs.Item(i).Dispose()
             Next
             activeDisplay.myHubs.Clear()
+            For Each i As Integer In activeDisplay.myHubsGraphics.Keys
+                activeDisplay.myHubsGraphics.Item(i).Dispose()
+            Next
+            activeDisplay.myHubsGraphics.Clear()
             For Each i As Integer In activeDisplay.DrawnGraphics.Keys
                 activeDisplay.DrawnGraphics.Item(i).Dispose()
                 activeDisplay.DrawnGraphicsInfo.Item(i).Dispose()

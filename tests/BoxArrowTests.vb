@@ -200,6 +200,13 @@ Public Class BoxArrowTests
                    Assert.Equal("Rain", boxArrow.myHubs.Values.Single().Text)
                    PasteOn(0)
                    Assert.Equal("Heron", pictogram.myHubs.Values.Single().Text)
+
+                   ' A copied icon still pastes, with its image, after its display is cleared.
+                   Main.CopyToolStripMenuItem.PerformClick()
+                   Ui.Answer(Of dialogClear)(Sub(c) c.OK_Button.PerformClick())
+                   Main.clearCurrentTab.PerformClick()
+                   Main.PasteToolStripMenuItem.PerformClick()
+                   Assert.Equal(New Size(40, 20), pictogram.myHubs.Values.Single().SavedImage.Size)
                End Sub)
     End Sub
 

@@ -248,6 +248,13 @@ Public Class FileEditTests
                    ' The clear is one change that Undo takes back.
                    Main.UndoToolStripMenuItem.PerformClick()
                    Assert.Equal(5, Main.activeDisplay.drawingOrderItem.Count)
+                   ' A hub copied before a clear pastes back with its former ID.
+                   Tool(Main.theSelectTool, 55, 55)
+                   Main.CopyToolStripMenuItem.PerformClick()
+                   Ui.Answer(Of dialogClear)(Sub(c) c.OK_Button.PerformClick())
+                   Main.clearCurrentTab.PerformClick()
+                   Main.PasteToolStripMenuItem.PerformClick()
+                   Assert.Equal("Fish", Main.activeDisplay.myHubs.Values.Single().Text)
                End Sub)
     End Sub
 
