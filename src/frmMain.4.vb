@@ -196,8 +196,8 @@ Partial Public Class frmMain
             Exit Sub
         End If
 
+        Dim img As Bitmap = Nothing
         Try
-            Dim img As Bitmap
             img = New Bitmap(Me.openImageDialog.FileName)
             'resize the bitmap and draw to the new one
             Dim resized As Bitmap
@@ -222,13 +222,18 @@ Partial Public Class frmMain
             newpts(1) = New Point(resized.Width, 0)
             newpts(2) = New Point(0, resized.Height)
             newpts(3) = New Point(resized.Width, resized.Height)
+            g.Dispose()
             img.Dispose()
             resized.Dispose()
 
             current.PointSet = newpts
 
             current.ShowImage = True
+            activeDisplay.Refresh()
+            signalUnsaved(True, Me, visualWindow.SelectedIndex)
         Catch myexcept As Exception
+            ' A draw that fails leaves the source file open unless its bitmap is let go here.
+            If img IsNot Nothing Then img.Dispose()
             MsgBox("Image file is corrupt or unsupported!", MsgBoxStyle.Critical, modelName)
         End Try
     End Sub

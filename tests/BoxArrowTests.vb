@@ -116,8 +116,12 @@ Public Class BoxArrowTests
                    Main.CustomizeAppearanceUserDefinedOnlyToolStripMenuItem.PerformClick()
                    Assert.Equal(3, Main.HubTypes("Lake").BorderWidth)
 
+                   ' A new image marks the saved model changed.
+                   Ui.Click("Save", TempFile("cytanor-hub-image"))
+                   Main.SaveToolStripMenuItem.PerformClick()
                    Ui.Click("Open", png)
                    Main.AddChangeImageToolStripMenuItem.PerformClick()
+                   Assert.True(Main.dataChanged)
                    Assert.Equal(New Size(50, 50), hub.SavedImage.Size)
                    Assert.True(hub.ShowImage)
                    Ui.Raise(Main.boxArrowMenuStrip, "OnOpening", New System.ComponentModel.CancelEventArgs())
