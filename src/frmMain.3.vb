@@ -339,12 +339,15 @@ Partial Public Class frmMain
         saveImageDialog.Title = "Export current display as:"
         saveImageDialog.Filter = "PNG Image (*.png)|*.png|JPG Image (*.jpg)|*.jpg|Bitmap (*.bmp)|*.bmp|GIF Image (*.gif)|*.gif"
 
-        If saveImageDialog.ShowDialog = Windows.Forms.DialogResult.Cancel Then Exit Sub
+        If saveImageDialog.ShowDialog = Windows.Forms.DialogResult.Cancel Then
+            im.Dispose()
+            Exit Sub
+        End If
         Dim fn As String = saveImageDialog.FileName
         Dim ext As String = IO.Path.GetExtension(fn)
-        ' Only these four lower-case extensions are written; any other extension, including
-        ' upper-case ones, saves nothing.
-        Select Case (ext)
+        ' Only these four extensions, in either case, are written; any other extension saves
+        ' nothing.
+        Select Case (ext.ToLower())
             Case ".png"
                 im.Save(fn, Imaging.ImageFormat.Png)
             Case ".jpg"
@@ -380,10 +383,14 @@ Partial Public Class frmMain
         saveImageDialog.Title = "Export current display as:"
         saveImageDialog.Filter = "PNG Image (*.png)|*.png|JPG Image (*.jpg)|*.jpg|Bitmap (*.bmp)|*.bmp|GIF Image (*.gif)|*.gif"
 
-        If saveImageDialog.ShowDialog = Windows.Forms.DialogResult.Cancel Then Exit Sub
+        If saveImageDialog.ShowDialog = Windows.Forms.DialogResult.Cancel Then
+            im.Dispose()
+            bw.Dispose()
+            Exit Sub
+        End If
         Dim fn As String = saveImageDialog.FileName
         Dim ext As String = IO.Path.GetExtension(fn)
-        Select Case (ext)
+        Select Case (ext.ToLower())
             Case ".png"
                 bw.Save(fn, Imaging.ImageFormat.Png)
             Case ".jpg"
@@ -549,6 +556,7 @@ Partial Public Class frmMain
 
         Dim myAbout As New frmAbout
         myAbout.ShowDialog()
+        myAbout.Dispose()
     End Sub
 
     Private Sub ProductHelpToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ProductHelpToolStripMenuItem.Click

@@ -741,8 +741,9 @@ Partial Public Class frmMain
         End If
         current = activeDisplay.DrawnGraphics(i)
         currentbounds = current.GetBounds
-        ' Exits without scaling when the right edge of the bounds is left of x = 1.
-        If currentbounds.X + currentbounds.Width < 1 Then Exit Sub
+        ' Exits without scaling when the bounds are less than 1 wide and less than 1 high, so a
+        ' vertical or horizontal line still shrinks.
+        If currentbounds.Width < 1 And currentbounds.Height < 1 Then Exit Sub
         ResizeMatrix = New Matrix(1, 0, 0, 1, 0, 0)
         ResizeMatrix.Translate(-(currentbounds.X + currentbounds.Width / 2), -(currentbounds.Y + currentbounds.Height / 2), MatrixOrder.Append)
         ResizeMatrix.Scale(0.98F, 0.98F, MatrixOrder.Append)

@@ -126,7 +126,7 @@ Partial Public Class frmMain
         Dim selectedTextLabel As textDisplayData
         selectedTextLabel = activeDisplay.UserText.Item(activeDisplay.selectedItem)
         'don't allow font sizes less than 4
-        If selectedTextLabel.Font.Size < 4 Then Exit Sub
+        If selectedTextLabel.Font.Size <= 4 Then Exit Sub
         selectedTextLabel.Font = New Font(selectedTextLabel.Font.Name, selectedTextLabel.Font.Size - 1, selectedTextLabel.Font.Style)
         activeDisplay.Refresh()
         signalUnsaved(True, Me, visualWindow.SelectedIndex)
@@ -243,7 +243,7 @@ Partial Public Class frmMain
 
     Private Sub searchTextBox_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles searchTextBox.KeyDown
         If e.KeyValue = Keys.Enter Then
-            If searchTextBox.Text Is Nothing Then
+            If searchTextBox.Text = "" Then
                 Exit Sub
             Else
                 'Search the database and report findings to the form

@@ -364,7 +364,10 @@ Partial Public Class frmMain
         ' Two tabs are kept: "Display 1" and the placeholder. TabPages(1) is used below, so the
         ' control must hold at least two tabs when this runs.
         While visualWindow.TabCount > 2
+            ' A removed page is disposed, and its display with it.
+            Dim removedPage As TabPage = visualWindow.TabPages(visualWindow.TabCount - 1)
             visualWindow.TabPages.RemoveAt(visualWindow.TabCount - 1)
+            removedPage.Dispose()
         End While
 
         ' Disposing a control removes it from its parent's Controls, so each loop shrinks the
