@@ -351,7 +351,7 @@ Public Class visualDisplay
                     Dim curDrgraph As GraphicsPath = DrawnGraphics.Item(selectedItem)
                     Dim thisBounds As RectangleF = curDrgraph.GetBounds()
                     'Block from going off the board.
-                    If thisBounds.Y > Me.Height - 1 Then Exit Sub
+                    If thisBounds.Y + thisBounds.Height < 1 Then Exit Sub
                     Dim matrx As New Matrix(1.0!, 0.0!, 0.0!, 1.0!, 0.0!, 0.0!)
                     matrx.Translate(0, -1)
                     curDrgraph.Transform(matrx)
@@ -365,7 +365,7 @@ Public Class visualDisplay
                     Dim curDrgraph As GraphicsPath = DrawnGraphics.Item(selectedItem)
                     Dim thisBounds As RectangleF = curDrgraph.GetBounds()
                     'Don't go all the way off the screen.
-                    If thisBounds.Y + thisBounds.Height < 1 Then Exit Sub
+                    If thisBounds.Y > Me.Height - 1 Then Exit Sub
                     Dim matrx As New Matrix(1.0!, 0.0!, 0.0!, 1.0!, 0.0!, 0.0!)
                     matrx.Translate(0, 1)
                     curDrgraph.Transform(matrx)

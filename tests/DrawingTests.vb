@@ -108,6 +108,14 @@ Public Class DrawingTests
                    Main.SendToBackToolStripMenuItem1.PerformClick()
                    Assert.Equal({line, box}, d.drawingOrderItem)
                    Assert.Equal({0, 0}, d.drawingOrderType)
+
+                   ' Up stops once a graphic is wholly above the top edge, and Down brings it back.
+                   Dim top As Integer = Draw(Main.theLineTool, 300, 1, 340, 1)
+                   Draw(Main.theSelectTool, 320, 1)
+                   Key(Keys.Up)
+                   Key(Keys.Up)
+                   Key(Keys.Down)
+                   Assert.Equal(1, Bounds(top).Y)
                End Sub)
     End Sub
 
