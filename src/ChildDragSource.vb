@@ -37,6 +37,7 @@ Public Class ChildDragSource
             ' The display's OnDragDrop disposes d: under Mono DoDragDrop returns before the drop
             ' is handled.
             Me.DoDragDrop(d, Windows.Forms.DragDropEffects.Copy)
+            RemoveHandler Me.GiveFeedback, AddressOf d.RaiseGiveFeedback
 
         End If
         MyBase.OnMouseDown(e)

@@ -66,6 +66,7 @@ Public Class ParentDragSource
             ' The display's OnDragDrop disposes newData: under Mono DoDragDrop returns before the
             ' drop is handled.
             DoDragDrop(newData, DragDropEffects.Copy)
+            RemoveHandler Me.GiveFeedback, AddressOf newData.RaiseGiveFeedback
 
         Else 'the button clicked is not left
 

@@ -1622,6 +1622,7 @@ Public Class visualDisplay
             ' DoDragDrop returns only when the drag ends. A drop back on this canvas runs
             ' OnDragDrop, which rebuilds the hub from hubDragObj and keeps its nonzero HubID.
             DoDragDrop(hubDragObj, DragDropEffects.Copy)
+            RemoveHandler Me.GiveFeedback, AddressOf hubDragObj.RaiseGiveFeedback
         ElseIf frmMain.addAnchorTool.Checked And e.Button = System.Windows.Forms.MouseButtons.None Then
             ' While the anchor tool is active and no button is held, the cursor turns to a cross
             ' over any connection line.
