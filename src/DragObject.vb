@@ -4,6 +4,11 @@ Public Class DragObject
     Implements IDisposable
     Private m_image As Bitmap
     Private m_cursor As Cursor
+    ' The icon handle m_cursor is made from: the Cursor does not own it, so Dispose destroys it.
+    Private m_hIcon As IntPtr
+    <Runtime.InteropServices.DllImport("user32.dll")> _
+    Private Shared Function DestroyIcon(ByVal hIcon As IntPtr) As Boolean
+    End Function
     Private m_isEcosystem As Boolean
 
     Private m_pointSet As Point()
@@ -79,6 +84,7 @@ Public Class DragObject
                 End If
                 If m_cursor IsNot Nothing Then
                     m_cursor.Dispose()
+                    DestroyIcon(m_hIcon)
                 End If
             End If
         End If
@@ -158,7 +164,8 @@ Public Class DragObject
             g.DrawImage(m_image, pointCopy)
         End If
 
-        m_cursor = New Cursor(newImg.GetHicon())
+        m_hIcon = newImg.GetHicon()
+        m_cursor = New Cursor(m_hIcon)
         g.Dispose()
         newImg.Dispose()
 
