@@ -911,7 +911,7 @@ Public Class visualDisplay
                 myHubs.Add(newHub.HubID, newHub)
                 myHubsGraphics.Add(newHub.HubID, New Drawing2D.GraphicsPath())
                 'Add to list of active IDs for this current model.
-                frmMain.activeIDList.Add(m_dragObject.HubID)
+                frmMain.activeIDList.Add(newHub.HubID)
                 'create hub by type and then set ID associated with a path.
                 selectedItem = newHub.HubID
                 selectedType = 2
@@ -1413,8 +1413,13 @@ Public Class visualDisplay
                 Dim resp As MsgBoxResult = insertText.ShowDialog
                 ' As with the file dialog, a cancelled DialogResult equals MsgBoxResult.Cancel
                 ' because both have the value 2.
-                If resp = MsgBoxResult.Cancel Then Exit Sub
+                If resp = MsgBoxResult.Cancel Then
+                    image1.Dispose()
+                    insertText.Dispose()
+                    Exit Sub
+                End If
                 Dim nameOfHub As String = insertText.TextBox1.Text
+                insertText.Dispose()
                 Dim newHub As New BoxArrowHubData(True)
                 newHub.Image = CType(image1.Clone, Image)
                 newHub.SavedImage = CType(image1.Clone, Image)
@@ -1788,7 +1793,9 @@ Public Class visualDisplay
                         ' new top-left, top-right and bottom-left corners. If building or applying
                         ' it throws, the sub exits for this move, skipping the Refresh and
                         ' MyBase.OnMouseMove.
-                        tempGP.Transform(New Drawing2D.Matrix(tempGP.GetBounds, gParray))
+                        Using resize As New Drawing2D.Matrix(tempGP.GetBounds, gParray)
+                            tempGP.Transform(resize)
+                        End Using
                     Catch exc As Exception
                         Exit Sub
                     End Try
@@ -1809,7 +1816,9 @@ Public Class visualDisplay
                     gParray(1) = New PointF(CSng(selectboxnewsize.Right), CSng(selectboxnewsize.Top))
                     gParray(2) = New PointF(CSng(selectboxnewsize.Left), CSng(selectboxnewsize.Bottom))
                     Try
-                        tempGP.Transform(New Drawing2D.Matrix(tempGP.GetBounds, gParray))
+                        Using resize As New Drawing2D.Matrix(tempGP.GetBounds, gParray)
+                            tempGP.Transform(resize)
+                        End Using
                     Catch exc As Exception
                         Exit Sub
                     End Try
@@ -1831,7 +1840,9 @@ Public Class visualDisplay
                     gParray(1) = New PointF(CSng(selectboxnewsize.Right), CSng(selectboxnewsize.Top))
                     gParray(2) = New PointF(CSng(selectboxnewsize.Left), CSng(selectboxnewsize.Bottom))
                     Try
-                        tempGP.Transform(New Drawing2D.Matrix(tempGP.GetBounds, gParray))
+                        Using resize As New Drawing2D.Matrix(tempGP.GetBounds, gParray)
+                            tempGP.Transform(resize)
+                        End Using
                     Catch exc As Exception
                         Exit Sub
                     End Try
@@ -1853,7 +1864,9 @@ Public Class visualDisplay
                     gParray(1) = New PointF(CSng(selectboxnewsize.Right), CSng(selectboxnewsize.Top))
                     gParray(2) = New PointF(CSng(selectboxnewsize.Left), CSng(selectboxnewsize.Bottom))
                     Try
-                        tempGP.Transform(New Drawing2D.Matrix(tempGP.GetBounds, gParray))
+                        Using resize As New Drawing2D.Matrix(tempGP.GetBounds, gParray)
+                            tempGP.Transform(resize)
+                        End Using
                     Catch exc As Exception
                         Exit Sub
                     End Try
@@ -2274,6 +2287,7 @@ Public Class visualDisplay
                                 outLinePath.AddRectangle(textSelectRectBound)
                             Case BoxArrowHubType.HubShape.RoundedRect
                                 Dim maxRound As Integer = 10
+                                outLinePath.Dispose()
                                 outLinePath = CType(frmMain.RoundRectFromRect(textSelectRectBound, maxRound, theHubTypeData.BorderWidth), GraphicsPath)
                             Case BoxArrowHubType.HubShape.Circle
                                 outLinePath.AddEllipse(textSelectRectBound)
@@ -2332,6 +2346,7 @@ Public Class visualDisplay
                         e.Graphics.DrawString(theHubData.Text, theHubTypeData.Font, hubbrush, textSelectRect, format)
 
                         format.Dispose()
+                        outLinePath.Dispose()
 
                         hubbrush.Dispose()
                         borderPen.Dispose()
@@ -2612,7 +2627,7 @@ Public Class visualDisplay
         attrib_graphics.ReleaseHdc(attrib_hDC)
         visualWindow_graphics.Dispose()
         attrib_graphics.Dispose()
-        attrib_graphics.Dispose()
+        attrib_window.Dispose()
 
         Return returnImage
 
@@ -2634,7 +2649,7 @@ Public Class visualDisplay
         ' it was before.
         frmMain.visualWindow.SelectedTab.AutoScroll = False
 
-        Dim graphImage As New Bitmap(dispSize.Width, dispSize.Height)
+        Dim graphImage As Bitmap
 
         graphImage = copyRect(Me, New Rectangle(0, 0, dispSize.Width, dispSize.Height))
 
@@ -2709,6 +2724,7 @@ Public Class visualDisplay
         invRect.X = theLocation.X - 5
         invRect.Y = theLocation.Y - 5
         invRect.Width = 10
+        invRect.Height = 10
 
         selectedItem = -1 : selectedType = -1
 
