@@ -351,7 +351,7 @@ Public Class visualDisplay
                     Dim curDrgraph As GraphicsPath = DrawnGraphics.Item(selectedItem)
                     Dim thisBounds As RectangleF = curDrgraph.GetBounds()
                     'Block from going off the board.
-                    If thisBounds.Y > Me.Height - 1 Then Exit Sub
+                    If thisBounds.Y + thisBounds.Height < 1 Then Exit Sub
                     Dim matrx As New Matrix(1.0!, 0.0!, 0.0!, 1.0!, 0.0!, 0.0!)
                     matrx.Translate(0, -1)
                     curDrgraph.Transform(matrx)
@@ -365,7 +365,7 @@ Public Class visualDisplay
                     Dim curDrgraph As GraphicsPath = DrawnGraphics.Item(selectedItem)
                     Dim thisBounds As RectangleF = curDrgraph.GetBounds()
                     'Don't go all the way off the screen.
-                    If thisBounds.Y + thisBounds.Height < 1 Then Exit Sub
+                    If thisBounds.Y > Me.Height - 1 Then Exit Sub
                     Dim matrx As New Matrix(1.0!, 0.0!, 0.0!, 1.0!, 0.0!, 0.0!)
                     matrx.Translate(0, 1)
                     curDrgraph.Transform(matrx)
@@ -911,7 +911,7 @@ Public Class visualDisplay
                 myHubs.Add(newHub.HubID, newHub)
                 myHubsGraphics.Add(newHub.HubID, New Drawing2D.GraphicsPath())
                 'Add to list of active IDs for this current model.
-                frmMain.activeIDList.Add(m_dragObject.HubID)
+                frmMain.activeIDList.Add(newHub.HubID)
                 'create hub by type and then set ID associated with a path.
                 selectedItem = newHub.HubID
                 selectedType = 2
@@ -1413,8 +1413,13 @@ Public Class visualDisplay
                 Dim resp As MsgBoxResult = insertText.ShowDialog
                 ' As with the file dialog, a cancelled DialogResult equals MsgBoxResult.Cancel
                 ' because both have the value 2.
-                If resp = MsgBoxResult.Cancel Then Exit Sub
+                If resp = MsgBoxResult.Cancel Then
+                    image1.Dispose()
+                    insertText.Dispose()
+                    Exit Sub
+                End If
                 Dim nameOfHub As String = insertText.TextBox1.Text
+                insertText.Dispose()
                 Dim newHub As New BoxArrowHubData(True)
                 newHub.Image = CType(image1.Clone, Image)
                 newHub.SavedImage = CType(image1.Clone, Image)
@@ -1622,6 +1627,7 @@ Public Class visualDisplay
             ' DoDragDrop returns only when the drag ends. A drop back on this canvas runs
             ' OnDragDrop, which rebuilds the hub from hubDragObj and keeps its nonzero HubID.
             DoDragDrop(hubDragObj, DragDropEffects.Copy)
+            RemoveHandler Me.GiveFeedback, AddressOf hubDragObj.RaiseGiveFeedback
         ElseIf frmMain.addAnchorTool.Checked And e.Button = System.Windows.Forms.MouseButtons.None Then
             ' While the anchor tool is active and no button is held, the cursor turns to a cross
             ' over any connection line.
@@ -1787,7 +1793,9 @@ Public Class visualDisplay
                         ' new top-left, top-right and bottom-left corners. If building or applying
                         ' it throws, the sub exits for this move, skipping the Refresh and
                         ' MyBase.OnMouseMove.
-                        tempGP.Transform(New Drawing2D.Matrix(tempGP.GetBounds, gParray))
+                        Using resize As New Drawing2D.Matrix(tempGP.GetBounds, gParray)
+                            tempGP.Transform(resize)
+                        End Using
                     Catch exc As Exception
                         Exit Sub
                     End Try
@@ -1808,7 +1816,9 @@ Public Class visualDisplay
                     gParray(1) = New PointF(CSng(selectboxnewsize.Right), CSng(selectboxnewsize.Top))
                     gParray(2) = New PointF(CSng(selectboxnewsize.Left), CSng(selectboxnewsize.Bottom))
                     Try
-                        tempGP.Transform(New Drawing2D.Matrix(tempGP.GetBounds, gParray))
+                        Using resize As New Drawing2D.Matrix(tempGP.GetBounds, gParray)
+                            tempGP.Transform(resize)
+                        End Using
                     Catch exc As Exception
                         Exit Sub
                     End Try
@@ -1830,7 +1840,9 @@ Public Class visualDisplay
                     gParray(1) = New PointF(CSng(selectboxnewsize.Right), CSng(selectboxnewsize.Top))
                     gParray(2) = New PointF(CSng(selectboxnewsize.Left), CSng(selectboxnewsize.Bottom))
                     Try
-                        tempGP.Transform(New Drawing2D.Matrix(tempGP.GetBounds, gParray))
+                        Using resize As New Drawing2D.Matrix(tempGP.GetBounds, gParray)
+                            tempGP.Transform(resize)
+                        End Using
                     Catch exc As Exception
                         Exit Sub
                     End Try
@@ -1852,7 +1864,9 @@ Public Class visualDisplay
                     gParray(1) = New PointF(CSng(selectboxnewsize.Right), CSng(selectboxnewsize.Top))
                     gParray(2) = New PointF(CSng(selectboxnewsize.Left), CSng(selectboxnewsize.Bottom))
                     Try
-                        tempGP.Transform(New Drawing2D.Matrix(tempGP.GetBounds, gParray))
+                        Using resize As New Drawing2D.Matrix(tempGP.GetBounds, gParray)
+                            tempGP.Transform(resize)
+                        End Using
                     Catch exc As Exception
                         Exit Sub
                     End Try
@@ -2273,6 +2287,7 @@ Public Class visualDisplay
                                 outLinePath.AddRectangle(textSelectRectBound)
                             Case BoxArrowHubType.HubShape.RoundedRect
                                 Dim maxRound As Integer = 10
+                                outLinePath.Dispose()
                                 outLinePath = CType(frmMain.RoundRectFromRect(textSelectRectBound, maxRound, theHubTypeData.BorderWidth), GraphicsPath)
                             Case BoxArrowHubType.HubShape.Circle
                                 outLinePath.AddEllipse(textSelectRectBound)
@@ -2331,6 +2346,7 @@ Public Class visualDisplay
                         e.Graphics.DrawString(theHubData.Text, theHubTypeData.Font, hubbrush, textSelectRect, format)
 
                         format.Dispose()
+                        outLinePath.Dispose()
 
                         hubbrush.Dispose()
                         borderPen.Dispose()
@@ -2611,7 +2627,7 @@ Public Class visualDisplay
         attrib_graphics.ReleaseHdc(attrib_hDC)
         visualWindow_graphics.Dispose()
         attrib_graphics.Dispose()
-        attrib_graphics.Dispose()
+        attrib_window.Dispose()
 
         Return returnImage
 
@@ -2633,7 +2649,7 @@ Public Class visualDisplay
         ' it was before.
         frmMain.visualWindow.SelectedTab.AutoScroll = False
 
-        Dim graphImage As New Bitmap(dispSize.Width, dispSize.Height)
+        Dim graphImage As Bitmap
 
         graphImage = copyRect(Me, New Rectangle(0, 0, dispSize.Width, dispSize.Height))
 
@@ -2708,6 +2724,7 @@ Public Class visualDisplay
         invRect.X = theLocation.X - 5
         invRect.Y = theLocation.Y - 5
         invRect.Width = 10
+        invRect.Height = 10
 
         selectedItem = -1 : selectedType = -1
 
