@@ -562,7 +562,9 @@ Partial Public Class frmMain
         Dim paneSize As New Size(tempX, tempY)
 
         ' A docked control's size is set by its parent, so docking is turned off for the Size
-        ' assignment to hold. Only activeDisplay is resized.
+        ' assignment to hold. Only activeDisplay is resized. The size is also set before, since
+        ' Mono turns docking off by going back to the size last set, which a new display never had.
+        activeDisplay.Size = paneSize
         activeDisplay.Dock = DockStyle.None
         activeDisplay.Size = paneSize
         Me.Refresh()

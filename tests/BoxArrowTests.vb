@@ -231,6 +231,8 @@ Public Class DisplayTests
                    Assert.Same(Main.visualWindow.TabPages(1).Controls(0), Main.activeDisplay)
                    Assert.Equal(2, Main.activeDisplay.myModelType)
                    Assert.True(Main.addHubTool.Visible)
+                   ' The new display covers its page, so a hub dragged on it stays on it.
+                   Assert.Equal(Main.visualWindow.TabPages(0).Size, Main.activeDisplay.Size)
 
                    Ui.Answer(Of dialogTabText)(Sub(d)
                                                    d.TextBox1.Text = "Wetland"
