@@ -55,7 +55,7 @@ Public Class frmGraphicsProperties
     ''' </summary>
     Private Sub shapeBorderColorC_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles shapeBorderColorC.Click
         Dim Dialog As New ColorDialog
-        If frmMain.activeDisplay.selectedType = SelectedType.SHAPE And frmMain.activeDisplay.selectedItem > -1 Then
+        If frmMain.activeDisplay IsNot Nothing AndAlso frmMain.activeDisplay.selectedType = SelectedType.SHAPE And frmMain.activeDisplay.selectedItem > -1 Then
             Dialog.Color = frmMain.activeDisplay.DrawnGraphicsInfo(frmMain.activeDisplay.selectedItem).EdgeColor
         Else
             Dialog.Color = frmMain.shapeBorderColor
@@ -63,6 +63,7 @@ Public Class frmGraphicsProperties
         If Dialog.ShowDialog = Windows.Forms.DialogResult.Cancel Then Exit Sub
         shapeBorderColorC.BackColor = Dialog.Color
         frmMain.shapeBorderColor = Dialog.Color
+        If frmMain.activeDisplay Is Nothing Then Exit Sub
 
         If frmMain.activeDisplay.selectedType = SelectedType.SHAPE And frmMain.activeDisplay.selectedItem > -1 Then
             frmMain.activeDisplay.DrawnGraphicsInfo(frmMain.activeDisplay.selectedItem).EdgeColor = Dialog.Color
@@ -77,6 +78,7 @@ Public Class frmGraphicsProperties
     ''' unsaved.
     ''' </summary>
     Private Sub shapeBorderStyleC_DropDownClosed(ByVal sender As Object, ByVal e As System.EventArgs) Handles shapeBorderStyleC.DropDownClosed
+        If frmMain.activeDisplay Is Nothing Then Exit Sub
         If frmMain.activeDisplay.selectedItem > -1 And frmMain.activeDisplay.selectedType = SelectedType.SHAPE Then
             frmMain.activeDisplay.DrawnGraphicsInfo(frmMain.activeDisplay.selectedItem).EdgeStyle = shapeBorderStyleC.SelectedIndex
             frmMain.activeDisplay.Refresh()
@@ -155,6 +157,7 @@ Public Class frmGraphicsProperties
 
 
         End Select
+        If frmMain.activeDisplay Is Nothing Then Exit Sub
         If frmMain.activeDisplay.selectedItem > -1 And frmMain.activeDisplay.selectedType = SelectedType.SHAPE Then
             frmMain.activeDisplay.DrawnGraphicsInfo(frmMain.activeDisplay.selectedItem).FillStyle = shapeFillStyleC.SelectedIndex
             If shapeFillStyleC.SelectedIndex = FillType.NONE Then
@@ -181,7 +184,7 @@ Public Class frmGraphicsProperties
     ''' </summary>
     Private Sub shapeFillColorC_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles shapeFillColorC.Click
         Dim Dialog As New ColorDialog
-        If frmMain.activeDisplay.selectedItem > -1 And frmMain.activeDisplay.selectedType = SelectedType.SHAPE Then
+        If frmMain.activeDisplay IsNot Nothing AndAlso frmMain.activeDisplay.selectedItem > -1 And frmMain.activeDisplay.selectedType = SelectedType.SHAPE Then
             Dialog.Color = frmMain.activeDisplay.DrawnGraphicsInfo(frmMain.activeDisplay.selectedItem).FillColor
         Else
             Dialog.Color = frmMain.shapeFillColor
@@ -190,6 +193,7 @@ Public Class frmGraphicsProperties
         If Dialog.ShowDialog = Windows.Forms.DialogResult.Cancel Then Exit Sub
         shapeFillColorC.BackColor = Dialog.Color
         frmMain.shapeFillColor = Dialog.Color
+        If frmMain.activeDisplay Is Nothing Then Exit Sub
 
         If frmMain.activeDisplay.selectedItem > -1 And frmMain.activeDisplay.selectedType = SelectedType.SHAPE Then
             frmMain.activeDisplay.DrawnGraphicsInfo(frmMain.activeDisplay.selectedItem).FillColor = Dialog.Color
@@ -204,7 +208,7 @@ Public Class frmGraphicsProperties
             textureSelect.ShowDialog()
         End Using
 
-        If frmMain.activeDisplay.selectedItem > -1 And frmMain.activeDisplay.selectedType = SelectedType.SHAPE Then
+        If frmMain.activeDisplay IsNot Nothing AndAlso frmMain.activeDisplay.selectedItem > -1 And frmMain.activeDisplay.selectedType = SelectedType.SHAPE Then
             frmMain.activeDisplay.DrawnGraphicsInfo(frmMain.activeDisplay.selectedItem).FillColor = Color.Transparent
             ' If there is still no texture, the texture dialog is shown again.
             If shapeTextureC.BackgroundImage Is Nothing Then
@@ -215,7 +219,8 @@ Public Class frmGraphicsProperties
             frmMain.activeDisplay.Refresh()
             frmMain.signalUnsaved(True, frmMain, frmMain.visualWindow.SelectedIndex)
         End If
-        frmMain.shapeFillTexture = shapeTextureC.BackgroundImage.Clone()
+        ' A cancelled window with no texture chosen leaves the default as it was.
+        If shapeTextureC.BackgroundImage IsNot Nothing Then frmMain.shapeFillTexture = shapeTextureC.BackgroundImage.Clone()
 
     End Sub
 
@@ -224,7 +229,7 @@ Public Class frmGraphicsProperties
     ''' </summary>
     Private Sub lineColorC_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lineColorC.Click
         Dim Dialog As New ColorDialog
-        If frmMain.activeDisplay.selectedItem > -1 And frmMain.activeDisplay.selectedType = SelectedType.SHAPE Then
+        If frmMain.activeDisplay IsNot Nothing AndAlso frmMain.activeDisplay.selectedItem > -1 And frmMain.activeDisplay.selectedType = SelectedType.SHAPE Then
             Dialog.Color = frmMain.activeDisplay.DrawnGraphicsInfo(frmMain.activeDisplay.selectedItem).EdgeColor
         Else
             Dialog.Color = frmMain.lineColor
@@ -233,6 +238,7 @@ Public Class frmGraphicsProperties
         If Dialog.ShowDialog = Windows.Forms.DialogResult.Cancel Then Exit Sub
         lineColorC.BackColor = Dialog.Color
         frmMain.lineColor = Dialog.Color
+        If frmMain.activeDisplay Is Nothing Then Exit Sub
 
         If frmMain.activeDisplay.selectedItem > -1 And frmMain.activeDisplay.selectedType = SelectedType.SHAPE Then
             frmMain.activeDisplay.DrawnGraphicsInfo(frmMain.activeDisplay.selectedItem).EdgeColor = Dialog.Color

@@ -174,6 +174,13 @@ Public Class DrawingTests
                    Ui.Answer(Of frmGraphicsTexture)(Sub(t) Ui.Raise(Ui.FindAll(Of textureDisplay)(t).Last(), "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)))
                    Ui.Raise(g.shapeTextureC, "OnClick", EventArgs.Empty)
                    Assert.Equal(tile.BackgroundImage.Size, Main.activeDisplay.DrawnGraphicsInfo(box).FillImage.Size)
+                   ' Emptied the same way, with nothing selected after, the window closed without a
+                   ' pick changes nothing.
+                   ChooseFill(FillType.SOLIDCOLOR)
+                   Pick(Main.theRectangleTool)
+                   Ui.Answer(Of frmGraphicsTexture)(Sub(t) t.Close())
+                   Ui.Raise(g.shapeTextureC, "OnClick", EventArgs.Empty)
+                   Assert.Null(g.shapeTextureC.BackgroundImage)
                    ChooseFill(FillType.NONE)
                    g.Hide()
                End Sub)
