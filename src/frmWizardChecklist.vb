@@ -99,7 +99,7 @@ Public Class frmWizardChecklist
     ''' Row 0 of wizardChecks belongs to CheckedListBox1; each following list uses the next row, up
     ''' to row 6. Only slots below this list's item count are written.
     ''' </summary>
-    Private Sub CheckedListBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckedListBox1.SelectedIndexChanged
+    Private Sub CheckedListBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckedListBox1.SelectedIndexChanged, CheckedListBox1.MouseUp, CheckedListBox1.KeyUp
         '# if checked, set appropriate bit to 1, else set it to zero.
 
         For i As Integer = 0 To CheckedListBox1.Items.Count - 1
@@ -115,7 +115,7 @@ Public Class frmWizardChecklist
 
     End Sub
 
-    Private Sub CheckedListBox2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckedListBox2.SelectedIndexChanged
+    Private Sub CheckedListBox2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckedListBox2.SelectedIndexChanged, CheckedListBox2.MouseUp, CheckedListBox2.KeyUp
         '# if checked, set appropriate bit to 1, else set it to zero.
 
         For i As Integer = 0 To CheckedListBox2.Items.Count - 1
@@ -128,7 +128,7 @@ Public Class frmWizardChecklist
         Next
     End Sub
 
-    Private Sub CheckedListBox3_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckedListBox3.SelectedIndexChanged
+    Private Sub CheckedListBox3_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckedListBox3.SelectedIndexChanged, CheckedListBox3.MouseUp, CheckedListBox3.KeyUp
         '# if checked, set appropriate bit to 1, else set it to zero.
 
         For i As Integer = 0 To CheckedListBox3.Items.Count - 1
@@ -141,7 +141,7 @@ Public Class frmWizardChecklist
         Next
     End Sub
 
-    Private Sub CheckedListBox4_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckedListBox4.SelectedIndexChanged
+    Private Sub CheckedListBox4_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckedListBox4.SelectedIndexChanged, CheckedListBox4.MouseUp, CheckedListBox4.KeyUp
         '# if checked, set appropriate bit to 1, else set it to zero.
 
         For i As Integer = 0 To CheckedListBox4.Items.Count - 1
@@ -154,7 +154,7 @@ Public Class frmWizardChecklist
         Next
     End Sub
 
-    Private Sub CheckedListBox5_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckedListBox5.SelectedIndexChanged
+    Private Sub CheckedListBox5_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckedListBox5.SelectedIndexChanged, CheckedListBox5.MouseUp, CheckedListBox5.KeyUp
         '# if checked, set appropriate bit to 1, else set it to zero.
 
         For i As Integer = 0 To CheckedListBox5.Items.Count - 1
@@ -167,7 +167,7 @@ Public Class frmWizardChecklist
         Next
     End Sub
 
-    Private Sub CheckedListBox6_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckedListBox6.SelectedIndexChanged
+    Private Sub CheckedListBox6_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckedListBox6.SelectedIndexChanged, CheckedListBox6.MouseUp, CheckedListBox6.KeyUp
         '# if checked, set appropriate bit to 1, else set it to zero.
 
         For i As Integer = 0 To CheckedListBox6.Items.Count - 1
@@ -180,7 +180,7 @@ Public Class frmWizardChecklist
         Next
     End Sub
 
-    Private Sub CheckedListBox7_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckedListBox7.SelectedIndexChanged
+    Private Sub CheckedListBox7_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckedListBox7.SelectedIndexChanged, CheckedListBox7.MouseUp, CheckedListBox7.KeyUp
         '# if checked, set appropriate bit to 1, else set it to zero.
 
         For i As Integer = 0 To CheckedListBox7.Items.Count - 1

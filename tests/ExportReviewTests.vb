@@ -196,6 +196,12 @@ Public Class ReviewTests
                    Assert.Equal("There are incomplete steps.  Please check..." & vbNewLine & vbNewLine & "Step 4:  Articulate the relationships among the components of interest", missing())
                    Assert.Equal(3, checklist.TabControl1.SelectedIndex)
 
+                   ' Space on the ticked, selected item takes the tick off, and a click puts it back.
+                   Ui.Raise(checklist.CheckedListBox7, "OnKeyDown", New KeyEventArgs(Keys.Space))
+                   Ui.Raise(checklist.CheckedListBox7, "OnKeyPress", New KeyPressEventArgs(" "c))
+                   Ui.Raise(checklist.CheckedListBox7, "OnKeyUp", New KeyEventArgs(Keys.Space))
+                   Assert.Equal(0, checklist.wizardChecks(6, 7))
+                   Tick(checklist.CheckedListBox7, 7)
                    Tick(checklist.CheckedListBox4, 1)
                    Assert.True(CBool(checklist.verifyChecklist()))
                    Dim done As Func(Of String) = ClickMessage("OK")
