@@ -49,7 +49,7 @@ Friend Module FileManagement
 
     Public Function Serialize(ByVal strPath As String, ByVal myProps As ModelData) As Object
         'Creates a stream that will be written to a file.
-        Dim fStream As New FileStream(strPath, FileMode.OpenOrCreate)
+        Dim fStream As New FileStream(strPath, FileMode.Create)
         'Creates a BinaryFormatter.
         Dim myFormatter As New BinaryFormatter()
         Try
@@ -57,6 +57,7 @@ Friend Module FileManagement
             fStream.Close()
             Return True
         Catch ex As SerializationException
+            fStream.Close()
             MessageBox.Show(ex.StackTrace, ex.Message, MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return False
         End Try
@@ -72,6 +73,7 @@ Friend Module FileManagement
             fStream.Close()
             Return myModelData
         Catch ex As Runtime.Serialization.SerializationException
+            fStream.Close()
             MessageBox.Show(ex.StackTrace, ex.Message, MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return Nothing
         End Try
