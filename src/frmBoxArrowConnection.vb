@@ -36,9 +36,11 @@ Public Class frmBoxArrowConnection
         mycolor.Color = Me.colorBox.BackColor
         ' Cancel keeps the current colour and leaves the link unchanged.
         If mycolor.ShowDialog() = System.Windows.Forms.DialogResult.Cancel Then
+            mycolor.Dispose()
             Exit Sub
         End If
         Me.colorBox.BackColor = mycolor.Color
+        mycolor.Dispose()
         ' Repainting the sample also saves the new colour to the link.
         PreviewBox.Refresh()
     End Sub
@@ -90,9 +92,11 @@ Public Class frmBoxArrowConnection
                 Case 1
                     Dim customArrow As New AdjustableArrowCap(5, 5, False)
                     myPen.CustomStartCap = customArrow
+                    customArrow.Dispose()
                 Case 2
                     Dim customArrow As New AdjustableArrowCap(5, 5, True)
                     myPen.CustomStartCap = customArrow
+                    customArrow.Dispose()
             End Select
             ' Set Caps for end
             Select Case Me.thatEndBox.SelectedIndex
@@ -101,9 +105,11 @@ Public Class frmBoxArrowConnection
                 Case 1
                     Dim customArrow As New AdjustableArrowCap(5, 5, False)
                     myPen.CustomEndCap = customArrow
+                    customArrow.Dispose()
                 Case 2
                     Dim customArrow As New AdjustableArrowCap(5, 5, True)
                     myPen.CustomEndCap = customArrow
+                    customArrow.Dispose()
             End Select
             'Draw sample line
             e.Graphics.DrawLine(myPen, start.X, start.Y, [end].X, [end].Y)

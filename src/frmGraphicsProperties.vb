@@ -104,7 +104,7 @@ Public Class frmGraphicsProperties
     Private Sub shapeBorderWidthC_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles shapeBorderWidthC.ValueChanged
         frmMain.shapeBorderWidth = shapeBorderWidthC.Value
         If frmMain.activeDisplay Is Nothing Then Exit Sub
-        If frmMain.activeDisplay.selectedItem > -1 And frmMain.activeDisplay.selectedType = SelectedType.SHAPE Then
+        If frmMain.activeDisplay.selectedItem > -1 And frmMain.activeDisplay.selectedType = SelectedType.SHAPE AndAlso frmMain.activeDisplay.DrawnGraphicsInfo(frmMain.activeDisplay.selectedItem).EdgeWidth <> shapeBorderWidthC.Value Then
             frmMain.activeDisplay.DrawnGraphicsInfo(frmMain.activeDisplay.selectedItem).EdgeWidth = shapeBorderWidthC.Value
             frmMain.activeDisplay.Refresh()
             frmMain.signalUnsaved(True, frmMain, frmMain.visualWindow.SelectedIndex)
@@ -254,7 +254,7 @@ Public Class frmGraphicsProperties
     Private Sub lineStyleC_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lineStyleC.SelectedIndexChanged
         frmMain.lineStyle = lineStyleC.SelectedIndex
         If frmMain.activeDisplay Is Nothing Then Exit Sub
-        If frmMain.activeDisplay.selectedItem > -1 And frmMain.activeDisplay.selectedType = SelectedType.SHAPE Then
+        If frmMain.activeDisplay.selectedItem > -1 And frmMain.activeDisplay.selectedType = SelectedType.SHAPE AndAlso frmMain.activeDisplay.DrawnGraphicsInfo(frmMain.activeDisplay.selectedItem).EdgeStyle <> lineStyleC.SelectedIndex Then
             frmMain.activeDisplay.DrawnGraphicsInfo(frmMain.activeDisplay.selectedItem).EdgeStyle = lineStyleC.SelectedIndex
             frmMain.activeDisplay.Refresh()
             frmMain.signalUnsaved(True, frmMain, frmMain.visualWindow.SelectedIndex)
@@ -266,7 +266,7 @@ Public Class frmGraphicsProperties
     Private Sub lineWidthBoxC_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lineWidthBoxC.ValueChanged
         frmMain.lineWidth = lineWidthBoxC.Value
         If frmMain.activeDisplay Is Nothing Then Exit Sub
-        If frmMain.activeDisplay.selectedItem > -1 And frmMain.activeDisplay.selectedType = SelectedType.SHAPE Then
+        If frmMain.activeDisplay.selectedItem > -1 And frmMain.activeDisplay.selectedType = SelectedType.SHAPE AndAlso frmMain.activeDisplay.DrawnGraphicsInfo(frmMain.activeDisplay.selectedItem).EdgeWidth <> lineWidthBoxC.Value Then
             frmMain.activeDisplay.DrawnGraphicsInfo(frmMain.activeDisplay.selectedItem).EdgeWidth = lineWidthBoxC.Value
             frmMain.activeDisplay.Refresh()
             frmMain.signalUnsaved(True, frmMain, frmMain.visualWindow.SelectedIndex)
@@ -277,7 +277,7 @@ Public Class frmGraphicsProperties
     Private Sub lineStartC_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lineStartC.SelectedIndexChanged
         frmMain.lineStart = lineStartC.SelectedIndex
         If frmMain.activeDisplay Is Nothing Then Exit Sub
-        If frmMain.activeDisplay.selectedItem > -1 And frmMain.activeDisplay.selectedType = SelectedType.SHAPE Then
+        If frmMain.activeDisplay.selectedItem > -1 And frmMain.activeDisplay.selectedType = SelectedType.SHAPE AndAlso frmMain.activeDisplay.DrawnGraphicsInfo(frmMain.activeDisplay.selectedItem).StartCap <> lineStartC.SelectedIndex Then
             frmMain.activeDisplay.DrawnGraphicsInfo(frmMain.activeDisplay.selectedItem).StartCap = lineStartC.SelectedIndex
             frmMain.activeDisplay.Refresh()
             frmMain.signalUnsaved(True, frmMain, frmMain.visualWindow.SelectedIndex)
@@ -286,7 +286,7 @@ Public Class frmGraphicsProperties
     Private Sub lineEndC_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lineEndC.SelectedIndexChanged
         frmMain.lineEnd = lineEndC.SelectedIndex
         If frmMain.activeDisplay Is Nothing Then Exit Sub
-        If frmMain.activeDisplay.selectedItem > -1 And frmMain.activeDisplay.selectedType = SelectedType.SHAPE Then
+        If frmMain.activeDisplay.selectedItem > -1 And frmMain.activeDisplay.selectedType = SelectedType.SHAPE AndAlso frmMain.activeDisplay.DrawnGraphicsInfo(frmMain.activeDisplay.selectedItem).EndCap <> lineEndC.SelectedIndex Then
             frmMain.activeDisplay.DrawnGraphicsInfo(frmMain.activeDisplay.selectedItem).EndCap = lineEndC.SelectedIndex
             frmMain.activeDisplay.Refresh()
             frmMain.signalUnsaved(True, frmMain, frmMain.visualWindow.SelectedIndex)
@@ -311,7 +311,7 @@ Public Class frmGraphicsProperties
             shapeBorderStyleC.SelectedIndex = graphicsInfo.EdgeStyle
             frmMain.shapeBorderStyle = graphicsInfo.EdgeStyle
 
-            ' This raises ValueChanged, which writes the same width back to a selected shape.
+            ' This raises ValueChanged, which leaves a selected shape of the same width alone.
             shapeBorderWidthC.Value = graphicsInfo.EdgeWidth
             frmMain.shapeBorderWidth = graphicsInfo.EdgeWidth
 

@@ -137,6 +137,8 @@ Public Class frmHubProperties
 
             UpdateSample()
         End If
+        ' The font built above is let go unless the hub type took it back from the dialog.
+        If sampleHubType.Font IsNot myFont Then myFont.Dispose()
 
     End Sub
 
@@ -219,7 +221,8 @@ Public Class frmHubProperties
                 ' 47, height 70 - 43 = 27.
                 newh = Math.Max((sampleHub.Location.Y + sampleHub.Height) - (e.Y + offsetY), minHubSize)
 
-                sampleHub.Location = New Point(e.X + offsetX, e.Y + offsetY)
+                ' The right and bottom edges stay put, so a size held at the minimum stops the hub.
+                sampleHub.Location = New Point(sampleHub.Location.X + sampleHub.Width - neww, sampleHub.Location.Y + sampleHub.Height - newh)
                 sampleHub.Width = neww
                 sampleHub.Height = newh
                 UpdateHubPath()
@@ -229,7 +232,7 @@ Public Class frmHubProperties
                 neww = Math.Max((e.X - offsetX) - newx, minHubSize)
                 newh = Math.Max((sampleHub.Location.Y + sampleHub.Height) - (e.Y + offsetY), minHubSize)
 
-                sampleHub.Location = New Point(newx, e.Y + offsetY)
+                sampleHub.Location = New Point(newx, sampleHub.Location.Y + sampleHub.Height - newh)
                 sampleHub.Width = neww
                 sampleHub.Height = newh
                 UpdateHubPath()
@@ -239,7 +242,7 @@ Public Class frmHubProperties
                 neww = Math.Max((sampleHub.Location.X + sampleHub.Width) - (e.X + offsetX), minHubSize)
                 newh = Math.Max(e.Location.Y - offsetY - newy, minHubSize)
 
-                sampleHub.Location = New Point(e.X + offsetX, newy)
+                sampleHub.Location = New Point(sampleHub.Location.X + sampleHub.Width - neww, newy)
                 sampleHub.Width = neww
                 sampleHub.Height = newh
                 UpdateHubPath()
@@ -316,6 +319,7 @@ Public Class frmHubProperties
                 Case 1
                     '######### Rounded Rectangle
                     Dim radius As Integer = 10
+                    myPath.Dispose()
                     myPath = frmMain.RoundRectFromRect(myRect, radius, sampleHubType.BorderWidth)
                 Case 2
                     '######### Ellipse
@@ -377,6 +381,7 @@ Public Class frmHubProperties
 
             BackBrush.Dispose()
             BorderPen.Dispose()
+            myPath.Dispose()
 
             ' The transform is cleared first because sampleHubPath is already rotated about the
             ' hub centre. Drawing it under the rotation above would turn it twice.

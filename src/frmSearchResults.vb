@@ -142,7 +142,11 @@ Public Class frmSearchResults
         Dim parentTabID As Integer
 
         Dim newResults As New List(Of Integer)
-        'clear display
+        'clear display, letting go of the old results and their images
+        While resultsPanel.Controls.Count > 0
+            If resultsPanel.Controls(0).BackgroundImage IsNot Nothing Then resultsPanel.Controls(0).BackgroundImage.Dispose()
+            resultsPanel.Controls(0).Dispose()
+        End While
         resultsPanel.Controls.Clear()
 
         'pre-process the search text
@@ -274,7 +278,7 @@ Public Class frmSearchResults
 
             Label1.Enabled = False
             refineSearch.Enabled = False
-            refineSearch.Enabled = False
+            refineTextBox.Enabled = False
 
         Else
             ' On success the label shows the number of matches rather than a message.
@@ -284,7 +288,7 @@ Public Class frmSearchResults
 
             Label1.Enabled = True
             refineSearch.Enabled = True
-            refineSearch.Enabled = True
+            refineTextBox.Enabled = True
         End If
     End Sub
 

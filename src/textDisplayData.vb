@@ -78,6 +78,7 @@ Imports System.Math
     ' IDisposable
     Protected Overridable Sub Dispose(ByVal disposing As Boolean)
         If Not Me.disposedValue Then
+            If disposing And mFont IsNot Nothing Then mFont.Dispose()
         End If
         Me.disposedValue = True
     End Sub

@@ -39,6 +39,7 @@
                 For Each key As Integer In Me.mUserText.Keys
                     Me.mUserText.Item(key).Dispose()
                 Next
+                If Me.mBackImage IsNot Nothing Then Me.mBackImage.Dispose()
             End If
         End If
         Me.disposedValue = True
