@@ -69,6 +69,7 @@ Friend Module FileManagement
         Dim myModelData As New ModelData
         Try
             Dim myFormat As New BinaryFormatter
+            myFormat.Binder = New ModelBinder()
             myModelData = CType(myFormat.Deserialize(fStream), ModelData)
             fStream.Close()
             Return myModelData
