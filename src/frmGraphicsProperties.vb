@@ -73,13 +73,14 @@ Public Class frmGraphicsProperties
     End Sub
 
     ''' <summary>
-    ''' The shape's style is written only when the user closes the list. Setting SelectedIndex from
-    ''' code in FillSelection or FillDefault therefore never changes the item or marks the document
-    ''' unsaved.
+    ''' The shape's style is written only when the user closes the list or releases a key in it (the
+    ''' arrow keys change the style without opening the list), and only if it differs. Setting
+    ''' SelectedIndex from code in FillSelection or FillDefault therefore never changes the item or
+    ''' marks the document unsaved.
     ''' </summary>
-    Private Sub shapeBorderStyleC_DropDownClosed(ByVal sender As Object, ByVal e As System.EventArgs) Handles shapeBorderStyleC.DropDownClosed
+    Private Sub shapeBorderStyleC_DropDownClosed(ByVal sender As Object, ByVal e As System.EventArgs) Handles shapeBorderStyleC.DropDownClosed, shapeBorderStyleC.KeyUp
         If frmMain.activeDisplay Is Nothing Then Exit Sub
-        If frmMain.activeDisplay.selectedItem > -1 And frmMain.activeDisplay.selectedType = SelectedType.SHAPE Then
+        If frmMain.activeDisplay.selectedItem > -1 And frmMain.activeDisplay.selectedType = SelectedType.SHAPE AndAlso frmMain.activeDisplay.DrawnGraphicsInfo(frmMain.activeDisplay.selectedItem).EdgeStyle <> shapeBorderStyleC.SelectedIndex Then
             frmMain.activeDisplay.DrawnGraphicsInfo(frmMain.activeDisplay.selectedItem).EdgeStyle = shapeBorderStyleC.SelectedIndex
             frmMain.activeDisplay.Refresh()
             frmMain.signalUnsaved(True, frmMain, frmMain.visualWindow.SelectedIndex)
