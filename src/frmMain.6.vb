@@ -456,7 +456,9 @@ Partial Public Class frmMain
         activeDisplay.Refresh()
         ' Refresh paints nothing while the main window is not yet on screen (a model opened from
         ' the start-up wizard); painting into a bitmap builds the paths measured below.
-        activeDisplay.DrawToBitmap(New Bitmap(1, 1), New Rectangle(0, 0, 1, 1))
+        Using paintTarget As New Bitmap(1, 1)
+            activeDisplay.DrawToBitmap(paintTarget, New Rectangle(0, 0, 1, 1))
+        End Using
         Dim clientSZ As New Size
         Dim tempX As Integer = 0
         Dim tempY As Integer = 0
