@@ -131,7 +131,7 @@ Public Class BoxArrowTests
                End Sub)
     End Sub
 
-    ' Rule: removing a custom type gives its hubs, on every display, the replacement type, and the
+    ' Removing a custom type gives its hubs, on every display, the replacement type, and the
     ' type is offered no more.
     <Fact>
     Public Sub RemovingACustomHubTypeReplacesItOnEveryDisplay()
@@ -153,7 +153,7 @@ Public Class BoxArrowTests
                End Sub)
     End Sub
 
-    ' Rule: the generic model offers its own hub types (none yet), to which "<New Type>" adds.
+    ' The generic model offers its own hub types (none yet), to which "<New Type>" adds.
     <Fact>
     Public Sub GenericModelOffersItsOwnHubTypes()
         Ui.Run(Sub()
@@ -175,7 +175,7 @@ Public Class BoxArrowTests
                End Sub)
     End Sub
 
-    ' Rule: a hub cut from a box-arrow display is not pasted on a pictogram display, nor the
+    ' A hub cut from a box-arrow display is not pasted on a pictogram display, nor the
     ' reverse; on a display of its own kind it is (Mono's clipboard carries it in the process).
     <Fact>
     Public Sub HubsDoNotPasteAcrossPictogramAndBoxArrowDisplays()

@@ -59,7 +59,7 @@ Public Class PictogramTests
     End Sub
 
     ' An image added from a file, then menu and keys: RefreshImage keeps the icon's centre
-    ' (120,110), sizes its 40x20 sides by Scale and turns them by RotationAngle (issue 5).
+    ' (120,110), sizes its 40x20 sides by Scale and turns them by RotationAngle.
     <Fact>
     Public Sub AddImageThenScaleTurnAndFlipIt()
         Ui.Run(Sub()
