@@ -104,7 +104,7 @@ Imports System.Runtime.InteropServices
         frmMain.activeDisplay.updateConnection(myID)
         ' Type code and item ID are added together, so the two drawing-order lists stay
         ' index-aligned.
-        frmMain.activeDisplay.drawingOrderType.Add(3)
+        frmMain.activeDisplay.drawingOrderType.Add(CONNECTION_TYPE)
         frmMain.activeDisplay.drawingOrderItem.Add(myID)
 
     End Sub

@@ -61,7 +61,7 @@ STARTLOOP:      'to ensure that no conflicts occur
                 myNewType.BorderWidth = 1
                 myNewType.Font = New System.Drawing.Font("Tahoma", 12, FontStyle.Regular)
                 myNewType.TextColor = Color.Black
-                myNewType.Shape = 0
+                myNewType.Shape = BoxArrowHubType.HubShape.Rectangle
 
                 Using p As New frmHubProperties(myNewType)
                     p.ShowDialog()

@@ -11,7 +11,7 @@ Public Class dialogModelType
         frmMain.addAnchorTool.Visible = False
         ' Pictogram starts checked in the designer, so this handler also runs while the form is
         ' built, making model type 0 the default.
-        frmMain.activeDisplay.myModelType = 0
+        frmMain.activeDisplay.myModelType = PICTOGRAM_TYPE
     End Sub
     Private Sub driverStressor_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles driverStressor.CheckedChanged
         'needs to change my options to hubs and whatnot

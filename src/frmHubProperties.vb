@@ -313,30 +313,30 @@ Public Class frmHubProperties
             ' Cases follow the boxShape item order; any other index leaves the path empty and only
             ' the text is drawn.
             Select Case sampleHubType.Shape
-                Case 0
+                Case BoxArrowHubType.HubShape.Rectangle
                     '######### Rectangle
                     myPath.AddRectangle(myRect)
-                Case 1
+                Case BoxArrowHubType.HubShape.RoundedRect
                     '######### Rounded Rectangle
                     Dim radius As Integer = 10
                     myPath.Dispose()
                     myPath = frmMain.RoundRectFromRect(myRect, radius, sampleHubType.BorderWidth)
-                Case 2
+                Case BoxArrowHubType.HubShape.Circle
                     '######### Ellipse
                     myPath.AddEllipse(myRect)
-                Case 3
+                Case BoxArrowHubType.HubShape.Trapezoid
                     '######### Trapezoid
                     myPath.AddPolygon(frmMain.TrapFromRect(myRect, 15))
-                Case 4
+                Case BoxArrowHubType.HubShape.Parallelogram
                     '######### Parallelogram
                     myPath.AddPolygon(frmMain.ParFromRect(myRect, 15))
-                Case 5
+                Case BoxArrowHubType.HubShape.Diamond
                     '######### Diamond
                     myPath.AddPolygon(frmMain.DiamondFromRect(myRect))
-                Case 6
+                Case BoxArrowHubType.HubShape.Pentagon
                     '######### Pentagon
                     myPath.AddPolygon(frmMain.PentFromRect(myRect))
-                Case 7
+                Case BoxArrowHubType.HubShape.Hexagon
                     '######### Hexagon
                     myPath.AddPolygon(frmMain.HexFromRect(myRect))
             End Select

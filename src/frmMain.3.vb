@@ -10,7 +10,7 @@ Partial Public Class frmMain
     Private Sub CutToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CutToolStripMenuItem.Click
 
         'Cut the object selected
-        If activeDisplay.selectedType = 2 And activeDisplay.selectedItem > -1 Then
+        If activeDisplay.selectedType = HUB_TYPE And activeDisplay.selectedItem > -1 Then
             Dim myHub As BoxArrowHubData = activeDisplay.myHubs.Item(activeDisplay.selectedItem)
             Dim myData As New DataObject
             myData.SetData("Hub", myHub)
@@ -29,7 +29,7 @@ Partial Public Class frmMain
 
             signalUnsaved(True, Me, visualWindow.SelectedIndex)
 
-        ElseIf activeDisplay.selectedItem > -1 And activeDisplay.selectedType = 0 Then
+        ElseIf activeDisplay.selectedItem > -1 And activeDisplay.selectedType = GRAPHIC_TYPE Then
             Dim myGraphic As graphicsData = activeDisplay.DrawnGraphicsInfo.Item(activeDisplay.selectedItem)
             ' Paste rebuilds a shape only from the Points and Types of this record, so the record
             ' is refreshed from the live path before it goes on the clipboard.
@@ -58,7 +58,7 @@ Partial Public Class frmMain
 
             signalUnsaved(True, Me, visualWindow.SelectedIndex)
 
-        ElseIf activeDisplay.selectedItem > -1 And activeDisplay.selectedType = 1 Then
+        ElseIf activeDisplay.selectedItem > -1 And activeDisplay.selectedType = TEXT_TYPE Then
 
             Dim myText As textDisplayData = activeDisplay.UserText.Item(activeDisplay.selectedItem)
             Dim myData As New DataObject
@@ -76,7 +76,7 @@ Partial Public Class frmMain
 
         'Copy the object selected
 
-        If activeDisplay.selectedType = 2 And activeDisplay.selectedItem > -1 Then
+        If activeDisplay.selectedType = HUB_TYPE And activeDisplay.selectedItem > -1 Then
             ' A clone goes on the clipboard, as for graphics, so a later clear of the display
             ' disposes no image the clipboard still holds.
             Dim myHub As BoxArrowHubData = CType(CloneMe(activeDisplay.myHubs.Item(activeDisplay.selectedItem)), BoxArrowHubData)
@@ -91,7 +91,7 @@ Partial Public Class frmMain
             Clipboard.SetDataObject(myData)
 
 
-        ElseIf activeDisplay.selectedItem > -1 And activeDisplay.selectedType = 0 Then
+        ElseIf activeDisplay.selectedItem > -1 And activeDisplay.selectedType = GRAPHIC_TYPE Then
             ' Copy refreshes and places a clone, so the record the display still holds is left
             ' untouched; cut can use the original because the item is removed right after.
             Dim myGraphic As graphicsData = CType(CloneMe(activeDisplay.DrawnGraphicsInfo.Item(activeDisplay.selectedItem)), graphicsData)
@@ -101,7 +101,7 @@ Partial Public Class frmMain
             myData.SetData("Graphics", myGraphic)
             Clipboard.SetDataObject(myData)
 
-        ElseIf activeDisplay.selectedItem > -1 And activeDisplay.selectedType = 1 Then
+        ElseIf activeDisplay.selectedItem > -1 And activeDisplay.selectedType = TEXT_TYPE Then
 
             Dim myText As textDisplayData = activeDisplay.UserText.Item(activeDisplay.selectedItem)
             Dim myData As New DataObject
@@ -486,7 +486,7 @@ Partial Public Class frmMain
             newType.BorderWidth = 1
             newType.Font = New Font("Tahoma", 12, FontStyle.Regular)
             newType.TextColor = Color.Black
-            newType.Shape = 0
+            newType.Shape = BoxArrowHubType.HubShape.Rectangle
 
             Using newHubProperties As New frmHubProperties(newType)
                 newHubProperties.ShowDialog()

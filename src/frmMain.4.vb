@@ -275,9 +275,7 @@ Partial Public Class frmMain
 
         'then add selected element to bottom of the lists
         activeDisplay.drawingOrderItem.Insert(0, ThisItem)
-        ' Type code 2 is used for the item moved by this menu. The hub handlers check for
-        ' selectedType 2 too.
-        activeDisplay.drawingOrderType.Insert(0, 2)
+        activeDisplay.drawingOrderType.Insert(0, HUB_TYPE)
         ' The selection is cleared and the whole display repainted after moving to the back.
         activeDisplay.selectedItem = -1
         activeDisplay.selectedType = -1
@@ -301,7 +299,7 @@ Partial Public Class frmMain
 
         'then add selected element to the top of the lists
         activeDisplay.drawingOrderItem.Add(ThisItem)
-        activeDisplay.drawingOrderType.Add(2)
+        activeDisplay.drawingOrderType.Add(HUB_TYPE)
         ' Bringing to the front leaves the selection as it is and does not repaint here.
         signalUnsaved(True, Me, visualWindow.SelectedIndex)
     End Sub
@@ -447,8 +445,7 @@ Partial Public Class frmMain
 
         'then add selected element to the top of the lists
         activeDisplay.drawingOrderItem.Add(ThisItem)
-        ' This menu re-inserts the item with type code 3.
-        activeDisplay.drawingOrderType.Add(3)
+        activeDisplay.drawingOrderType.Add(CONNECTION_TYPE)
         signalUnsaved(True, Me, visualWindow.SelectedIndex)
     End Sub
 
@@ -468,8 +465,7 @@ Partial Public Class frmMain
 
         'then add selected element to the bottom of the lists
         activeDisplay.drawingOrderItem.Insert(0, ThisItem)
-        ' This menu re-inserts the item at the bottom with type code 3.
-        activeDisplay.drawingOrderType.Insert(0, 3)
+        activeDisplay.drawingOrderType.Insert(0, CONNECTION_TYPE)
         activeDisplay.selectedItem = -1
         activeDisplay.selectedType = -1
         activeDisplay.Refresh()
@@ -503,8 +499,7 @@ Partial Public Class frmMain
         Dim current As BoxArrowHubData
         i = activeDisplay.selectedItem
         drawType = activeDisplay.selectedType
-        ' Only proceeds for a hub selection, meaning an index of 0 or more and selectedType 2.
-        If i < 0 Or drawType <> 2 Then
+        If i < 0 Or drawType <> HUB_TYPE Then
             Exit Sub
         End If
         current = activeDisplay.myHubs(i)
@@ -520,7 +515,7 @@ Partial Public Class frmMain
         Dim current As BoxArrowHubData
         i = activeDisplay.selectedItem
         drawType = activeDisplay.selectedType
-        If i < 0 Or drawType <> 2 Then
+        If i < 0 Or drawType <> HUB_TYPE Then
             Exit Sub
         End If
         Using changeDialog As New dialogScaleBox
@@ -555,8 +550,7 @@ Partial Public Class frmMain
         Dim current As BoxArrowHubData
         i = activeDisplay.selectedItem
         drawType = activeDisplay.selectedType
-        ' Only proceeds when selectedType is 2.
-        If drawType < 0 Or drawType <> 2 Then
+        If drawType < 0 Or drawType <> HUB_TYPE Then
             Exit Sub
         End If
         current = activeDisplay.myHubs(i)
@@ -572,7 +566,7 @@ Partial Public Class frmMain
         Dim current As BoxArrowHubData
         i = activeDisplay.selectedItem
         drawType = activeDisplay.selectedType
-        If drawType < 0 Or drawType <> 2 Then
+        If drawType < 0 Or drawType <> HUB_TYPE Then
             Exit Sub
         End If
         current = activeDisplay.myHubs(i)
@@ -641,7 +635,7 @@ Partial Public Class frmMain
 
         'then add selected element to the top of the lists
         activeDisplay.drawingOrderItem.Add(ThisItem)
-        activeDisplay.drawingOrderType.Add(2)
+        activeDisplay.drawingOrderType.Add(HUB_TYPE)
         signalUnsaved(True, Me, visualWindow.SelectedIndex)
     End Sub
 
@@ -661,7 +655,7 @@ Partial Public Class frmMain
 
         'then add selected element to bottom of the lists
         activeDisplay.drawingOrderItem.Insert(0, ThisItem)
-        activeDisplay.drawingOrderType.Insert(0, 2)
+        activeDisplay.drawingOrderType.Insert(0, HUB_TYPE)
         activeDisplay.selectedItem = -1
         activeDisplay.selectedType = -1
         signalUnsaved(True, Me, visualWindow.SelectedIndex)
@@ -691,7 +685,7 @@ Partial Public Class frmMain
 
         ' selectedType 0 is a drawn graphic. For any other type, or when nothing is selected, the
         ' form shows defaults instead of the selection.
-        If activeDisplay.selectedType <> 0 Or activeDisplay.selectedItem < 0 Then
+        If activeDisplay.selectedType <> GRAPHIC_TYPE Or activeDisplay.selectedItem < 0 Then
             graphicsForm.FillDefault()
         Else
             graphicsForm.FillSelection(activeDisplay.DrawnGraphicsInfo(activeDisplay.selectedItem))
@@ -707,7 +701,7 @@ Partial Public Class frmMain
         i = activeDisplay.selectedItem
         drawType = activeDisplay.selectedType
         ' Only drawn graphics (selectedType 0) are transformed, and the path is changed in place.
-        If drawType < 0 Or drawType <> 0 Then
+        If drawType < 0 Or drawType <> GRAPHIC_TYPE Then
             Exit Sub
         End If
         current = activeDisplay.DrawnGraphics(i)
@@ -736,7 +730,7 @@ Partial Public Class frmMain
         Dim ResizeMatrix As Matrix
         i = activeDisplay.selectedItem
         drawType = activeDisplay.selectedType
-        If drawType < 0 Or drawType <> 0 Then
+        If drawType < 0 Or drawType <> GRAPHIC_TYPE Then
             Exit Sub
         End If
         current = activeDisplay.DrawnGraphics(i)
@@ -764,7 +758,7 @@ Partial Public Class frmMain
         Dim RotatePoint As Point
         i = activeDisplay.selectedItem
         drawType = activeDisplay.selectedType
-        If drawType < 0 Or drawType <> 0 Then
+        If drawType < 0 Or drawType <> GRAPHIC_TYPE Then
             Exit Sub
         End If
         current = activeDisplay.DrawnGraphics(i)
@@ -794,7 +788,7 @@ Partial Public Class frmMain
         Dim RotatePoint As Point
         i = activeDisplay.selectedItem
         drawType = activeDisplay.selectedType
-        If drawType < 0 Or drawType <> 0 Then
+        If drawType < 0 Or drawType <> GRAPHIC_TYPE Then
             Exit Sub
         End If
         current = activeDisplay.DrawnGraphics(i)
@@ -819,7 +813,7 @@ Partial Public Class frmMain
         Dim ResizeMatrix As Matrix
         i = activeDisplay.selectedItem
         drawType = activeDisplay.selectedType
-        If drawType < 0 Or drawType <> 0 Then
+        If drawType < 0 Or drawType <> GRAPHIC_TYPE Then
             Exit Sub
         End If
         current = activeDisplay.DrawnGraphics(i)
@@ -843,7 +837,7 @@ Partial Public Class frmMain
         Dim ResizeMatrix As Matrix
         i = activeDisplay.selectedItem
         drawType = activeDisplay.selectedType
-        If drawType < 0 Or drawType <> 0 Then
+        If drawType < 0 Or drawType <> GRAPHIC_TYPE Then
             Exit Sub
         End If
         current = activeDisplay.DrawnGraphics(i)

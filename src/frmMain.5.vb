@@ -23,7 +23,7 @@ Partial Public Class frmMain
         activeDisplay.drawingOrderItem.RemoveAt(selectedIndex)
         activeDisplay.drawingOrderType.RemoveAt(selectedIndex)
         activeDisplay.drawingOrderItem.Add(selectedValue)
-        activeDisplay.drawingOrderType.Add(0)
+        activeDisplay.drawingOrderType.Add(GRAPHIC_TYPE)
 
         signalUnsaved(True, Me, visualWindow.SelectedIndex)
     End Sub
@@ -35,7 +35,7 @@ Partial Public Class frmMain
         activeDisplay.drawingOrderItem.RemoveAt(selectedIndex)
         activeDisplay.drawingOrderType.RemoveAt(selectedIndex)
         activeDisplay.drawingOrderItem.Insert(0, selectedValue)
-        activeDisplay.drawingOrderType.Insert(0, 0)
+        activeDisplay.drawingOrderType.Insert(0, GRAPHIC_TYPE)
         activeDisplay.selectedItem = -1
         activeDisplay.selectedType = -1
         activeDisplay.Refresh()
@@ -150,25 +150,25 @@ Partial Public Class frmMain
         signalUnsaved(True, Me, visualWindow.SelectedIndex)
     End Sub
 
-    Private Sub BringToFrontToolStripMenuItem3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BringToFrontToolStripMenuItem3.Click   'bring a Hub to front
+    Private Sub BringToFrontToolStripMenuItem3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BringToFrontToolStripMenuItem3.Click   'bring a text label to front
         Dim selectedIndex As Integer
         Dim selectedValue As Integer = activeDisplay.selectedItem
         selectedIndex = activeDisplay.drawingOrderItem.IndexOf(selectedValue)
         activeDisplay.drawingOrderItem.RemoveAt(selectedIndex)
         activeDisplay.drawingOrderType.RemoveAt(selectedIndex)
         activeDisplay.drawingOrderItem.Add(selectedValue)
-        activeDisplay.drawingOrderType.Add(1)
+        activeDisplay.drawingOrderType.Add(TEXT_TYPE)
         signalUnsaved(True, Me, visualWindow.SelectedIndex)
     End Sub
 
-    Private Sub SendToBackToolStripMenuItem3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SendToBackToolStripMenuItem3.Click   'send an hub to back command
+    Private Sub SendToBackToolStripMenuItem3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SendToBackToolStripMenuItem3.Click   'send a text label to back command
         Dim selectedIndex As Integer
         Dim selectedValue As Integer = activeDisplay.selectedItem
         selectedIndex = activeDisplay.drawingOrderItem.IndexOf(selectedValue)
         activeDisplay.drawingOrderItem.RemoveAt(selectedIndex)
         activeDisplay.drawingOrderType.RemoveAt(selectedIndex)
         activeDisplay.drawingOrderItem.Insert(0, selectedValue)
-        activeDisplay.drawingOrderType.Insert(0, 1)
+        activeDisplay.drawingOrderType.Insert(0, TEXT_TYPE)
         activeDisplay.selectedItem = -1
         activeDisplay.selectedType = -1
         activeDisplay.Refresh()
@@ -221,7 +221,7 @@ Partial Public Class frmMain
         End If
         Dim selectedDisplay As visualDisplay
         selectedDisplay = DirectCast(visualWindow.SelectedTab.Controls.Item(0), visualDisplay)
-        If selectedDisplay.myModelType = 0 Then
+        If selectedDisplay.myModelType = PICTOGRAM_TYPE Then
             addImageTool.Visible = True
             addHubTool.Visible = False
             addConnectTool.Visible = False

@@ -69,7 +69,7 @@ Partial Public Class frmMain
         'Set the active display
         activeDisplay = CType(visualWindow.TabPages(0).Controls(0), visualDisplay)
         'if statement deals with the Add Image Button
-        If activeDisplay.myModelType = 0 Then
+        If activeDisplay.myModelType = PICTOGRAM_TYPE Then
             addImageTool.Visible = True
             addHubTool.Visible = False
             addConnectTool.Visible = False
@@ -471,15 +471,15 @@ Partial Public Class frmMain
         Dim minY As Integer
 
         ' drawingOrderItem and drawingOrderType are parallel lists. Entry i gives a key and a kind
-        ' (0 hub path, 1 user text, 2 box, 3 connection). An empty display leaves tempX and tempY
+        ' (0 graphic, 1 user text, 2 box, 3 connection). An empty display leaves tempX and tempY
         ' at 0.
         For i = 0 To activeDisplay.drawingOrderItem.Count - 1
             'Find the greatest (x, y) coordinate
             '"myItem" is an INDEX, not a "count"
             myItem = activeDisplay.drawingOrderItem(i) 'KeyIndex
             Select Case activeDisplay.drawingOrderType(i)
-                Case 0
-                    'Hub
+                Case GRAPHIC_TYPE
+                    'Graphic
                     curPath = activeDisplay.DrawnGraphics(myItem)
                     If curPath.GetBounds.X + curPath.GetBounds.Width > tempX Then
                         ' One pixel is added past the far edge. A path with X=100 and Width=50
@@ -489,7 +489,7 @@ Partial Public Class frmMain
                     If curPath.GetBounds.Y + curPath.GetBounds.Height > tempY Then
                         tempY = curPath.GetBounds.Y + curPath.GetBounds.Height + 1
                     End If
-                Case 1
+                Case TEXT_TYPE
                     'User Text
                     curPath = activeDisplay.UserTextGraphics(myItem)
                     If curPath.GetBounds.X + curPath.GetBounds.Width > tempX Then
@@ -498,9 +498,9 @@ Partial Public Class frmMain
                     If curPath.GetBounds.Y + curPath.GetBounds.Height > tempY Then
                         tempY = curPath.GetBounds.Y + curPath.GetBounds.Height + 1
                     End If
-                Case 2
+                Case HUB_TYPE
                     'Box
-                    If activeDisplay.myModelType <> 0 Then
+                    If activeDisplay.myModelType <> PICTOGRAM_TYPE Then
                         curPath = activeDisplay.myHubsGraphics(myItem)
                         If curPath.GetBounds.X + curPath.GetBounds.Width > tempX Then
                             tempX = curPath.GetBounds.X + curPath.GetBounds.Width + 1
@@ -531,7 +531,7 @@ Partial Public Class frmMain
                         'Move on to the next item
                         Continue For
                     End If
-                Case 3
+                Case CONNECTION_TYPE
                     'Connection
                     curPath = activeDisplay.myConnections(myItem)
                     If curPath.GetBounds.X + curPath.GetBounds.Width > tempX Then
@@ -639,10 +639,10 @@ Partial Public Class frmMain
         HubTypes.Add(curHubText.MyType, curHubText)
 
         'There's probably a smarter way to do this... but, for now...
-        '0=Custom
+        '0=Pictogram
         Dim myList As New List(Of String)
         ' ModelHubs keys: 0 holds no types, 1 the five types above, 2 only "State".
-        ModelHubs.Add(0, myList)
+        ModelHubs.Add(PICTOGRAM_TYPE, myList)
 
         '1=CYTANOR
         myList = New List(Of String)

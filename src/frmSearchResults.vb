@@ -85,7 +85,7 @@ Public Class frmSearchResults
     Private Sub searchTextbox_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles searchTextbox.KeyDown
 
         'if enter was pressed, begin search
-        If e.KeyValue = 13 Then
+        If e.KeyValue = Keys.Enter Then
             Dim search As String
             search = searchTextbox.Text
 
@@ -110,7 +110,7 @@ Public Class frmSearchResults
     Private Sub refineTextBox_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles refineTextBox.KeyDown
 
         'if enter was pressed, begin search
-        If e.KeyValue = 13 Then
+        If e.KeyValue = Keys.Enter Then
             Dim search As String
             search = refineTextBox.Text
 

@@ -279,7 +279,7 @@ Public Class visualDisplay
         End If
 
         Dim tempIndex As Integer
-        If selectedType = 0 And selectedItem > -1 Then
+        If selectedType = GRAPHIC_TYPE And selectedItem > -1 Then
             'Interpret key presses for graphics items
             Select Case e.KeyData
                 'Arrow keys move, Control with arrow keys rotates and resizes, backspace deletes.
@@ -434,7 +434,7 @@ Public Class visualDisplay
 
             End Select
             '---------------------------------------------------------------------------------------------------------------
-        ElseIf selectedItem > -1 And selectedType = 1 Then
+        ElseIf selectedItem > -1 And selectedType = TEXT_TYPE Then
             'Interpret arrow key and other presses for text items
             Dim thePath As Drawing2D.GraphicsPath
             Dim theText As textDisplayData
@@ -522,8 +522,8 @@ Public Class visualDisplay
                     frmMain.signalUnsaved(True, frmMain, 1)
             End Select
             theText = Nothing
-        ElseIf selectedType = 2 And selectedItem > -1 Then
-            If myModelType = 0 Then
+        ElseIf selectedType = HUB_TYPE And selectedItem > -1 Then
+            If myModelType = PICTOGRAM_TYPE Then
                 'Interpret key presses for bac icons
                 Dim theHubData As BoxArrowHubData = myHubs.Item(selectedItem)
                 Select Case e.KeyData
@@ -722,7 +722,7 @@ Public Class visualDisplay
                 End Select
                 theHub = Nothing
             End If
-        ElseIf selectedType = 3 And selectedItem > -1 Then
+        ElseIf selectedType = CONNECTION_TYPE And selectedItem > -1 Then
             Select Case e.KeyData
                 Case Keys.Back
                     ' deleteConnection also removes the connection's anchor points and its entries
@@ -732,7 +732,7 @@ Public Class visualDisplay
                 Case Else
                     'Skip
             End Select
-        ElseIf selectedType = 4 And selectedItem > -1 Then
+        ElseIf selectedType = ANCHOR_TYPE And selectedItem > -1 Then
             Select Case e.KeyData
                 Case Keys.Left
                     'Move the anchor point left with the arrow key
@@ -826,7 +826,7 @@ Public Class visualDisplay
                             DrawnGraphicsInfo.Add(dataToAdd.GraphicID, dataToAdd)
                             DrawnGraphics.Add(dataToAdd.GraphicID, pathToAdd)
                             drawingOrderItem.Add(dataToAdd.GraphicID)
-                            drawingOrderType.Add(0)
+                            drawingOrderType.Add(GRAPHIC_TYPE)
                             frmMain.signalUnsaved(True, frmMain, 1)
                         End If
                         newCustomShape = New ArrayList
@@ -865,14 +865,14 @@ Public Class visualDisplay
 
             frmMain.settingBackground = False
 
-            Dim resp As MsgBoxResult = MsgBox("This will replace the background image of the current display.", MsgBoxStyle.OkCancel Or MsgBoxStyle.Question, "CYTANOR")
+            Dim resp As MsgBoxResult = MsgBox("This will replace the background image of the current display.", MsgBoxStyle.OkCancel Or MsgBoxStyle.Question, frmMain.modelName)
             If resp = MsgBoxResult.Cancel Then Exit Sub
 
             Me.BackgroundImage = CType(m_dragObject.Image.Clone(), Image)
 
             'Not setting a background--make new HUB if correct MODELTYPE
         Else
-            If myModelType = 0 Then
+            If myModelType = PICTOGRAM_TYPE Then
                 'Icon Walkthrough style model type
                 Dim locationOnForm As Point = Me.PointToClient(New Point(drgevent.X, drgevent.Y))
                 ' Drag coordinates are in screen space. After PointToClient, the image is centred
@@ -914,8 +914,8 @@ Public Class visualDisplay
                 frmMain.activeIDList.Add(newHub.HubID)
                 'create hub by type and then set ID associated with a path.
                 selectedItem = newHub.HubID
-                selectedType = 2
-                drawingOrderType.Add(2)
+                selectedType = HUB_TYPE
+                drawingOrderType.Add(HUB_TYPE)
                 drawingOrderItem.Add(newHub.HubID)
                 System.Windows.Forms.Application.DoEvents()
                 m_dragObject.Dispose()
@@ -955,10 +955,10 @@ Public Class visualDisplay
                 newHub.Image = CType(m_dragObject.Image.Clone(), Image)
                 newHub.ShowImage = True
                 drawingOrderItem.Add(newHub.HubID)
-                drawingOrderType.Add(2)
+                drawingOrderType.Add(HUB_TYPE)
                 newHub.Text = insertText.TextBox1.Text.Clone
                 selectedItem = newHub.HubID
-                selectedType = 2
+                selectedType = HUB_TYPE
                 ' UpdateHubPath does nothing for an ID with no myHubsGraphics entry, so the empty
                 ' path added earlier must already exist at this call.
                 UpdateHubPath(newHub.HubID)
@@ -1037,7 +1037,7 @@ Public Class visualDisplay
     Protected Overrides Sub OnMouseDown(ByVal e As System.Windows.Forms.MouseEventArgs)
         'Handles what happens when any mouse button is pressed on the visualdisplay.
         If e.Button = System.Windows.Forms.MouseButtons.Left And frmMain.theSelectTool.Checked _
-            And ((selectedType = 0) And (selectedItem > -1)) _
+            And ((selectedType = GRAPHIC_TYPE) And (selectedItem > -1)) _
             And (frmMain.mNWRect.Contains(e.Location) _
             Or frmMain.mNERect.Contains(e.Location) Or frmMain.mSWRect.Contains(e.Location) _
             Or frmMain.mSERect.Contains(e.Location)) Then
@@ -1068,7 +1068,7 @@ Public Class visualDisplay
             End If
             isResizing = True
         ElseIf e.Button = System.Windows.Forms.MouseButtons.Left And frmMain.theSelectTool.Checked _
-            And ((selectedType = 2) And (selectedItem > -1)) _
+            And ((selectedType = HUB_TYPE) And (selectedItem > -1)) _
             And (frmMain.mNWRect.Contains(e.Location) _
             Or frmMain.mNERect.Contains(e.Location) Or frmMain.mSWRect.Contains(e.Location) _
             Or frmMain.mSERect.Contains(e.Location)) Then
@@ -1115,7 +1115,7 @@ Public Class visualDisplay
                     ii = myAnchorPoints.Keys.Item(jj)
                     If myAnchorPoints.Item(ii).Bounds.Contains(New Point(e.X, e.Y)) Then
                         selectedItem = ii
-                        selectedType = 4
+                        selectedType = ANCHOR_TYPE
                         Me.Cursor = Cursors.Cross
                         reDo = False
                         Exit Do
@@ -1127,9 +1127,9 @@ Public Class visualDisplay
                     jj = drawingOrderItem.Item(ii)
                     ' Lines are hit on their outline using Pens.Red, which is one pixel wide.
                     ' Shapes are also hit anywhere inside their fill area.
-                    If drawingOrderType.Item(ii) = 0 AndAlso ((DrawnGraphics.Item(jj).IsOutlineVisible(e.X, e.Y, System.Drawing.Pens.Red)) Or (DrawnGraphicsInfo.Item(jj).IsShape And DrawnGraphics.Item(jj).IsVisible(e.X, e.Y))) Then
+                    If drawingOrderType.Item(ii) = GRAPHIC_TYPE AndAlso ((DrawnGraphics.Item(jj).IsOutlineVisible(e.X, e.Y, System.Drawing.Pens.Red)) Or (DrawnGraphicsInfo.Item(jj).IsShape And DrawnGraphics.Item(jj).IsVisible(e.X, e.Y))) Then
                         selectedItem = jj
-                        selectedType = 0
+                        selectedType = GRAPHIC_TYPE
                         frmMain.graphicsForm.FillSelection(DrawnGraphicsInfo.Item(selectedItem))
                         ' The press point is the reference for dragging; OnMouseMove moves the
                         ' graphic by the change from it.
@@ -1137,36 +1137,36 @@ Public Class visualDisplay
                         sStartY = e.Y
                         reDo = False
                         Exit Do
-                    ElseIf drawingOrderType.Item(ii) = 1 AndAlso UserTextGraphics.Item(jj).IsVisible(e.X, e.Y) Then
+                    ElseIf drawingOrderType.Item(ii) = TEXT_TYPE AndAlso UserTextGraphics.Item(jj).IsVisible(e.X, e.Y) Then
                         selectedItem = jj
-                        selectedType = 1
+                        selectedType = TEXT_TYPE
                         ' The grab offset keeps the same point of the text under the cursor while
                         ' it is dragged.
                         offsetX = e.X - UserText(selectedItem).Location.X
                         offsetY = e.Y - UserText(selectedItem).Location.Y
                         reDo = False
                         Exit Do
-                    ElseIf drawingOrderType.Item(ii) = 2 And myModelType <> 0 AndAlso myHubsGraphics.Item(jj).IsVisible(e.X, e.Y) Then
+                    ElseIf drawingOrderType.Item(ii) = HUB_TYPE And myModelType <> PICTOGRAM_TYPE AndAlso myHubsGraphics.Item(jj).IsVisible(e.X, e.Y) Then
                         selectedItem = jj
-                        selectedType = 2
+                        selectedType = HUB_TYPE
                         offsetX = e.X - myHubs(selectedItem).Location.X
                         offsetY = e.Y - myHubs(selectedItem).Location.Y
                         reDo = False
                         Exit Do
-                    ElseIf drawingOrderType.Item(ii) = 2 And myModelType = 0 Then
+                    ElseIf drawingOrderType.Item(ii) = HUB_TYPE And myModelType = PICTOGRAM_TYPE Then
                         ' Walkthrough icons are hit-tested on their square BoundingRectangle
                         ' rather than on a path.
                         Dim tempRect As Rectangle = myHubs.Item(jj).BoundingRectangle
                         Dim tempRect2 As New Rectangle(e.X, e.Y, 1, 1)
                         If tempRect.IntersectsWith(tempRect2) Then
                             selectedItem = jj
-                            selectedType = 2
+                            selectedType = HUB_TYPE
                             reDo = False
                             Exit Do
                         End If
-                    ElseIf drawingOrderType.Item(ii) = 3 AndAlso myConnections(jj).IsOutlineVisible(e.X, e.Y, Pens.Red) Then
+                    ElseIf drawingOrderType.Item(ii) = CONNECTION_TYPE AndAlso myConnections(jj).IsOutlineVisible(e.X, e.Y, Pens.Red) Then
                         selectedItem = jj
-                        selectedType = 3
+                        selectedType = CONNECTION_TYPE
                         reDo = False
                         Exit Do
                     End If
@@ -1231,7 +1231,7 @@ Public Class visualDisplay
             myHubs.Add(newHub.HubID, newHub)
             myHubsGraphics.Add(newHub.HubID, New Drawing2D.GraphicsPath())
             drawingOrderItem.Add(newHub.HubID)
-            drawingOrderType.Add(2)
+            drawingOrderType.Add(HUB_TYPE)
             newHub.Text = insertText.TextBox1.Text.Clone
             newHub.ShowImage = False
             newHub.Location = New Point(e.X, e.Y)
@@ -1239,7 +1239,7 @@ Public Class visualDisplay
             frmMain.ClearToolBar()
             frmMain.theSelectTool.Checked = True
             selectedItem = newHub.HubID
-            selectedType = 2
+            selectedType = HUB_TYPE
             Me.Refresh()
             frmMain.signalUnsaved(True, frmMain, frmMain.visualWindow.SelectedIndex)
 
@@ -1261,17 +1261,17 @@ Public Class visualDisplay
                     Exit For
                 End If
                 Dim tempInt2 As Integer = drawingOrderItem(i)
-                If drawingOrderType.Item(i) = 0 Then Continue For    'Graphics are N/A
-                If drawingOrderType.Item(i) = 1 Then Continue For    'Text is N/A
+                If drawingOrderType.Item(i) = GRAPHIC_TYPE Then Continue For    'Graphics are N/A
+                If drawingOrderType.Item(i) = TEXT_TYPE Then Continue For    'Text is N/A
                 ' The first click on a hub selects it as the start. A later click on another hub
                 ' makes the connection.
-                If drawingOrderType.Item(i) = 2 AndAlso myHubsGraphics(tempInt2).IsVisible(e.X, e.Y) And selectedItem < 0 Then
+                If drawingOrderType.Item(i) = HUB_TYPE AndAlso myHubsGraphics(tempInt2).IsVisible(e.X, e.Y) And selectedItem < 0 Then
                     'Register first hub location...we are adding a connection to it.
                     selectedItem = tempInt2
-                    selectedType = 2
+                    selectedType = HUB_TYPE
                     Me.Invalidate(frmMain.EvenBiggerRectangle(Rectangle.Ceiling(myHubsGraphics(tempInt2).GetBounds())))
                     Exit For 'don't look for other items.
-                ElseIf drawingOrderType.Item(i) = 2 AndAlso myHubsGraphics(tempInt2).IsVisible(e.X, e.Y) And selectedItem > -1 Then
+                ElseIf drawingOrderType.Item(i) = HUB_TYPE AndAlso myHubsGraphics(tempInt2).IsVisible(e.X, e.Y) And selectedItem > -1 Then
                     'If the first show isn't the first point, then add the connection information to the bac icons.
                     'If the items are the same, then simply exit the subroutine.
                     If selectedItem = tempInt2 Or myHubs(selectedItem).ConnectedHubs.Contains(tempInt2) Then Exit Sub
@@ -1364,7 +1364,7 @@ Public Class visualDisplay
                     frmMain.ClearToolBar()
                     frmMain.theSelectTool.Checked = True
                     selectedItem = anchorID
-                    selectedType = 4
+                    selectedType = ANCHOR_TYPE
                     Exit For
                 End If
             Next
@@ -1397,7 +1397,7 @@ Public Class visualDisplay
                     image1 = select1
                 Catch exp As Exception
                     'The file type of the image was not correct or corrupted bits.
-                    MsgBox("Image file is corrupt or unsupported!", MsgBoxStyle.Critical, "CYTANOR")
+                    MsgBox("Image file is corrupt or unsupported!", MsgBoxStyle.Critical, frmMain.modelName)
                 End Try
 
                 ' pointSet(3) declares four elements, indices 0 to 3: top-left, top-right,
@@ -1436,9 +1436,9 @@ Public Class visualDisplay
                 ' UpdateHubPath the first time this hub is drawn.
                 myHubs.Add(newHub.HubID, newHub)
                 drawingOrderItem.Add(newHub.HubID)
-                drawingOrderType.Add(2)
+                drawingOrderType.Add(HUB_TYPE)
                 selectedItem = newHub.HubID
-                selectedType = 2
+                selectedType = HUB_TYPE
                 System.Windows.Forms.Application.DoEvents()
                 frmMain.addImageTool.Checked = False
                 'Make sure the icon remains as the active tool.
@@ -1472,56 +1472,56 @@ Public Class visualDisplay
                 ' A right-click keeps the current selection when the cursor is still over it; the
                 ' empty branches are those cases. Otherwise it reselects the topmost item under
                 ' the cursor, or nothing.
-                If selectedItem > -1 And selectedType = 0 AndAlso DrawnGraphics.Item(selectedItem).IsVisible(e.X, e.Y) Then
-                ElseIf selectedItem > -1 And selectedType = 1 AndAlso UserTextGraphics.Item(selectedItem).IsVisible(e.X, e.Y) Then
-                ElseIf selectedItem > -1 And selectedType = 2 And myModelType <> 0 AndAlso myHubsGraphics.Item(selectedItem).IsVisible(e.X, e.Y) Then
-                ElseIf selectedItem > -1 And selectedType = 2 And myModelType = 0 AndAlso myHubs.Item(selectedItem).BoundingRectangle.Contains(New Point(e.X, e.Y)) Then
-                ElseIf selectedItem > -1 And selectedType = 3 AndAlso myConnections(selectedItem).IsOutlineVisible(e.X, e.Y, Pens.Red) Then
+                If selectedItem > -1 And selectedType = GRAPHIC_TYPE AndAlso DrawnGraphics.Item(selectedItem).IsVisible(e.X, e.Y) Then
+                ElseIf selectedItem > -1 And selectedType = TEXT_TYPE AndAlso UserTextGraphics.Item(selectedItem).IsVisible(e.X, e.Y) Then
+                ElseIf selectedItem > -1 And selectedType = HUB_TYPE And myModelType <> PICTOGRAM_TYPE AndAlso myHubsGraphics.Item(selectedItem).IsVisible(e.X, e.Y) Then
+                ElseIf selectedItem > -1 And selectedType = HUB_TYPE And myModelType = PICTOGRAM_TYPE AndAlso myHubs.Item(selectedItem).BoundingRectangle.Contains(New Point(e.X, e.Y)) Then
+                ElseIf selectedItem > -1 And selectedType = CONNECTION_TYPE AndAlso myConnections(selectedItem).IsOutlineVisible(e.X, e.Y, Pens.Red) Then
                 Else
                     selectedItem = -1
                     selectedType = -1
                     'Reselection process
                     For tempCount As Integer = drawingOrderItem.Count - 1 To 0 Step -1
                         Dim spot As Integer = drawingOrderItem(tempCount)
-                        If drawingOrderType.Item(tempCount) = 0 AndAlso ((DrawnGraphics.Item(spot).IsOutlineVisible(e.X, e.Y, System.Drawing.Pens.Red)) Or (DrawnGraphicsInfo.Item(spot).IsShape And DrawnGraphics.Item(spot).IsVisible(e.X, e.Y))) Then
+                        If drawingOrderType.Item(tempCount) = GRAPHIC_TYPE AndAlso ((DrawnGraphics.Item(spot).IsOutlineVisible(e.X, e.Y, System.Drawing.Pens.Red)) Or (DrawnGraphicsInfo.Item(spot).IsShape And DrawnGraphics.Item(spot).IsVisible(e.X, e.Y))) Then
                             selectedItem = spot
-                            selectedType = 0
+                            selectedType = GRAPHIC_TYPE
                             Exit For
-                        ElseIf drawingOrderType.Item(tempCount) = 1 AndAlso UserTextGraphics.Item(spot).IsVisible(e.X, e.Y) Then
+                        ElseIf drawingOrderType.Item(tempCount) = TEXT_TYPE AndAlso UserTextGraphics.Item(spot).IsVisible(e.X, e.Y) Then
                             selectedItem = spot
-                            selectedType = 1
+                            selectedType = TEXT_TYPE
                             Exit For
-                        ElseIf drawingOrderType.Item(tempCount) = 2 And myModelType <> 0 AndAlso myHubsGraphics.Item(spot).IsVisible(e.X, e.Y) Then
+                        ElseIf drawingOrderType.Item(tempCount) = HUB_TYPE And myModelType <> PICTOGRAM_TYPE AndAlso myHubsGraphics.Item(spot).IsVisible(e.X, e.Y) Then
                             selectedItem = spot
-                            selectedType = 2
+                            selectedType = HUB_TYPE
                             Exit For
-                        ElseIf drawingOrderType.Item(tempCount) = 2 And myModelType = 0 Then
+                        ElseIf drawingOrderType.Item(tempCount) = HUB_TYPE And myModelType = PICTOGRAM_TYPE Then
                             Dim tempRect As Rectangle = myHubs.Item(spot).BoundingRectangle
                             If tempRect.Contains(New Point(e.X, e.Y)) Then
                                 selectedItem = spot
-                                selectedType = 2
+                                selectedType = HUB_TYPE
                                 Exit For
                             End If
-                        ElseIf drawingOrderType.Item(tempCount) = 3 AndAlso myConnections(spot).IsOutlineVisible(e.X, e.Y, Pens.Red) Then
+                        ElseIf drawingOrderType.Item(tempCount) = CONNECTION_TYPE AndAlso myConnections(spot).IsOutlineVisible(e.X, e.Y, Pens.Red) Then
                             selectedItem = spot
-                            selectedType = 3
+                            selectedType = CONNECTION_TYPE
                             Exit For
                         End If
                     Next
                 End If
                 'Popup the menu for the background, depending on which derivitive is active
-                If selectedItem > -1 And selectedType = 0 Then
+                If selectedItem > -1 And selectedType = GRAPHIC_TYPE Then
                     ' ContextMenuStrip is shown after the right button is released, so assigning
                     ' it during the press chooses the menu for this click.
                     frmMain.graphicsForm.FillSelection(DrawnGraphicsInfo.Item(selectedItem))
                     Me.ContextMenuStrip = frmMain.graphicsMenuStrip
-                ElseIf selectedItem > -1 And selectedType = 1 Then
+                ElseIf selectedItem > -1 And selectedType = TEXT_TYPE Then
                     frmMain.activeDisplay.ContextMenuStrip = frmMain.userTextContextStrip
-                ElseIf selectedItem > -1 And selectedType = 2 And myModelType <> 0 Then
+                ElseIf selectedItem > -1 And selectedType = HUB_TYPE And myModelType <> PICTOGRAM_TYPE Then
                     frmMain.activeDisplay.ContextMenuStrip = frmMain.boxArrowMenuStrip
-                ElseIf selectedItem > -1 And selectedType = 2 And myModelType = 0 Then
+                ElseIf selectedItem > -1 And selectedType = HUB_TYPE And myModelType = PICTOGRAM_TYPE Then
                     frmMain.activeDisplay.ContextMenuStrip = frmMain.picIconMenuStrip
-                ElseIf selectedItem > -1 And selectedType = 3 Then
+                ElseIf selectedItem > -1 And selectedType = CONNECTION_TYPE Then
                     frmMain.activeDisplay.ContextMenuStrip = frmMain.connectMenuStrip
                 Else
                     frmMain.activeDisplay.ContextMenuStrip = frmMain.backgroundMenuStrip
@@ -1536,7 +1536,7 @@ Public Class visualDisplay
         'Handle resizing pieces of an object (graphic, hub), moving objects (dragging and reconizing resize pieces), and creating new objects
 
         'Resize or move a selected box-arrow hub while the left button is held.
-        If selectedType = 2 And selectedItem > -1 And Not frmMain.addConnectTool.Checked And e.Button = System.Windows.Forms.MouseButtons.Left And Not myModelType = 0 Then
+        If selectedType = HUB_TYPE And selectedItem > -1 And Not frmMain.addConnectTool.Checked And e.Button = System.Windows.Forms.MouseButtons.Left And Not myModelType = PICTOGRAM_TYPE Then
             'Check to see if a selected icon is being resized instead.
             doingSomething = True
             Dim gp As BoxArrowHubData = myHubs.Item(selectedItem)
@@ -1596,7 +1596,7 @@ Public Class visualDisplay
             End If
             '-------------------------------------------------
             'PROCESS AN ICON 'PICTURE' OF A BOX-ARROW HUB TO DRAG OUT OF THE VISUALEDIT WINDOW.
-        ElseIf selectedType = 2 And selectedItem > -1 And Not frmMain.addConnectTool.Checked And e.Button = System.Windows.Forms.MouseButtons.Left And myModelType = 0 And draggingImage = False Then
+        ElseIf selectedType = HUB_TYPE And selectedItem > -1 And Not frmMain.addConnectTool.Checked And e.Button = System.Windows.Forms.MouseButtons.Left And myModelType = PICTOGRAM_TYPE And draggingImage = False Then
             ' Dragging a walkthrough icon removes it from the canvas and starts a drag-and-drop
             ' that carries its image, corners, scale, angle, text and HubID.
             Dim RTempHub As BoxArrowHubData = myHubs(selectedItem)
@@ -1728,23 +1728,23 @@ Public Class visualDisplay
                 Next
                 For ii = drawingOrderItem.Count - 1 To 0 Step -1
                     jj = drawingOrderItem.Item(ii)
-                    If drawingOrderType.Item(ii) = 0 AndAlso ((DrawnGraphics.Item(jj).IsOutlineVisible(e.X, e.Y, System.Drawing.Pens.Red)) Or (DrawnGraphicsInfo.Item(jj).IsShape And DrawnGraphics.Item(jj).IsVisible(e.X, e.Y))) Then
+                    If drawingOrderType.Item(ii) = GRAPHIC_TYPE AndAlso ((DrawnGraphics.Item(jj).IsOutlineVisible(e.X, e.Y, System.Drawing.Pens.Red)) Or (DrawnGraphicsInfo.Item(jj).IsShape And DrawnGraphics.Item(jj).IsVisible(e.X, e.Y))) Then
                         graphicObject = jj
                         reDo = False
                         Exit Do
-                    ElseIf drawingOrderType.Item(ii) = 1 AndAlso UserTextGraphics.Item(jj).IsVisible(e.X, e.Y) Then
+                    ElseIf drawingOrderType.Item(ii) = TEXT_TYPE AndAlso UserTextGraphics.Item(jj).IsVisible(e.X, e.Y) Then
                         userTextObject = jj
                         Exit Do
-                    ElseIf drawingOrderType.Item(ii) = 2 And myModelType <> 0 AndAlso myHubsGraphics.Item(jj).IsVisible(e.X, e.Y) Then
+                    ElseIf drawingOrderType.Item(ii) = HUB_TYPE And myModelType <> PICTOGRAM_TYPE AndAlso myHubsGraphics.Item(jj).IsVisible(e.X, e.Y) Then
                         userTextObject = jj
-                    ElseIf drawingOrderType.Item(ii) = 2 And myModelType = 0 Then
+                    ElseIf drawingOrderType.Item(ii) = HUB_TYPE And myModelType = PICTOGRAM_TYPE Then
                         Dim tempRect As Rectangle = myHubs.Item(jj).BoundingRectangle
                         Dim tempRect2 As New Rectangle(e.X, e.Y, 1, 1)
                         If tempRect.IntersectsWith(tempRect2) Then
                             userTextObject = jj
                             Exit Do
                         End If
-                    ElseIf drawingOrderType.Item(ii) = 3 AndAlso myConnections(jj).IsOutlineVisible(e.X, e.Y, Pens.Red) Then
+                    ElseIf drawingOrderType.Item(ii) = CONNECTION_TYPE AndAlso myConnections(jj).IsOutlineVisible(e.X, e.Y, Pens.Red) Then
                         graphicObject = jj
                         Exit Do
                     End If
@@ -1874,7 +1874,7 @@ Public Class visualDisplay
                     tempGP = Nothing
                 End If
                 'Normal Select Tool Dragging
-            ElseIf frmMain.theSelectTool.Checked And e.Button = System.Windows.Forms.MouseButtons.Left And selectedItem > -1 And selectedType = 0 Then
+            ElseIf frmMain.theSelectTool.Checked And e.Button = System.Windows.Forms.MouseButtons.Left And selectedItem > -1 And selectedType = GRAPHIC_TYPE Then
                 Me.Cursor = Cursors.Cross
                 Dim theGraphicsPath As Drawing2D.GraphicsPath = DrawnGraphics.Item(selectedItem)
                 Dim theBounds As RectangleF = theGraphicsPath.GetBounds()
@@ -1894,7 +1894,7 @@ Public Class visualDisplay
                 sStartY = e.Y
                 theGraphicsPath = Nothing
                 doingSomething = True
-            ElseIf frmMain.theSelectTool.Checked And e.Button = MouseButtons.Left And selectedItem > -1 And selectedType = 1 Then
+            ElseIf frmMain.theSelectTool.Checked And e.Button = MouseButtons.Left And selectedItem > -1 And selectedType = TEXT_TYPE Then
                 'Normal Select Tool Dragging Text
                 Me.Cursor = Cursors.Cross
                 Dim theText As textDisplayData = UserText.Item(selectedItem)
@@ -1903,7 +1903,7 @@ Public Class visualDisplay
                 'Draw again as dragged.
                 Me.Refresh()
                 doingSomething = True
-            ElseIf frmMain.theSelectTool.Checked And e.Button = MouseButtons.Left And (selectedType = 4 And selectedItem > -1) Then
+            ElseIf frmMain.theSelectTool.Checked And e.Button = MouseButtons.Left And (selectedType = ANCHOR_TYPE And selectedItem > -1) Then
                 'Normal Select Tool dragging a point.
                 Dim thePoint As New Point
                 thePoint.X = e.X
@@ -1925,9 +1925,9 @@ Public Class visualDisplay
                 'Move through z-order list while mouse button is not pressed and look for hubs.
                 For i As Integer = drawingOrderItem.Count - 1 To 0 Step -1
                     Dim tempInt2 As Integer = drawingOrderItem(i)
-                    If drawingOrderType.Item(i) = 0 Then Continue For
-                    If drawingOrderType.Item(i) = 1 Then Continue For
-                    If drawingOrderType.Item(i) = 2 AndAlso myHubsGraphics(tempInt2).IsVisible(e.X, e.Y) Then
+                    If drawingOrderType.Item(i) = GRAPHIC_TYPE Then Continue For
+                    If drawingOrderType.Item(i) = TEXT_TYPE Then Continue For
+                    If drawingOrderType.Item(i) = HUB_TYPE AndAlso myHubsGraphics(tempInt2).IsVisible(e.X, e.Y) Then
                         Me.Cursor = Cursors.Hand
                         Exit For 'don't look for other items.
                     Else
@@ -1969,7 +1969,7 @@ Public Class visualDisplay
             DrawnGraphicsInfo.Add(dataToAdd.GraphicID, dataToAdd)
             DrawnGraphics.Add(dataToAdd.GraphicID, pathToAdd)
             drawingOrderItem.Add(dataToAdd.GraphicID)
-            drawingOrderType.Add(0)
+            drawingOrderType.Add(GRAPHIC_TYPE)
             cursorGraphics.Reset()
             Me.Invalidate()
         ElseIf e.Button = System.Windows.Forms.MouseButtons.Left And frmMain.theRectangleTool.Checked Then
@@ -2002,7 +2002,7 @@ Public Class visualDisplay
             DrawnGraphicsInfo.Add(dataToAdd.GraphicID, dataToAdd)
             DrawnGraphics.Add(dataToAdd.GraphicID, pathToAdd)
             drawingOrderItem.Add(dataToAdd.GraphicID)
-            drawingOrderType.Add(0)
+            drawingOrderType.Add(GRAPHIC_TYPE)
             cursorGraphics.Reset()
             Me.Invalidate()
         ElseIf e.Button = System.Windows.Forms.MouseButtons.Left And frmMain.theEllipseTool.Checked Then
@@ -2031,7 +2031,7 @@ Public Class visualDisplay
             DrawnGraphicsInfo.Add(dataToAdd.GraphicID, dataToAdd)
             DrawnGraphics.Add(dataToAdd.GraphicID, pathToAdd)
             drawingOrderItem.Add(dataToAdd.GraphicID)
-            drawingOrderType.Add(0)
+            drawingOrderType.Add(GRAPHIC_TYPE)
             cursorGraphics.Reset()
             Me.Invalidate()
         ElseIf e.Button = System.Windows.Forms.MouseButtons.Left And frmMain.mPencilTool.Checked Then
@@ -2052,7 +2052,7 @@ Public Class visualDisplay
             DrawnGraphicsInfo.Add(dataToAdd.GraphicID, dataToAdd)
             DrawnGraphics.Add(dataToAdd.GraphicID, pathToAdd)
             drawingOrderItem.Add(dataToAdd.GraphicID)
-            drawingOrderType.Add(0)
+            drawingOrderType.Add(GRAPHIC_TYPE)
             cursorGraphics.Reset()
             Me.Invalidate()
             'Handles what happens to other items when the Left Mouse button is released
@@ -2077,11 +2077,11 @@ Public Class visualDisplay
             UserTextGraphics.Add(textToAdd.TextID, New System.Drawing.Drawing2D.GraphicsPath)
             textToAdd.Text = textEntered.inputTextBox.Text
             drawingOrderItem.Add(textToAdd.TextID)
-            drawingOrderType.Add(1)
+            drawingOrderType.Add(TEXT_TYPE)
             textToAdd.Location = New Point(e.X, e.Y)
             frmMain.signalUnsaved(True, frmMain, 1)
             'An anchor point has just been added.
-        ElseIf frmMain.addAnchorTool.Checked AndAlso (selectedItem > -1) And selectedType = 4 Then
+        ElseIf frmMain.addAnchorTool.Checked AndAlso (selectedItem > -1) And selectedType = ANCHOR_TYPE Then
             'Change active tool back to select tool after entering a connection point.
             frmMain.addAnchorTool.Checked = False
             frmMain.theSelectTool.Checked = True
@@ -2111,7 +2111,7 @@ Public Class visualDisplay
             ii = drawingOrderItem.Item(kk)
             jj = drawingOrderType.Item(kk)
             Select Case jj
-                Case 0
+                Case GRAPHIC_TYPE
                     ' Draw a graphic.
                     If Not DrawnGraphics.Keys.Contains(ii) Then
                         ' A graphic whose path is missing is rebuilt from the point and type
@@ -2190,7 +2190,7 @@ Public Class visualDisplay
 
                     '-----------------------------------
                     ' Draw a piece of text.
-                Case 1
+                Case TEXT_TYPE
                     ' A text item without a path gets one here, so hit-testing and selection work
                     ' after the first paint.
                     If Not UserTextGraphics.Keys.Contains(ii) Then
@@ -2225,14 +2225,14 @@ Public Class visualDisplay
                     sBr.Dispose()
                     '-----------------------------------
                     'Draw a Box-Arrow style hub
-                Case 2
+                Case HUB_TYPE
                     Dim theHubData As BoxArrowHubData = myHubs.Item(ii)
                     If Not myHubsGraphics.Keys.Contains(ii) Then
                         myHubsGraphics.Add(ii, New System.Drawing.Drawing2D.GraphicsPath)
                         UpdateHubPath(ii)
                     End If
                     'Handle the iconwalkthu process
-                    If myModelType = 0 Then
+                    If myModelType = PICTOGRAM_TYPE Then
                         'Do the walkthrough style icon selection and processing here.
                         Dim TempPoints(2) As Point
                         TempPoints(0) = theHubData.PointSet(0)
@@ -2354,7 +2354,7 @@ Public Class visualDisplay
                     ' Restore the untransformed state.
                     e.Graphics.ResetTransform()
                     theHubData = Nothing
-                Case 3
+                Case CONNECTION_TYPE
                     'Draw box arrows and connections
                     If Not (myConnections.Keys.Contains(ii)) Then
                         myConnections.Add(ii, New Drawing2D.GraphicsPath)
@@ -2520,7 +2520,7 @@ Public Class visualDisplay
 
         p3.Dispose()
 
-        If selectedType = 0 And selectedItem > -1 Then
+        If selectedType = GRAPHIC_TYPE And selectedItem > -1 Then
             Dim gp As Drawing2D.GraphicsPath = DrawnGraphics.Item(selectedItem)
             Dim bds As RectangleF = gp.GetBounds
             ' selectBox is recomputed on every paint of a selected graphic. OnMouseDown reads it
@@ -2532,16 +2532,16 @@ Public Class visualDisplay
             selectPath = CType(frmMain.MakeSelectionPath(selectBox, True), Drawing2D.GraphicsPath)
             e.Graphics.DrawPath(frmMain.m_SelectionPen, selectPath)
             selectPath.Dispose()
-        ElseIf selectedType = 1 And selectedItem > -1 Then
+        ElseIf selectedType = TEXT_TYPE And selectedItem > -1 Then
             Dim selectPath As Drawing2D.GraphicsPath
             selectPath = UserTextGraphics(selectedItem)
             e.Graphics.DrawPath(frmMain.m_SelectionPen, selectPath)
-        ElseIf selectedType = 2 And selectedItem > -1 And myModelType = 0 Then
+        ElseIf selectedType = HUB_TYPE And selectedItem > -1 And myModelType = PICTOGRAM_TYPE Then
             Dim selectPath As Drawing2D.GraphicsPath
             selectPath = CType(frmMain.MakeSelectionPath(Rectangle.Round(myHubs.Item(selectedItem).BoundingRectangle), False), Drawing2D.GraphicsPath)
             e.Graphics.DrawPath(frmMain.m_SelectionPen, selectPath)
             selectPath.Dispose()
-        ElseIf selectedType = 2 And selectedItem > -1 And Not myModelType = 0 Then
+        ElseIf selectedType = HUB_TYPE And selectedItem > -1 And Not myModelType = PICTOGRAM_TYPE Then
             Dim gp As Drawing2D.GraphicsPath = myHubsGraphics.Item(selectedItem)
             Dim bds As RectangleF = gp.GetBounds
             ' hubRect is kept for OnMouseDown, which computes the hub resize offsets from the
@@ -2552,7 +2552,7 @@ Public Class visualDisplay
             selectPath = CType(frmMain.MakeSelectionPath(hubRect, True), Drawing2D.GraphicsPath)
             e.Graphics.DrawPath(frmMain.m_SelectionPen, selectPath)
             selectPath.Dispose()
-        ElseIf selectedType = 3 And selectedItem > -1 Then
+        ElseIf selectedType = CONNECTION_TYPE And selectedItem > -1 Then
             Dim gp As Drawing2D.GraphicsPath = myConnections.Item(selectedItem)
             Dim bds As RectangleF = gp.GetBounds
             ' This local hubRect leaves the field of the same name unchanged.
@@ -2561,7 +2561,7 @@ Public Class visualDisplay
             selectPath = CType(frmMain.MakeSelectionPath(hubRect, False), Drawing2D.GraphicsPath)
             e.Graphics.DrawPath(frmMain.m_SelectionPen, selectPath)
             selectPath.Dispose()
-        ElseIf selectedType = 4 And selectedItem > -1 Then
+        ElseIf selectedType = ANCHOR_TYPE And selectedItem > -1 Then
             Dim selectPath As Drawing2D.GraphicsPath
             Dim selectBox As RectangleF = myAnchorPoints.Item(selectedItem).Bounds
             selectPath = CType(frmMain.MakeSelectionPath(selectBox, False), Drawing2D.GraphicsPath)
@@ -2673,7 +2673,7 @@ Public Class visualDisplay
     ''' Other selection types are left as they are.
     ''' </summary>
     Public Sub clearGraphics()
-        If selectedType <> 0 OrElse selectedItem < 0 Then
+        If selectedType <> GRAPHIC_TYPE OrElse selectedItem < 0 Then
             Exit Sub
         End If
         Dim invRect As Rectangle = frmMain.EvenBiggerRectangle(Rectangle.Ceiling(DrawnGraphics.Item(selectedItem).GetBounds))
@@ -2682,7 +2682,7 @@ Public Class visualDisplay
     End Sub
 
     Public Sub clearText()
-        If selectedType <> 1 OrElse selectedItem < 0 Then
+        If selectedType <> TEXT_TYPE OrElse selectedItem < 0 Then
             Exit Sub
         End If
         Dim beforeInvalidateRect As Rectangle = System.Drawing.Rectangle.Ceiling(UserTextGraphics.Item(selectedItem).GetBounds)
@@ -2692,11 +2692,11 @@ Public Class visualDisplay
     End Sub
 
     Public Sub clearHubs()
-        If selectedType <> 2 OrElse selectedItem < 0 Then
+        If selectedType <> HUB_TYPE OrElse selectedItem < 0 Then
             Exit Sub
         End If
         Dim invRect As Rectangle
-        If Not (myModelType = 0) Then
+        If Not (myModelType = PICTOGRAM_TYPE) Then
             invRect = frmMain.EvenBiggerRectangle(Rectangle.Ceiling(myHubsGraphics.Item(selectedItem).GetBounds))
         Else
             invRect = frmMain.EvenBiggerRectangle(Rectangle.Ceiling((myHubs.Item(selectedItem).BoundingRectangle)))
@@ -2706,7 +2706,7 @@ Public Class visualDisplay
     End Sub
 
     Public Sub clearArrows()
-        If selectedType <> 3 OrElse selectedItem < 0 Then
+        If selectedType <> CONNECTION_TYPE OrElse selectedItem < 0 Then
             Exit Sub
         End If
         Dim invRect As Rectangle = frmMain.EvenBiggerRectangle(Rectangle.Ceiling(myConnections.Item(selectedItem).GetBounds))
@@ -2715,7 +2715,7 @@ Public Class visualDisplay
     End Sub
 
     Private Sub clearPoints()
-        If selectedType <> 4 OrElse selectedItem < 0 Then
+        If selectedType <> ANCHOR_TYPE OrElse selectedItem < 0 Then
             Exit Sub
         End If
         Dim invRect As Rectangle
@@ -3080,7 +3080,7 @@ Public Class visualDisplay
             myHubsGraphics.Item(theID).Dispose()
             myHubsGraphics(theID) = New Drawing2D.GraphicsPath
             'Handle the iconwalkthu process
-            If Not myModelType = 0 Then
+            If Not myModelType = PICTOGRAM_TYPE Then
                 'Make the Matrix prototype for rotations and translations.
                 Dim matrx As New Matrix(1.0!, 0.0!, 0.0!, 1.0!, 0.0!, 0.0!)
                 'Set the outline around the hub with a complete rectangle.

@@ -16,7 +16,7 @@ Public Class BoxArrowTests
     Private Shared Sub NewHubType(ByVal name As String)
         Named(name)
         Ui.Answer(Of frmHubProperties)(Sub(p)
-                                           p.boxShape.SelectedIndex = 2
+                                           p.boxShape.SelectedIndex = BoxArrowHubType.HubShape.Circle
                                            p.OK_Button.PerformClick()
                                        End Sub)
     End Sub
@@ -94,7 +94,7 @@ Public Class BoxArrowTests
                    NewModel("genericBoxArrow")
                    AddHubTypes("Pond", "Lake")
                    Assert.Equal({"Pond", "Lake"}, Main.ModelHubs(Main.custBoxArrowIndex))
-                   Assert.Equal(2, Main.HubTypes("Lake").Shape)
+                   Assert.Equal(CInt(BoxArrowHubType.HubShape.Circle), Main.HubTypes("Lake").Shape)
                    Dim hub As BoxArrowHubData = AddHub(40, 40, "Rain", 0)
                    Press(MouseButtons.Right, 45, 45)
 

@@ -51,7 +51,7 @@ Public Class DrawingTests
                    Dim label As textDisplayData = d.UserText.Values.Single()
                    Assert.Equal("Wetland", label.Text)
                    Assert.Equal(New Point(150, 250), label.Location)
-                   Assert.Equal(1, d.drawingOrderType.Last())
+                   Assert.Equal(TEXT_TYPE, d.drawingOrderType.Last())
                End Sub)
     End Sub
 
@@ -107,7 +107,7 @@ Public Class DrawingTests
                    Assert.Equal({box, line}, d.drawingOrderItem)
                    Main.SendToBackToolStripMenuItem1.PerformClick()
                    Assert.Equal({line, box}, d.drawingOrderItem)
-                   Assert.Equal({0, 0}, d.drawingOrderType)
+                   Assert.Equal({GRAPHIC_TYPE, GRAPHIC_TYPE}, d.drawingOrderType)
 
                    ' Up stops once a graphic is wholly above the top edge, and Down brings it back.
                    Dim top As Integer = Draw(Main.theLineTool, 300, 1, 340, 1)

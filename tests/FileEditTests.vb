@@ -277,7 +277,7 @@ Public Class FileEditTests
                    Assert.Equal("Reef", first.mUserText.Values(0).Text)
                    Dim rect As graphicsData = first.mDrawnGraphicsInfo.Values(0)
                    Assert.Equal(New RectangleF(20, 250, 40, 30), New Drawing2D.GraphicsPath(rect.Points, rect.Types).GetBounds())
-                   Assert.Equal({2, 2, 3, 1, 0}, first.mDrawingOrderType)
+                   Assert.Equal({HUB_TYPE, HUB_TYPE, CONNECTION_TYPE, TEXT_TYPE, GRAPHIC_TYPE}, first.mDrawingOrderType)
                    Assert.Equal(Main.md.HubTypes.Keys, back.HubTypes.Keys)
                End Sub)
     End Sub
