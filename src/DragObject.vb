@@ -107,7 +107,7 @@ Public Class DragObject
 #End Region
 
 
-    Public Overloads Property Image() As Bitmap
+    Public Property Image() As Bitmap
         Get
             Return m_image
         End Get

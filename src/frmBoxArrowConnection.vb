@@ -136,8 +136,7 @@ Public Class frmBoxArrowConnection
         ' The selected item must index an existing link whose Ends holds two entries. A Style
         ' outside 0 to 4, an end outside 0 to 2, or a width outside the width box range throws
         ' here.
-        Dim selection = frmMain.activeDisplay.selectedItem
-        Dim connectInfo As BoxArrowConnectInfo = frmMain.activeDisplay.myConnectionInfo(selection)
+        Dim connectInfo As BoxArrowConnectInfo = frmMain.activeDisplay.myConnectionInfo(frmMain.activeDisplay.selectedItem)
         Me.colorBox.BackColor = connectInfo.Color
         Me.styleBox.SelectedIndex = connectInfo.Style
         Me.widthBox.Value = connectInfo.Width

@@ -129,9 +129,7 @@ Public Class frmHubProperties
         FontDialog1.Font = myFont
         FontDialog1.ShowColor = True
         FontDialog1.Color = sampleHubType.TextColor
-        Dim userSelection As DialogResult = FontDialog1.ShowDialog()
-
-        If userSelection = Windows.Forms.DialogResult.OK Then
+        If FontDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
             sampleHubType.Font = FontDialog1.Font
             sampleHubType.TextColor = FontDialog1.Color
 
@@ -365,7 +363,7 @@ Public Class frmHubProperties
                     ' 54, 16, 16). A 60 x 30 image gives (100, 50, 40, 20), and only its top-left
                     ' part is drawn.
                     imageArea = New RectangleF(Math.Max(textRect.Location.X, center.X - (imageWidth / 2)), _
-                                                Math.Max(textRect.Location.Y, (CType(textRect.Location, PointF).Y) + textRect.Height - imageHeight), _
+                                                Math.Max(textRect.Location.Y, textRect.Location.Y + textRect.Height - imageHeight), _
                                                 Math.Min(imageWidth, textRect.Width), _
                                                 Math.Min(imageHeight, textRect.Height))
                     e.Graphics.DrawImageUnscaledAndClipped(.SavedImage, Rectangle.Ceiling(imageArea))
@@ -424,7 +422,7 @@ Public Class frmHubProperties
 
             With sampleHub
                 'Here, the graphics path is drawn from the hub rectangle
-                Dim trafoMatrix As New Drawing.Drawing2D.Matrix((1), (0), (0), (1), (0), (0))
+                Dim trafoMatrix As New Drawing.Drawing2D.Matrix(1, 0, 0, 1, 0, 0)
                 Dim myrect As New RectangleF(.Location.X, .Location.Y, .Width, .Height)
                 ' The hit-test path is the hub's bounding rectangle, enlarged and rotated, not the
                 ' chosen shape. Clicks just outside an ellipse or diamond still grab the hub.
@@ -456,7 +454,7 @@ Public Class frmHubProperties
 
             With sampleHub
                 'Here, the graphics path is drawn from the hub rectangle
-                Dim trafoMatrix As New Drawing.Drawing2D.Matrix((1), (0), (0), (1), (0), (0))
+                Dim trafoMatrix As New Drawing.Drawing2D.Matrix(1, 0, 0, 1, 0, 0)
                 Dim myrect As New RectangleF(.Location.X, .Location.Y, .Width, .Height)
                 sampleHubPath.AddRectangle(frmMain.SlightlyBiggerRectangle(Rectangle.Ceiling(myrect)))
                 Dim center As New Point(0, 0)

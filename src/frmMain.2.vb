@@ -1,5 +1,3 @@
-Imports CYTANOR.ControlLibrary
-Imports CYTANOR.Shapes
 Imports System.Security.Cryptography
 
 Partial Public Class frmMain

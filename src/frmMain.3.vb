@@ -326,7 +326,7 @@ Partial Public Class frmMain
         'Regular color
         If wizardComboBox.SelectedIndex = 0 Or wizardComboBox.SelectedIndex = 1 Then
             Dim result As MsgBoxResult
-            result = CType(CInt(reviewModel(True)), MsgBoxResult)
+            result = CType(reviewModel(True), MsgBoxResult)
 
             If result = MsgBoxResult.Cancel Then
                 Exit Sub
@@ -367,7 +367,7 @@ Partial Public Class frmMain
         'Black & White
         If wizardComboBox.SelectedIndex = 0 Or wizardComboBox.SelectedIndex = 1 Then
             Dim result As MsgBoxResult
-            result = CType(CInt(reviewModel(True)), MsgBoxResult)
+            result = CType(reviewModel(True), MsgBoxResult)
 
             If result = MsgBoxResult.Cancel Then
                 Exit Sub
@@ -635,7 +635,6 @@ Partial Public Class frmMain
 
     Private Sub mPencilTool_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mPencilTool.Click
 
-        Dim pIndex As Integer = visualWindow.SelectedIndex
 
         If mPencilTool.Checked Then ' Select
             ClearToolBar()
@@ -656,7 +655,6 @@ Partial Public Class frmMain
 
     Private Sub theLineTool_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles theLineTool.Click
 
-        Dim pIndex As Integer = visualWindow.SelectedIndex
 
         If theLineTool.Checked Then ' Select
             ClearToolBar()
@@ -674,7 +672,6 @@ Partial Public Class frmMain
 
     Private Sub theEllipseTool_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles theEllipseTool.Click
 
-        Dim pIndex As Integer = visualWindow.SelectedIndex
 
         If theEllipseTool.Checked Then ' Select
             ClearToolBar()
@@ -692,7 +689,6 @@ Partial Public Class frmMain
 
     Private Sub theRectangleTool_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles theRectangleTool.Click
 
-        Dim pIndex As Integer = visualWindow.SelectedIndex
 
         If theRectangleTool.Checked Then ' Select
             ClearToolBar()
@@ -710,7 +706,6 @@ Partial Public Class frmMain
 
     Private Sub addCustomShapeTool_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles addCustomShapeTool.Click
 
-        Dim pIndex As Integer = visualWindow.SelectedIndex
 
         If addCustomShapeTool.Checked Then ' Select
             ClearToolBar()
@@ -729,7 +724,6 @@ Partial Public Class frmMain
 
     Private Sub addTextTool_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles addTextTool.Click
 
-        Dim pIndex As Integer = visualWindow.SelectedIndex
 
         If addTextTool.Checked Then ' Select
             ClearToolBar()

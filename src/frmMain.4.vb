@@ -54,42 +54,34 @@ Partial Public Class frmMain
 
     Private Sub VerticallyToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles VerticallyToolStripMenuItem.Click
         ' Flip background image about horizontal (right-left) axis
-        Dim flipImg As Image
         ' libgdiplus does not flip an image it has drawn, so a copy is flipped in its place.
         ' BackgroundImage must not be Nothing.
         activeDisplay.BackgroundImage = CType(activeDisplay.BackgroundImage.Clone(), Image)
-        flipImg = activeDisplay.BackgroundImage
-        flipImg.RotateFlip(Drawing.RotateFlipType.RotateNoneFlipY)
+        activeDisplay.BackgroundImage.RotateFlip(Drawing.RotateFlipType.RotateNoneFlipY)
         activeDisplay.Refresh()
         signalUnsaved(True, Me, visualWindow.SelectedIndex)
     End Sub
 
     Private Sub HorizontallyToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HorizontallyToolStripMenuItem.Click
         ' Flip background image about vertical (up-down) axis
-        Dim flipImg As Image
         activeDisplay.BackgroundImage = CType(activeDisplay.BackgroundImage.Clone(), Image)
-        flipImg = activeDisplay.BackgroundImage
-        flipImg.RotateFlip(Drawing.RotateFlipType.RotateNoneFlipX)
+        activeDisplay.BackgroundImage.RotateFlip(Drawing.RotateFlipType.RotateNoneFlipX)
         activeDisplay.Refresh()
         signalUnsaved(True, Me, visualWindow.SelectedIndex)
     End Sub
 
     Private Sub clockwiseBackImage_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles clockwiseBackImage.Click
         ' Rotate background image 90 degrees clockwise
-        Dim flipImg As Image
-        flipImg = activeDisplay.BackgroundImage
         ' A 90-degree turn swaps the background's width and height.
-        flipImg.RotateFlip(Drawing.RotateFlipType.Rotate90FlipNone)
+        activeDisplay.BackgroundImage.RotateFlip(Drawing.RotateFlipType.Rotate90FlipNone)
         activeDisplay.Refresh()
         signalUnsaved(True, Me, visualWindow.SelectedIndex)
     End Sub
 
     Private Sub counterClockBackImage_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles counterClockBackImage.Click
         ' Rotate background image 90 degrees counter clockwise
-        Dim flipImg As Image
-        flipImg = activeDisplay.BackgroundImage
         ' Rotate270 is the same as a quarter turn counter-clockwise.
-        flipImg.RotateFlip(Drawing.RotateFlipType.Rotate270FlipNone)
+        activeDisplay.BackgroundImage.RotateFlip(Drawing.RotateFlipType.Rotate270FlipNone)
         activeDisplay.Refresh()
         signalUnsaved(True, Me, visualWindow.SelectedIndex)
     End Sub
@@ -97,12 +89,10 @@ Partial Public Class frmMain
     Private Sub SetBackgroundColor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SetBackgroundColor.Click
         ' Set the visual window background color
         Dim newColorDialog As ColorDialog
-        Dim oldColor, oldColor2 As Color
+        Dim oldColor As Color
         newColorDialog = New ColorDialog
 
         oldColor = activeDisplay.BackColor
-        ' Color is a structure, so this copy and oldColor hold the same value.
-        oldColor2 = oldColor ' so that it doesn't change when .color does
         newColorDialog.Color = oldColor
 
         If newColorDialog.ShowDialog = DialogResult.Cancel Then Exit Sub
@@ -110,7 +100,7 @@ Partial Public Class frmMain
         ' Color equality also compares the colour's name and known-colour state. A named colour
         ' and the same ARGB picked in the dialog therefore count as a change and mark the model
         ' unsaved.
-        If newColorDialog.Color = oldColor And newColorDialog.Color = oldColor2 Then Exit Sub
+        If newColorDialog.Color = oldColor Then Exit Sub
         signalUnsaved(True, Me, visualWindow.SelectedIndex)
     End Sub
 
@@ -482,10 +472,9 @@ Partial Public Class frmMain
 
     Private Sub MakeBiggerToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MakeBiggerToolStripMenuItem.Click
         ' Make the selected image bigger on the drawing
-        Dim i, drawType As Integer
+        Dim i As Integer
         Dim current As BoxArrowHubData
         i = activeDisplay.selectedItem
-        drawType = activeDisplay.selectedType
         current = activeDisplay.myHubs(i)
         current.Enlarge()
         activeDisplay.Invalidate()

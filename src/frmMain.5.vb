@@ -594,15 +594,11 @@ Partial Public Class frmMain
         'clipped at the boundary of the visual display.  Therefore, we need to create a
         'rectangle that fully incapsulates this rectangle so as to not clip pencil objects
         'REMEMBER THAT THE COORDIANTE SYSTEM STARTS AT THE TOP LEFT OF THE SCREEN INSTEAD OF THE BOTTOM LEFT
-        Dim NewPLine As Rectangle
-        NewPLine = New Rectangle(recIn.X - 2, recIn.Y - 2, recIn.Width + 5, recIn.Height + 5)
-        Return NewPLine
+        Return New Rectangle(recIn.X - 2, recIn.Y - 2, recIn.Width + 5, recIn.Height + 5)
     End Function
     Function EvenBiggerRectangle(ByVal recIn As Rectangle) As Rectangle
         'REMEMBER THAT THE COORDIANTE SYSTEM STARTS AT THE TOP LEFT OF THE SCREEN INSTEAD OF THE BOTTOM LEFT
-        Dim NewPLine As Rectangle
-        NewPLine = New Rectangle(recIn.X - 10, recIn.Y - 10, recIn.Width + 20, recIn.Height + 20)
-        Return NewPLine
+        Return New Rectangle(recIn.X - 10, recIn.Y - 10, recIn.Width + 20, recIn.Height + 20)
     End Function
 
 #Region "Clone Me"
@@ -724,8 +720,7 @@ Partial Public Class frmMain
         End If
 
         Me.md.WhichWizard = Me.wizardComboBox.SelectedIndex
-        Dim newArray(,) As Integer = DirectCast(CloneMe(wizardChecklist.wizardChecks.AllChecks), Integer(,))
-        Me.md.WizardChecks = newArray
+        Me.md.WizardChecks = DirectCast(CloneMe(wizardChecklist.wizardChecks.AllChecks), Integer(,))
 
         Me.md.ProjectName = projectForm.projectName
         Me.md.ProjectLocation = projectForm.projectLocation

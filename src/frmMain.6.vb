@@ -77,7 +77,6 @@ Partial Public Class frmMain
             If activeDisplay IsNot Nothing Then
                 activeDisplay.clearAll()
             End If
-            activeDisplay = activeDisplay
         Else
             addImageTool.Visible = False
             addHubTool.Visible = True
@@ -86,7 +85,6 @@ Partial Public Class frmMain
             If activeDisplay IsNot Nothing Then
                 activeDisplay.clearAll()
             End If
-            activeDisplay = activeDisplay
         End If
 
 
@@ -110,10 +108,8 @@ Partial Public Class frmMain
         'Since wizardChecklist dumps all of the stuff into a new sortedList during
         '  construction, I need to create a dummy variable. It is just there so that
         '  I can write to the instances in the list and NOT get clobbered.
-        Dim wizardList As Integer(,)
-        wizardList = md.WizardChecks
         Dim checkBoxes As New wizardChecklist
-        checkBoxes.AllChecks = CloneMe(wizardList)
+        checkBoxes.AllChecks = CloneMe(md.WizardChecks)
         checkBoxes.DumpMe()
 
         'Project form

@@ -416,8 +416,6 @@ Public Class visualDisplay
                     frmMain.signalUnsaved(True, frmMain, 1)
                 Case Keys.Back
                     'the backspace key removes a graphic
-                    Dim tempRect As New Rectangle
-                    tempRect = Rectangle.Ceiling(DrawnGraphics.Item(selectedItem).GetBounds)
                     DrawnGraphics.Remove(selectedItem)
                     DrawnGraphicsInfo.Remove(selectedItem)
                     ' selectedItem must be in drawingOrderItem. IndexOf returns -1 for a missing
@@ -1393,8 +1391,7 @@ Public Class visualDisplay
                 ' Bitmap is disposed, which happens at the end of this branch.
                 Dim image1 As New Bitmap(50, 50)
                 Try
-                    Dim select1 As New Bitmap(frmMain.openImageDialog.FileName)
-                    image1 = select1
+                    image1 = New Bitmap(frmMain.openImageDialog.FileName)
                 Catch exp As Exception
                     'The file type of the image was not correct or corrupted bits.
                     MsgBox("Image file is corrupt or unsupported!", MsgBoxStyle.Critical, frmMain.modelName)
@@ -2208,7 +2205,6 @@ Public Class visualDisplay
                     ' measured width of 75.4 gives 75 and an offset of 37.5.
                     Dim X = tempText.Location.X + CInt(textSize.Width) / 2
                     Dim Y = tempText.Location.Y + CInt(textSize.Height) / 2
-                    Dim angle = (tempText.RotationAngle Mod 360) / 180 * Math.PI
                     ' In Append order the net transform moves the centre to the origin, rotates,
                     ' and moves it back, so the text turns about its own centre. The transform
                     ' stays on e.Graphics until ResetTransform. Every case that sets one resets it
@@ -2249,7 +2245,6 @@ Public Class visualDisplay
                         'Otherwise, not a walkthrough style object, so do all of the 
                         'box-arrow style bac icon selection and processing here.
                         Dim theHubTypeData As BoxArrowHubType = frmMain.HubTypes(theHubData.HubType)
-                        Dim textSize As SizeF
 
                         ' Translate so (0, 0) is the center.
                         ' Rotate.
@@ -2257,10 +2252,9 @@ Public Class visualDisplay
                         Dim x, y As Single
                         x = theHubData.Location.X + theHubData.Width / 2
                         y = theHubData.Location.Y + theHubData.Height / 2
-                        Dim angle = (theHubData.RotationAngle Mod 360) / 180 * Math.PI
-                        e.Graphics.TranslateTransform(CSng(-x), CSng(-y), MatrixOrder.Append)
+                        e.Graphics.TranslateTransform(-x, -y, MatrixOrder.Append)
                         e.Graphics.RotateTransform(theHubData.RotationAngle, MatrixOrder.Append)
-                        e.Graphics.TranslateTransform(CSng(x), CSng(y), MatrixOrder.Append)
+                        e.Graphics.TranslateTransform(x, y, MatrixOrder.Append)
 
                         'Set the outline around the words with the shape of the hub type.
                         ' Set the border pen.
@@ -2308,9 +2302,6 @@ Public Class visualDisplay
                         'Draw the border
                         e.Graphics.DrawPath(borderPen, outLinePath)
                         ' Draw the text.
-                        textSize = e.Graphics.MeasureString(theHubData.Text & " ", theHubTypeData.Font)
-                        Dim textWidth As Single = textSize.Width
-                        Dim textHeight As Single = textSize.Height
                         ' The fill brush is reused for the text colour.
                         hubbrush.Color = theHubTypeData.TextColor
                         Dim center As New PointF(textSelectRect.X + textSelectRect.Width / 2, textSelectRect.Y + textSelectRect.Height / 2)
@@ -2685,8 +2676,7 @@ Public Class visualDisplay
         If selectedType <> TEXT_TYPE OrElse selectedItem < 0 Then
             Exit Sub
         End If
-        Dim beforeInvalidateRect As Rectangle = System.Drawing.Rectangle.Ceiling(UserTextGraphics.Item(selectedItem).GetBounds)
-        Dim invRect As Rectangle = frmMain.EvenBiggerRectangle(Rectangle.Ceiling(beforeInvalidateRect))
+        Dim invRect As Rectangle = frmMain.EvenBiggerRectangle(Rectangle.Ceiling(UserTextGraphics.Item(selectedItem).GetBounds))
         Me.Invalidate(invRect)
         selectedItem = -1 : selectedType = -1
     End Sub
@@ -2699,7 +2689,7 @@ Public Class visualDisplay
         If Not (myModelType = PICTOGRAM_TYPE) Then
             invRect = frmMain.EvenBiggerRectangle(Rectangle.Ceiling(myHubsGraphics.Item(selectedItem).GetBounds))
         Else
-            invRect = frmMain.EvenBiggerRectangle(Rectangle.Ceiling((myHubs.Item(selectedItem).BoundingRectangle)))
+            invRect = frmMain.EvenBiggerRectangle(myHubs.Item(selectedItem).BoundingRectangle)
         End If
         Me.Invalidate(invRect)
         selectedItem = -1 : selectedType = -1
@@ -2843,8 +2833,6 @@ Public Class visualDisplay
         Dim tempList As List(Of Integer) = myConnection.Hubs
         Dim hubCenter1 As New Point
         Dim hubCenter2 As New Point
-        Dim anchorHubXList As New List(Of Int32)
-        Dim anchorHubYList As New List(Of Int32)
         Dim anchorPointList As List(Of Int32)
         Dim anchorPointLocations As List(Of Point)
         Dim anchorPoint As BoxArrowAnchorInfo
@@ -2859,10 +2847,6 @@ Public Class visualDisplay
         hubCenter1.Y = myHubs.Item(tempList.Item(0)).Location.Y + myHubs.Item(tempList.Item(0)).Height / 2
         hubCenter2.X = myHubs.Item(tempList.Item(1)).Location.X + myHubs.Item(tempList.Item(1)).Width / 2
         hubCenter2.Y = myHubs.Item(tempList.Item(1)).Location.Y + myHubs.Item(tempList.Item(1)).Height / 2
-        anchorHubXList.Add(hubCenter1.X)
-        anchorHubXList.Add(hubCenter2.X)
-        anchorHubYList.Add(hubCenter1.Y)
-        anchorHubYList.Add(hubCenter2.Y)
         anchorPointList = myConnection.AnchorPoints
         anchorPointLocations = New List(Of Point)
         ' A connection without anchors gets two new ones at the hub centres. From then on, the

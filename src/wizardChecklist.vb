@@ -42,7 +42,7 @@
     End Property
     Public Sub DumpMe()
         mIsLoading = True
-        Dim lbChecklist As New TabPage
+        Dim lbChecklist As TabPage
         Dim cbBox As New CheckedListBox
         For currentPage As Integer = 0 To frmMain.wizardChecklist.TabControl1.TabPages.Count - 1
             lbChecklist = frmMain.wizardChecklist.TabControl1.TabPages(currentPage)
