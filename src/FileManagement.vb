@@ -47,13 +47,13 @@ Friend Module FileManagement
         End If
     End Function
 
-    Public Function Serialize(ByVal strPath As String, ByVal myProps As ModelData) As Object
+    Public Function Serialize(ByVal strPath As String, ByVal myModelData As ModelData) As Object
         'Creates a stream that will be written to a file.
         Dim fStream As New FileStream(strPath, FileMode.Create)
         'Creates a BinaryFormatter.
         Dim myFormatter As New BinaryFormatter()
         Try
-            myFormatter.Serialize(fStream, myProps)
+            myFormatter.Serialize(fStream, myModelData)
             fStream.Close()
             Return True
         Catch ex As SerializationException

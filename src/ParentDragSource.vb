@@ -82,11 +82,11 @@ Public Class ParentDragSource
             Next
 
             If doIt = True Then
-                Dim newShape As New frmIconDisplay(Me.m_parentID, Me.isEcosystem)
-                newShape.Text = Me.Text
-                newShape.isEcosystem = Me.isEcosystem
-                newShape.parentID = Me.parentID
-                newShape.Show()
+                Dim iconWindow As New frmIconDisplay(Me.m_parentID, Me.isEcosystem)
+                iconWindow.Text = Me.Text
+                iconWindow.isEcosystem = Me.isEcosystem
+                iconWindow.parentID = Me.parentID
+                iconWindow.Show()
             End If
 
         End If 'the button clicked is not left ^^

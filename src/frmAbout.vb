@@ -22,12 +22,12 @@ Public NotInheritable Class frmAbout
 
     Private Sub frmAbout_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        Dim appTitl As String
+        Dim ApplicationTitle As String
 
         If My.Application.Info.Title <> "" Then
-            appTitl = My.Application.Info.Title
+            ApplicationTitle = My.Application.Info.Title
         Else
-            appTitl = System.IO.Path.GetFileNameWithoutExtension(My.Application.Info.AssemblyName)
+            ApplicationTitle = System.IO.Path.GetFileNameWithoutExtension(My.Application.Info.AssemblyName)
         End If
 
         ' Initialize all of the text displayed on the About Box.

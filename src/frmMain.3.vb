@@ -408,12 +408,12 @@ Partial Public Class frmMain
 
     Private Sub CustomizeToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CustomizeToolStripMenuItem.Click
         ' Managing custom box types only applies to the custom box/arrow model.
-        If activeDisplay.myModelType <> CustBoxArrowIndex Then
+        If activeDisplay.myModelType <> custBoxArrowIndex Then
             ManageCustomHubTypesToolStripMenuItem.Enabled = False
         Else
             ManageCustomHubTypesToolStripMenuItem.Enabled = True
             ' Remove stays disabled while the custom list holds fewer than two entries.
-            If ModelHubs(CustBoxArrowIndex).Count < 2 Then 'If very first custom hub 
+            If ModelHubs(custBoxArrowIndex).Count < 2 Then 'If very first custom hub 
                 RemoveTypeToolStripMenuItem.Enabled = False 'Disable removing custom hubs
             Else
                 RemoveTypeToolStripMenuItem.Enabled = True 'Else enable them
@@ -497,7 +497,7 @@ Partial Public Class frmMain
                 End If
 
                 ' The name joins the custom model list only after the properties are confirmed.
-                ModelHubs(CustBoxArrowIndex).Add(CStr(newType.MyType.Clone))
+                ModelHubs(custBoxArrowIndex).Add(CStr(newType.MyType.Clone))
 
             End Using
         End Using
@@ -542,7 +542,7 @@ Partial Public Class frmMain
                 Next
 
                 'Drop from dictionary
-                ModelHubs(CustBoxArrowIndex).Remove(byType)
+                ModelHubs(custBoxArrowIndex).Remove(byType)
 
                 'Drop type from global accessible table
                 HubTypes.Remove(byType)
@@ -748,7 +748,7 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub addHubButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles addHubTool.Click
+    Private Sub addHubTool_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles addHubTool.Click
         activeDisplay.clearAll()
         If addHubTool.Checked Then ' Select
             ClearToolBar()

@@ -137,16 +137,16 @@ Partial Public Class frmMain
         current = activeDisplay.myHubs(activeDisplay.selectedItem)
         oldHubType = current.HubType
 
-        Using getDensity As New dialogHubType
+        Using hubTypeDialog As New dialogHubType
             ' If the hub's current type is not in the list, IndexOf returns -1 and nothing is
             ' preselected.
-            getDensity.hubTypeList.SelectedIndex = getDensity.hubTypeList.Items.IndexOf(oldHubType)
-            getDensity.ShowDialog()
+            hubTypeDialog.hubTypeList.SelectedIndex = hubTypeDialog.hubTypeList.Items.IndexOf(oldHubType)
+            hubTypeDialog.ShowDialog()
             ' Exiting inside Using still disposes the dialog. Without OK the hub type is
             ' unchanged.
-            If getDensity.DialogResult <> DialogResult.OK Then Exit Sub
+            If hubTypeDialog.DialogResult <> DialogResult.OK Then Exit Sub
 
-            current.HubType = CStr(getDensity.hubTypeList.Items(getDensity.hubTypeList.SelectedIndex))
+            current.HubType = CStr(hubTypeDialog.hubTypeList.Items(hubTypeDialog.hubTypeList.SelectedIndex))
         End Using
         activeDisplay.Refresh()
         signalUnsaved(True, Me, visualWindow.SelectedIndex)

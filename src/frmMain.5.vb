@@ -342,7 +342,7 @@ Partial Public Class frmMain
         dataChanged = False
         Me.Text = fileName
 
-        Class2Model()
+        class2Model()
     End Sub
 
     Sub Byte2Image(ByRef NewImage As Image, ByVal ByteArr() As Byte)
@@ -620,11 +620,11 @@ Partial Public Class frmMain
         backgroundInfoDone = projectForm.CheckModelInfo
         Dim isMainVerified As Boolean
         isMainVerified = wizardChecklist.verifyChecklist
-        Dim UserText As Boolean
-        UserText = documentWindow.haveIText
+        Dim hasDocumentation As Boolean
+        hasDocumentation = documentWindow.haveIText
 
         Dim theResults As String
-        If backgroundInfoDone And isMainVerified And UserText Then
+        If backgroundInfoDone And isMainVerified And hasDocumentation Then
             'Say that everything is done
             theResults = "Model has been checked to confirm the project information form has been modified, the checklist completed, and text input into the documentation field."
         Else
@@ -646,7 +646,7 @@ Partial Public Class frmMain
                 End If
                 theResults = theResults + vbNewLine + "*Checklists not completed."
             End If
-            If Not UserText Then
+            If Not hasDocumentation Then
                 'open the form
                 If Not isExporting Then
                     documentWindow.Show()

@@ -463,8 +463,8 @@ Partial Public Class frmMain
         Dim curPath As GraphicsPath
         Dim curBox As BoxArrowHubData
 
-        Dim minX As Integer
-        Dim minY As Integer
+        Dim maxX As Integer
+        Dim maxY As Integer
 
         ' drawingOrderItem and drawingOrderType are parallel lists. Entry i gives a key and a kind
         ' (0 graphic, 1 user text, 2 box, 3 connection). An empty display leaves tempX and tempY
@@ -506,23 +506,23 @@ Partial Public Class frmMain
                         End If
                     Else
                         ' For model type 0, boxes are measured by their points, with no extra
-                        ' pixel. minX and minY are not reset per box, so they keep the largest X
+                        ' pixel. maxX and maxY are not reset per box, so they keep the largest X
                         ' and Y seen so far.
                         curBox = activeDisplay.myHubs(myItem)
                         For Each myP As Point In curBox.PointSet
                             'Points are locations that never change, no graphics paths to revise
-                            If minX < myP.X Then
-                                minX = myP.X
+                            If maxX < myP.X Then
+                                maxX = myP.X
                             End If
-                            If minY < myP.Y Then
-                                minY = myP.Y
+                            If maxY < myP.Y Then
+                                maxY = myP.Y
                             End If
                         Next
-                        If minX > tempX Then
-                            tempX = minX
+                        If maxX > tempX Then
+                            tempX = maxX
                         End If
-                        If minY > tempY Then
-                            tempY = minY
+                        If maxY > tempY Then
+                            tempY = maxY
                         End If
                         'Move on to the next item
                         Continue For
@@ -572,67 +572,67 @@ Partial Public Class frmMain
 
     Private Sub CreateTypeList()
 
-        Dim curHubText As BoxArrowHubType
+        Dim curHubType As BoxArrowHubType
         ' Both lists are replaced, not cleared. ClearMe disposes the old HubTypes entries before
         ' it calls here.
         HubTypes = New SortedList(Of String, BoxArrowHubType)
         ModelHubs = New SortedList(Of Integer, List(Of String))
 
-        curHubText = New BoxArrowHubType
-        curHubText.MyType = "Driver"
-        curHubText.BackColor = Color.White
-        curHubText.Font = New Font("Tahoma", 12, FontStyle.Regular)
-        curHubText.TextColor = Color.Black
-        curHubText.BorderColor = Color.Black
-        curHubText.BorderWidth = 1
-        curHubText.BorderStyle = System.Drawing.Drawing2D.DashStyle.Solid
-        curHubText.Shape = BoxArrowHubType.Reptype.Rectangle
+        curHubType = New BoxArrowHubType
+        curHubType.MyType = "Driver"
+        curHubType.BackColor = Color.White
+        curHubType.Font = New Font("Tahoma", 12, FontStyle.Regular)
+        curHubType.TextColor = Color.Black
+        curHubType.BorderColor = Color.Black
+        curHubType.BorderWidth = 1
+        curHubType.BorderStyle = System.Drawing.Drawing2D.DashStyle.Solid
+        curHubType.Shape = BoxArrowHubType.Reptype.Rectangle
         ' HubTypes is keyed by MyType, so each type name must be unique or Add throws.
-        HubTypes.Add(curHubText.MyType, curHubText)
+        HubTypes.Add(curHubType.MyType, curHubType)
 
-        curHubText = New BoxArrowHubType
-        curHubText.MyType = "Stressor"
-        curHubText.BackColor = Color.White
-        curHubText.Font = New Font("Tahoma", 12, FontStyle.Regular)
-        curHubText.TextColor = Color.Black
-        curHubText.BorderColor = Color.Black
-        curHubText.BorderWidth = 1
-        curHubText.BorderStyle = System.Drawing.Drawing2D.DashStyle.Solid
-        curHubText.Shape = BoxArrowHubType.Reptype.Oval
-        HubTypes.Add(curHubText.MyType, curHubText)
+        curHubType = New BoxArrowHubType
+        curHubType.MyType = "Stressor"
+        curHubType.BackColor = Color.White
+        curHubType.Font = New Font("Tahoma", 12, FontStyle.Regular)
+        curHubType.TextColor = Color.Black
+        curHubType.BorderColor = Color.Black
+        curHubType.BorderWidth = 1
+        curHubType.BorderStyle = System.Drawing.Drawing2D.DashStyle.Solid
+        curHubType.Shape = BoxArrowHubType.Reptype.Oval
+        HubTypes.Add(curHubType.MyType, curHubType)
 
-        curHubText = New BoxArrowHubType
-        curHubText.MyType = "Effect"
-        curHubText.BackColor = Color.White
-        curHubText.Font = New Font("Tahoma", 12, FontStyle.Regular)
-        curHubText.TextColor = Color.Black
-        curHubText.BorderColor = Color.Black
-        curHubText.BorderWidth = 1
-        curHubText.BorderStyle = System.Drawing.Drawing2D.DashStyle.Solid
-        curHubText.Shape = BoxArrowHubType.Reptype.Quadrilateral
-        HubTypes.Add(curHubText.MyType, curHubText)
+        curHubType = New BoxArrowHubType
+        curHubType.MyType = "Effect"
+        curHubType.BackColor = Color.White
+        curHubType.Font = New Font("Tahoma", 12, FontStyle.Regular)
+        curHubType.TextColor = Color.Black
+        curHubType.BorderColor = Color.Black
+        curHubType.BorderWidth = 1
+        curHubType.BorderStyle = System.Drawing.Drawing2D.DashStyle.Solid
+        curHubType.Shape = BoxArrowHubType.Reptype.Quadrilateral
+        HubTypes.Add(curHubType.MyType, curHubType)
 
-        curHubText = New BoxArrowHubType
-        curHubText.MyType = "Attribute"
-        curHubText.BackColor = Color.White
-        curHubText.Font = New Font("Tahoma", 12, FontStyle.Regular)
-        curHubText.TextColor = Color.Black
-        curHubText.BorderColor = Color.Black
-        curHubText.BorderWidth = 1
-        curHubText.BorderStyle = System.Drawing.Drawing2D.DashStyle.Solid
-        curHubText.Shape = BoxArrowHubType.Reptype.Hexagon
-        HubTypes.Add(curHubText.MyType, curHubText)
+        curHubType = New BoxArrowHubType
+        curHubType.MyType = "Attribute"
+        curHubType.BackColor = Color.White
+        curHubType.Font = New Font("Tahoma", 12, FontStyle.Regular)
+        curHubType.TextColor = Color.Black
+        curHubType.BorderColor = Color.Black
+        curHubType.BorderWidth = 1
+        curHubType.BorderStyle = System.Drawing.Drawing2D.DashStyle.Solid
+        curHubType.Shape = BoxArrowHubType.Reptype.Hexagon
+        HubTypes.Add(curHubType.MyType, curHubType)
 
-        curHubText = New BoxArrowHubType
-        curHubText.MyType = "Measurement"
-        curHubText.BackColor = Color.White
-        curHubText.Font = New Font("Tahoma", 12, FontStyle.Regular)
-        curHubText.TextColor = Color.Black
-        curHubText.BorderColor = Color.Black
-        curHubText.BorderWidth = 1
-        curHubText.BorderStyle = System.Drawing.Drawing2D.DashStyle.Solid
-        curHubText.Shape = BoxArrowHubType.Reptype.Parallelogram
-        HubTypes.Add(curHubText.MyType, curHubText)
+        curHubType = New BoxArrowHubType
+        curHubType.MyType = "Measurement"
+        curHubType.BackColor = Color.White
+        curHubType.Font = New Font("Tahoma", 12, FontStyle.Regular)
+        curHubType.TextColor = Color.Black
+        curHubType.BorderColor = Color.Black
+        curHubType.BorderWidth = 1
+        curHubType.BorderStyle = System.Drawing.Drawing2D.DashStyle.Solid
+        curHubType.Shape = BoxArrowHubType.Reptype.Parallelogram
+        HubTypes.Add(curHubType.MyType, curHubType)
 
         'There's probably a smarter way to do this... but, for now...
         '0=Pictogram
@@ -650,16 +650,16 @@ Partial Public Class frmMain
         ModelHubs.Add(1, myList)
 
         '2 supports a fellow named "State"
-        curHubText = New BoxArrowHubType
-        curHubText.MyType = "State"
-        curHubText.BackColor = Color.White
-        curHubText.Font = New Font("Tahoma", 12, FontStyle.Regular)
-        curHubText.TextColor = Color.Black
-        curHubText.BorderColor = Color.Black
-        curHubText.BorderWidth = 1
-        curHubText.BorderStyle = System.Drawing.Drawing2D.DashStyle.Solid
-        curHubText.Shape = BoxArrowHubType.Reptype.Ellipse
-        HubTypes.Add(curHubText.MyType, curHubText)
+        curHubType = New BoxArrowHubType
+        curHubType.MyType = "State"
+        curHubType.BackColor = Color.White
+        curHubType.Font = New Font("Tahoma", 12, FontStyle.Regular)
+        curHubType.TextColor = Color.Black
+        curHubType.BorderColor = Color.Black
+        curHubType.BorderWidth = 1
+        curHubType.BorderStyle = System.Drawing.Drawing2D.DashStyle.Solid
+        curHubType.Shape = BoxArrowHubType.Reptype.Ellipse
+        HubTypes.Add(curHubType.MyType, curHubType)
         myList = New List(Of String)
         myList.Add("State")
         ModelHubs.Add(2, myList)

@@ -128,18 +128,18 @@ Public Class frmSearchResults
     ''' results.
     ''' </summary>
     Public Sub SearchDatabase(ByRef searchText As String, ByVal newSearch As Boolean)
-        Dim iconID As Integer
-        Dim iconImage As Integer
-        Dim iconName As Integer
-        Dim parentIconID As Integer
+        Dim idIndex As Integer
+        Dim imageIndex As Integer
+        Dim nameIndex As Integer
+        Dim parentIndex As Integer
         Dim currTable As DataTable
         Dim currRow As DataRow
         Dim searchLabel As Label
 
         'for parent database
         Dim parentTable As DataTable
-        Dim parentIconName As Integer
-        Dim parentTabID As Integer
+        Dim parentNameIndex As Integer
+        Dim tabIDIndex As Integer
 
         Dim newResults As New List(Of Integer)
         'clear display, letting go of the old results and their images
@@ -173,13 +173,13 @@ Public Class frmSearchResults
         'loop through all rows and search for matches
         Dim relationName As String = frmMain.NewIconDatabaseDataSet.Relations(0).RelationName
 
-        iconID = currTable.Columns.IndexOf("IconID")
-        iconName = currTable.Columns.IndexOf("IconName")
-        parentIconID = currTable.Columns.IndexOf("ParentIconID")
-        iconImage = currTable.Columns.IndexOf("Image")
+        idIndex = currTable.Columns.IndexOf("IconID")
+        nameIndex = currTable.Columns.IndexOf("IconName")
+        parentIndex = currTable.Columns.IndexOf("ParentIconID")
+        imageIndex = currTable.Columns.IndexOf("Image")
 
-        parentIconName = parentTable.Columns.IndexOf("ParentName")
-        parentTabID = parentTable.Columns.IndexOf("TabID")
+        parentNameIndex = parentTable.Columns.IndexOf("ParentName")
+        tabIDIndex = parentTable.Columns.IndexOf("TabID")
 
         Dim newIconID As Integer = 0
 
@@ -217,7 +217,7 @@ Public Class frmSearchResults
             Dim compString As String
 
             'pre-process the strings to improve search results
-            compString = CType(currRow.Item(iconName), String)
+            compString = CType(currRow.Item(nameIndex), String)
             compString = compString.ToLower()
             compString = compString.Trim()
             ' Padding both ends lets a whole-word term match at the start or end of the name too.
@@ -229,7 +229,7 @@ Public Class frmSearchResults
             Else
                 ' The icon's own name is tried first; the parent group name is checked only when
                 ' that fails.
-                compString = CType(parentRow.Item(parentIconName), String)
+                compString = CType(parentRow.Item(parentNameIndex), String)
                 compString = compString.ToLower()
                 compString = compString.Trim()
                 compString = " " + compString + " "
@@ -243,7 +243,7 @@ Public Class frmSearchResults
             If isMatch = True Then
                 Dim iconDragSource As New ChildDragSource
 
-                Dim iconImageByte() As Byte = CType(currRow.Item(iconImage), Byte())
+                Dim iconImageByte() As Byte = CType(currRow.Item(imageIndex), Byte())
                 Dim tempImage As Image = Nothing
                 frmMain.Byte2Image(tempImage, iconImageByte)
                 iconDragSource.BackgroundImage = tempImage
@@ -254,13 +254,13 @@ Public Class frmSearchResults
                 newIconID = newIconID + 1
 
                 ' A parent TabID of 1 marks the icon as an ecosystem icon.
-                If parentRow.Item(parentTabID) = 1 Then
+                If parentRow.Item(tabIDIndex) = 1 Then
                     iconDragSource.isEcosystem = True
                 Else
                     iconDragSource.isEcosystem = False
                 End If
 
-                iconDragSource.Text = CStr(currRow.Item(iconName))
+                iconDragSource.Text = CStr(currRow.Item(nameIndex))
                 Me.iconToolTip.SetToolTip(iconDragSource, iconDragSource.Text)
 
                 resultsPanel.Controls.Add(iconDragSource)

@@ -1071,29 +1071,29 @@ Public Class visualDisplay
             Or frmMain.mNERect.Contains(e.Location) Or frmMain.mSWRect.Contains(e.Location) _
             Or frmMain.mSERect.Contains(e.Location)) Then
 
-            Dim gp As BoxArrowHubData = myHubs(selectedItem)
+            Dim theHub As BoxArrowHubData = myHubs(selectedItem)
             If frmMain.mNWRect.Contains(e.Location) Then
                 ' NW selected
                 frmMain.mNWSelected = True
                 ' For a box-arrow hub the same gaps are measured against hubRect and the hub's
                 ' Location and size.
-                offsetX = gp.Location.X - hubRect.Location.X
-                offsetY = gp.Location.Y - hubRect.Location.Y
+                offsetX = theHub.Location.X - hubRect.Location.X
+                offsetY = theHub.Location.Y - hubRect.Location.Y
             ElseIf frmMain.mNERect.Contains(e.Location) Then
                 ' NE selected
                 frmMain.mNESelected = True
-                offsetX = hubRect.Location.X + hubRect.Width - (gp.Location.X + gp.Width)
-                offsetY = gp.Location.Y - hubRect.Location.Y
+                offsetX = hubRect.Location.X + hubRect.Width - (theHub.Location.X + theHub.Width)
+                offsetY = theHub.Location.Y - hubRect.Location.Y
             ElseIf frmMain.mSWRect.Contains(e.Location) Then
                 ' SW selected
                 frmMain.mSWSelected = True
-                offsetX = gp.Location.X - hubRect.Location.X
-                offsetY = (hubRect.Location.Y + hubRect.Height) - (gp.Location.Y + gp.Height)
+                offsetX = theHub.Location.X - hubRect.Location.X
+                offsetY = (hubRect.Location.Y + hubRect.Height) - (theHub.Location.Y + theHub.Height)
             ElseIf frmMain.mSERect.Contains(e.Location) Then
                 ' SE selected
                 frmMain.mSESelected = True
-                offsetX = (hubRect.Location.X + hubRect.Width) - (gp.Location.X + gp.Width)
-                offsetY = (hubRect.Location.Y + hubRect.Height) - (gp.Location.Y + gp.Height)
+                offsetX = (hubRect.Location.X + hubRect.Width) - (theHub.Location.X + theHub.Width)
+                offsetY = (hubRect.Location.Y + hubRect.Height) - (theHub.Location.Y + theHub.Height)
             End If
         ElseIf e.Button = System.Windows.Forms.MouseButtons.Left And frmMain.theSelectTool.Checked Then
             'Check to see if the mouse located on an object.
@@ -1304,7 +1304,7 @@ Public Class visualDisplay
 
 
                     'Get the IDs list of all points
-                    allPoints = myConnectionInfo.Item(spot).anchorPoints
+                    allPoints = myConnectionInfo.Item(spot).AnchorPoints
                     'Build the Point list
                     For qCount As Integer = 0 To allPoints.Count - 1 Step 1
                         ' AnchorPoints lists the connection's points in order from the first hub
@@ -1536,7 +1536,7 @@ Public Class visualDisplay
         If selectedType = HUB_TYPE And selectedItem > -1 And Not frmMain.addConnectTool.Checked And e.Button = System.Windows.Forms.MouseButtons.Left And Not myModelType = PICTOGRAM_TYPE Then
             'Check to see if a selected icon is being resized instead.
             doingSomething = True
-            Dim gp As BoxArrowHubData = myHubs.Item(selectedItem)
+            Dim theHub As BoxArrowHubData = myHubs.Item(selectedItem)
             ' No side of a box-arrow hub goes below 10 pixels while resizing.
             Dim minimum As Integer = 10 'minimum icon side length
 
@@ -1545,30 +1545,30 @@ Public Class visualDisplay
                 ' The right and bottom edges stay fixed while the top-left follows the handle.
                 ' Example: a hub at X 50 with width 100 (right edge 150) and cursor plus offset at
                 ' X 65 gives width 85.
-                Dim newW As Double = Math.Max((gp.Location.X + gp.Width - (e.X + offsetX)), minimum)
-                Dim newH As Double = Math.Max((gp.Location.Y + gp.Height - (e.Y + offsetY)), minimum)
-                gp.Location = New Point(e.X + offsetX, e.Y + offsetY)
-                gp.Width = newW
-                gp.Height = newH
+                Dim newW As Double = Math.Max((theHub.Location.X + theHub.Width - (e.X + offsetX)), minimum)
+                Dim newH As Double = Math.Max((theHub.Location.Y + theHub.Height - (e.Y + offsetY)), minimum)
+                theHub.Location = New Point(e.X + offsetX, e.Y + offsetY)
+                theHub.Width = newW
+                theHub.Height = newH
             ElseIf frmMain.mNESelected Then
-                Dim tempX As Integer = gp.Location.X
+                Dim tempX As Integer = theHub.Location.X
                 Dim newW As Double = Math.Max((e.X - offsetX - tempX), minimum)
-                Dim newH As Double = Math.Max((gp.Location.Y + gp.Height) - (e.Y + offsetY), minimum)
-                gp.Location = New Point(tempX, e.Y + offsetY)
-                gp.Width = newW
-                gp.Height = newH
+                Dim newH As Double = Math.Max((theHub.Location.Y + theHub.Height) - (e.Y + offsetY), minimum)
+                theHub.Location = New Point(tempX, e.Y + offsetY)
+                theHub.Width = newW
+                theHub.Height = newH
             ElseIf frmMain.mSWSelected Then
-                Dim tempY As Integer = gp.Location.Y
-                Dim newW As Double = Math.Max((gp.Location.X + gp.Width) - (e.X + offsetX), minimum)
+                Dim tempY As Integer = theHub.Location.Y
+                Dim newW As Double = Math.Max((theHub.Location.X + theHub.Width) - (e.X + offsetX), minimum)
                 Dim newH As Double = Math.Max((e.Location.Y - offsetY - tempY), minimum)
-                gp.Location = New Point(e.X + offsetX, tempY)
-                gp.Width = newW
-                gp.Height = newH
+                theHub.Location = New Point(e.X + offsetX, tempY)
+                theHub.Width = newW
+                theHub.Height = newH
             ElseIf frmMain.mSESelected Then
-                Dim newW As Double = Math.Max(((e.X - offsetX) - gp.Location.X), minimum)
-                Dim newH As Double = Math.Max(((e.Location.Y - offsetY) - gp.Location.Y), minimum)
-                gp.Width = newW
-                gp.Height = newH
+                Dim newW As Double = Math.Max(((e.X - offsetX) - theHub.Location.X), minimum)
+                Dim newH As Double = Math.Max(((e.Location.Y - offsetY) - theHub.Location.Y), minimum)
+                theHub.Width = newW
+                theHub.Height = newH
             Else
                 'be sure icons are not moved beyond screen boundaries.
                 Me.Cursor = Cursors.Cross
@@ -2546,16 +2546,15 @@ Public Class visualDisplay
         ElseIf selectedType = CONNECTION_TYPE And selectedItem > -1 Then
             Dim gp As Drawing2D.GraphicsPath = myConnections.Item(selectedItem)
             Dim bds As RectangleF = gp.GetBounds
-            ' This local hubRect leaves the field of the same name unchanged.
-            Dim hubRect As RectangleF = frmMain.SlightlyBiggerRectangle(Rectangle.Round(bds))
+            Dim connectRect As RectangleF = frmMain.SlightlyBiggerRectangle(Rectangle.Round(bds))
             Dim selectPath As Drawing2D.GraphicsPath
-            selectPath = CType(frmMain.MakeSelectionPath(hubRect, False), Drawing2D.GraphicsPath)
+            selectPath = CType(frmMain.MakeSelectionPath(connectRect, False), Drawing2D.GraphicsPath)
             e.Graphics.DrawPath(frmMain.m_SelectionPen, selectPath)
             selectPath.Dispose()
         ElseIf selectedType = ANCHOR_TYPE And selectedItem > -1 Then
             Dim selectPath As Drawing2D.GraphicsPath
-            Dim selectBox As RectangleF = myAnchorPoints.Item(selectedItem).Bounds
-            selectPath = CType(frmMain.MakeSelectionPath(selectBox, False), Drawing2D.GraphicsPath)
+            Dim anchorRect As RectangleF = myAnchorPoints.Item(selectedItem).Bounds
+            selectPath = CType(frmMain.MakeSelectionPath(anchorRect, False), Drawing2D.GraphicsPath)
             e.Graphics.DrawPath(frmMain.m_SelectionPen, selectPath)
             selectPath.Dispose()
         Else
@@ -2806,15 +2805,15 @@ Public Class visualDisplay
         Me.Refresh()
     End Sub
 
-    Public Sub deleteText(ByVal SelectedText As Integer)
+    Public Sub deleteText(ByVal textID As Integer)
         ' clearText reads the bounds of the text's path, so it runs before the path is removed.
         clearText()
         Dim rowdeleted As Integer
-        rowdeleted = drawingOrderItem.IndexOf(SelectedText)
+        rowdeleted = drawingOrderItem.IndexOf(textID)
         drawingOrderItem.RemoveAt(rowdeleted)
         drawingOrderType.RemoveAt(rowdeleted)
-        UserText.Remove(SelectedText)
-        UserTextGraphics.Remove(SelectedText)
+        UserText.Remove(textID)
+        UserTextGraphics.Remove(textID)
         Me.Invalidate()
     End Sub
 
@@ -2823,13 +2822,13 @@ Public Class visualDisplay
     ''' outside the hub edges; then a straight segment joins each pair of consecutive anchors. The
     ''' result replaces the pathToAdd field and the connection's entry in myConnections.
     ''' </summary>
-    Public Sub updateConnection(ByVal selectedConnectionID As Int32)
+    Public Sub updateConnection(ByVal connectID As Int32)
         'First define the first and last points as hub center points.
         'Then go through the point list of all the anchors of the connection.
         'Then move the first and last points out to the edges of their hubs
         'and add all of the segments to the graphicspath marked by connection ID.
         pathToAdd = New Drawing2D.GraphicsPath
-        Dim myConnection As BoxArrowConnectInfo = myConnectionInfo.Item(selectedConnectionID)
+        Dim myConnection As BoxArrowConnectInfo = myConnectionInfo.Item(connectID)
         Dim tempList As List(Of Integer) = myConnection.Hubs
         Dim hubCenter1 As New Point
         Dim hubCenter2 As New Point
@@ -2853,14 +2852,14 @@ Public Class visualDisplay
         ' first and last entries of AnchorPoints are its two ends.
         If anchorPointList.Count = 0 Then
             anchorPoint = New BoxArrowAnchorInfo(True)
-            anchorPoint.ConnectionID = selectedConnectionID
+            anchorPoint.ConnectionID = connectID
             anchorPoint.Location = hubCenter1
             myAnchorPoints.Add(anchorPoint.MyID, anchorPoint)
             myConnection.AnchorPoints.Add(anchorPoint.MyID)
             anchorPointLocations.Add(hubCenter1)
 
             anchorPoint2 = New BoxArrowAnchorInfo(True)
-            anchorPoint2.ConnectionID = selectedConnectionID
+            anchorPoint2.ConnectionID = connectID
             anchorPoint2.Location = hubCenter2
             myAnchorPoints.Add(anchorPoint2.MyID, anchorPoint2)
             myConnection.AnchorPoints.Add(anchorPoint2.MyID)
@@ -2883,7 +2882,7 @@ Public Class visualDisplay
         'If NOT, then move immediately to the Y boundary points in terms of the hub height/2 + displacement value provided. Then use this to get the X value at this Y boundary
         'location and test to see if it falls within the hub's X boudary locations. If so, you have found your boundary location.
         '--------------------------------------------------------------------------------------
-        For countCount As Integer = 0 To 1 Step 1
+        For whichEnd As Integer = 0 To 1 Step 1
             'test the first point, then the last point.
 
 
@@ -2897,7 +2896,7 @@ Public Class visualDisplay
             newPoint.Y = firstStartingPoint.Y
             'Reassign points here for each new point as determined.
             '-------------------------------
-            If countCount = 0 Then
+            If whichEnd = 0 Then
                 firstStartingPoint = anchorPointLocations.Item(0)
                 lastStartingPoint = anchorPointLocations.Item(1)
             Else
@@ -2916,21 +2915,21 @@ Public Class visualDisplay
                 ' with a zero X difference. The top and bottom tests also never divide by a zero
                 ' slope from a horizontal segment. Y grows downward, so a next point below the hub
                 ' puts this end under its bottom edge, requiredSpace pixels out.
-                newPoint.Y = myHubs.Item(tempList.Item(countCount)).Location.Y + myHubs.Item(tempList.Item(countCount)).Height + requiredSpace
+                newPoint.Y = myHubs.Item(tempList.Item(whichEnd)).Location.Y + myHubs.Item(tempList.Item(whichEnd)).Height + requiredSpace
             ElseIf firstStartingPoint.X = lastStartingPoint.X And firstStartingPoint.Y >= lastStartingPoint.Y Then
                 newPoint.X = firstStartingPoint.X
-                newPoint.Y = myHubs.Item(tempList.Item(countCount)).Location.Y - requiredSpace
+                newPoint.Y = myHubs.Item(tempList.Item(whichEnd)).Location.Y - requiredSpace
             ElseIf firstStartingPoint.Y = lastStartingPoint.Y And firstStartingPoint.X < lastStartingPoint.X Then
-                newPoint.X = myHubs.Item(tempList.Item(countCount)).Location.X + myHubs.Item(tempList.Item(countCount)).Width + requiredSpace
+                newPoint.X = myHubs.Item(tempList.Item(whichEnd)).Location.X + myHubs.Item(tempList.Item(whichEnd)).Width + requiredSpace
                 newPoint.Y = firstStartingPoint.Y
             ElseIf firstStartingPoint.Y = lastStartingPoint.Y And firstStartingPoint.X >= lastStartingPoint.X Then
-                newPoint.X = myHubs.Item(tempList.Item(countCount)).Location.X - requiredSpace
+                newPoint.X = myHubs.Item(tempList.Item(whichEnd)).Location.X - requiredSpace
                 newPoint.Y = firstStartingPoint.Y
                 '-------------------------------------------------------
             Else
                 'The center point of the box arrow is not parrallel with any other point, so now calculate the point Locations in respect
                 'to the locations of the hub's boundaries.
-                Dim testY As Boolean = True 'limiting true/false flag which is toggled false when new point boundary locations are determined.
+                Dim notFound As Boolean = True 'limiting true/false flag which is toggled false when new point boundary locations are determined.
 
                 Dim testX As Double
                 Dim testY2 As Double
@@ -2941,7 +2940,7 @@ Public Class visualDisplay
                 ' 120 gives Y 110, so the end lands at (122,110).
                 slope = (lastStartingPoint.Y - firstStartingPoint.Y) / (lastStartingPoint.X - firstStartingPoint.X)
                 y_intercept = firstStartingPoint.Y - firstStartingPoint.X * slope
-                Dim myHub As BoxArrowHubData = myHubs.Item(tempList.Item(countCount))
+                Dim myHub As BoxArrowHubData = myHubs.Item(tempList.Item(whichEnd))
                 testX = myHub.Location.X
                 testY2 = slope * testX + y_intercept
                 ' The left edge is used only when the line leaves towards the left (the next point
@@ -2951,9 +2950,9 @@ Public Class visualDisplay
                     'FOUND it on the left side of the hub.
                     newPoint.X = testX - requiredSpace
                     newPoint.Y = testY2
-                    testY = False
+                    notFound = False
                 End If
-                If testY Then
+                If notFound Then
                     'not found yet, so look to the right side of the Hub's boundary.
                     testX = myHub.Location.X + myHub.Width
                     testY2 = slope * testX + y_intercept
@@ -2961,35 +2960,35 @@ Public Class visualDisplay
                         'FOUND it on the right side of the hub.
                         newPoint.X = testX + requiredSpace
                         newPoint.Y = testY2
-                        testY = False
+                        notFound = False
                     End If
                 End If
                 'If not found yet, look at the top and bottom of the hub
-                If testY Then
+                If notFound Then
                     'Look at the bottom of the Hub and transform the Y coordinate there into an X value for comparison
                     testY2 = myHub.Location.Y + myHub.Height
                     testX = (testY2 - y_intercept) / slope
                     If testX >= myHub.Location.X And testX <= myHub.Location.X + Me.Width And firstStartingPoint.Y < lastStartingPoint.Y Then
                         newPoint.X = testX
                         newPoint.Y = testY2 + requiredSpace
-                        testY = False
+                        notFound = False
                     End If
                 End If
-                If testY Then
+                If notFound Then
                     'look at the top of the Hub and transform the Y coordinate there.
                     testY2 = myHub.Location.Y
                     testX = (testY2 - y_intercept) / slope
                     If testX >= myHub.Location.X And testX <= myHub.Location.X + Me.Width And firstStartingPoint.Y > lastStartingPoint.Y Then
                         newPoint.X = testX
                         newPoint.Y = testY2 - requiredSpace
-                        testY = False
+                        notFound = False
                     End If
                 End If
                 '--------------------------------------------------------
             End If
 
             'ASSIGN THE NEW POINT LOCATION
-            If countCount = 0 Then
+            If whichEnd = 0 Then
                 'Assign the new point to the point list.
                 anchorPointLocations.Item(0) = newPoint
                 ' Both the local list used for the path and the stored anchor are updated, so the
@@ -3002,13 +3001,13 @@ Public Class visualDisplay
             End If
         Next
         'With end points reset, create a line through all of the points from first to last
-        For countCount As Integer = 0 To anchorPointLocations.Count - 2 Step 1
-            pathToAdd.AddLine(anchorPointLocations(countCount), anchorPointLocations(countCount + 1))
+        For pointIndex As Integer = 0 To anchorPointLocations.Count - 2 Step 1
+            pathToAdd.AddLine(anchorPointLocations(pointIndex), anchorPointLocations(pointIndex + 1))
         Next
-        If myConnections.Keys.Contains(selectedConnectionID) Then
-            myConnections(selectedConnectionID) = pathToAdd
+        If myConnections.Keys.Contains(connectID) Then
+            myConnections(connectID) = pathToAdd
         Else
-            myConnections.Add(selectedConnectionID, pathToAdd)
+            myConnections.Add(connectID, pathToAdd)
         End If
 
     End Sub

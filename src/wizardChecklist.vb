@@ -42,11 +42,11 @@
     End Property
     Public Sub DumpMe()
         mIsLoading = True
-        Dim lbChecklist As TabPage
+        Dim checklistPage As TabPage
         Dim cbBox As New CheckedListBox
         For currentPage As Integer = 0 To frmMain.wizardChecklist.TabControl1.TabPages.Count - 1
-            lbChecklist = frmMain.wizardChecklist.TabControl1.TabPages(currentPage)
-            For Each Ctl As Control In lbChecklist.Controls
+            checklistPage = frmMain.wizardChecklist.TabControl1.TabPages(currentPage)
+            For Each Ctl As Control In checklistPage.Controls
                 If Ctl.GetType.ToString = "System.Windows.Forms.CheckedListBox" Then
                     cbBox = CType(Ctl, CheckedListBox)
                 End If
