@@ -1,5 +1,6 @@
 ''' <summary>
-''' Construction and icon geometry of BoxArrowHubData; the properties are in frmMain.BoxSet.vb.
+''' Construction and icon geometry of BoxArrowHubData; the properties are in
+''' BoxArrowHubData.Properties.vb.
 ''' </summary>
 Partial Public Class BoxArrowHubData
 
